@@ -1,0 +1,53 @@
+Option Strict Off
+Option Explicit On
+
+<System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "12.0.0.0")> _
+Friend NotInheritable Class Globals
+
+    Private Shared _ThisAddIn As ThisAddIn
+
+    Private Shared _factory As Microsoft.Office.Tools.Excel.ApplicationFactory
+
+    Private Sub New()
+        MyBase.New()
+    End Sub
+
+    Friend Shared Property ThisAddIn() As ThisAddIn
+        Get
+            Return _ThisAddIn
+        End Get
+        Set(value As ThisAddIn)
+            If (_ThisAddIn Is Nothing) Then
+                _ThisAddIn = value
+            Else
+                Throw New System.NotSupportedException
+            End If
+        End Set
+    End Property
+
+    Friend Shared Property Factory() As Microsoft.Office.Tools.Excel.ApplicationFactory
+        Get
+            Return _factory
+        End Get
+        Set(value As Microsoft.Office.Tools.Excel.ApplicationFactory)
+            If (_factory Is Nothing) Then
+                _factory = value
+            Else
+                Throw New System.NotSupportedException
+            End If
+        End Set
+    End Property
+
+    Private Shared _ThisRibbonCollection As ThisRibbonCollection
+
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Friend Shared ReadOnly Property Ribbons() As ThisRibbonCollection
+        Get
+            If (_ThisRibbonCollection Is Nothing) Then
+                _ThisRibbonCollection = New ThisRibbonCollection(_factory.GetRibbonFactory)
+            End If
+            Return _ThisRibbonCollection
+        End Get
+    End Property
+End Class
