@@ -39,6 +39,11 @@ Friend Class BullseyeGraphOptions
 			End Select
 		End Get
 	End Property
+	Public ReadOnly Property GraphAtNodes(ByVal dataType As EVEngine.valueType) As BullseyeGraphItems
+		Get
+			Return ReportOptions(dataType)
+		End Get
+	End Property
 #End Region
 
 #Region " Constructors "

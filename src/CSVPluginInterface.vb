@@ -42,7 +42,7 @@ Public Class CSVPluginInterface
         Return returnGuids
     End Function
 
-    Public ReadOnly Property FileBasedImporterForGuid(ByVal descriptor As System.Guid) As IEveFileBasedImporter
+    Public ReadOnly Property FileBasedImporterForGuid(ByVal descriptor As System.Guid) As IEveFileBasedImporter Implements IEvePlugIn.FileBasedImporterForGuid
         Get
             Dim tempGuid As Guid = New Guid(CSVGUID)
             If descriptor.Equals(tempGuid) Then
@@ -60,7 +60,7 @@ Public Class CSVPluginInterface
         End Get
     End Property
 
-    Public ReadOnly Property ServerBasedImporterForGuid(ByVal descriptor As System.Guid) As IEveServerBasedImporter
+    Public ReadOnly Property ServerBasedImporterForGuid(ByVal descriptor As System.Guid) As IEveServerBasedImporter Implements IEvePlugIn.ServerBasedImporterForGuid
         Get
             ' No server importers exist, so every GUID yields Nothing.
             Return Nothing
@@ -80,13 +80,13 @@ Public Class CSVPluginInterface
         End Get
     End Property
 
-    Public ReadOnly Property ServerDescriptionDescriptionForGuid(ByVal descriptor As System.Guid) As String
+    Public ReadOnly Property ServerDescriptionDescriptionForGuid(ByVal descriptor As System.Guid) As String Implements IEvePlugIn.ServerDescriptionDescriptionForGuid
         Get
             Return ""
         End Get
     End Property
 
-    Public ReadOnly Property FileExtensionForGuid(ByVal descriptor As System.Guid) As String
+    Public ReadOnly Property FileExtensionForGuid(ByVal descriptor As System.Guid) As String Implements IEvePlugIn.FileExtensionForGuid
         Get
             Dim tempGuid As Guid = New Guid(CSVGUID)
             Dim tempGuidEstimate As Guid = New Guid(CSVEstimateGUID)
@@ -101,7 +101,7 @@ Public Class CSVPluginInterface
         End Get
     End Property
 
-    Public ReadOnly Property FileDescriptionForGuid(ByVal descriptor As System.Guid) As String
+    Public ReadOnly Property FileDescriptionForGuid(ByVal descriptor As System.Guid) As String Implements IEvePlugIn.FileDescriptionForGuid
         Get
             Dim tempGuid As Guid = New Guid(CSVGUID)
             Dim tempGuidEstimate As Guid = New Guid(CSVEstimateGUID)
@@ -118,7 +118,7 @@ Public Class CSVPluginInterface
     ''' Private, so callers reach it only through IEvePlugIn. This and FileBasedImporterForGuid are
     ''' the only members that tell the two importers apart.
     ''' </summary>
-    Private ReadOnly Property [ImportSource](ByVal descriptor As System.Guid) As EVEngine.ImportSource Implements EVEngine.IEvePlugIn.ImportSource
+    Private ReadOnly Property [ImportSource](ByVal descriptor As System.Guid) As EVEngine.ImportSource Implements EVEngine.IEvePlugIn.Item
         Get
             Dim tempGuid As Guid = New Guid(CSVGUID)
             If descriptor.Equals(tempGuid) Then

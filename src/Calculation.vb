@@ -591,9 +591,9 @@ Class Calculation
                 description = "Unspecified " & CAtext
             End If
             If description = "" Then
-                temp.task = temp.ReportingField
+                temp.task_Renamed = temp.ReportingField
             Else
-                temp.task = description
+                temp.task_Renamed = description
             End If
         Next
         For Each byproject As SortedDictionary(Of String, CATask) In CAByProject.Values
@@ -605,9 +605,9 @@ Class Calculation
 
                 End If
                 If description = "" Then
-                    temp.task = temp.ReportingField
+                    temp.task_Renamed = temp.ReportingField
                 Else
-                    temp.task = description
+                    temp.task_Renamed = description
                 End If
             Next
         Next
@@ -619,9 +619,9 @@ Class Calculation
             Dim description As String
             description = caObject.getCADetails(temp.Project).description
             If description = "" Then
-                temp.task = temp.Project
+                temp.task_Renamed = temp.Project
             Else
-                temp.task = description
+                temp.task_Renamed = description
             End If
         Next
         'end milestone only change
@@ -844,6 +844,17 @@ Class Calculation
     ''' Returns Nothing when CheckAndGetKeys fails.
     ''' </summary>
     Private Function Calculate(ByVal options As CalculationOptions, ByVal progressBar As ProgressBar, ByVal progressIncludesLoaddata As Boolean, ByVal progressLoadDataPercent As Integer) As ErrorList
+        System.Windows.Forms.Application.DoEvents()
+        If Not CheckAndGetKeys() Then
+            Return Nothing
+        End If
+        Return CalculateLicensed(options, progressBar, progressIncludesLoaddata, progressLoadDataPercent)
+    End Function
+
+    ''' <summary>
+    ''' The calculation itself; Calculate runs it once the licence check has passed.
+    ''' </summary>
+    Friend Function CalculateLicensed(ByVal options As CalculationOptions, ByVal progressBar As ProgressBar, ByVal progressIncludesLoaddata As Boolean, ByVal progressLoadDataPercent As Integer) As ErrorList
         Dim rtnErrors As New ErrorList
         Dim actualsworksheet As Excel.Worksheet
         Dim key As String
@@ -854,10 +865,6 @@ Class Calculation
         Dim myPeriodTypes As Stack(Of CAfieldType)
         Dim topGrouping As Grouping
         Dim missingCAes As New Dictionary(Of String, Grouping)(System.StringComparer.CurrentCultureIgnoreCase)
-        System.Windows.Forms.Application.DoEvents()
-        If Not CheckAndGetKeys() Then
-            Return Nothing
-        End If
         setCursor(Excel.XlMousePointer.xlWait)
         PeriodTotals = New ProjectTotals
         'Calculate each task

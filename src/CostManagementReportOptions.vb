@@ -84,6 +84,21 @@ Friend Class CostManagementReportOptions
             End Select
         End Get
     End Property
+    Public ReadOnly Property costs() As CostManagemetReportItems
+        Get
+            Return myCostOptions
+        End Get
+    End Property
+    Public ReadOnly Property work() As CostManagemetReportItems
+        Get
+            Return myWorkOptions
+        End Get
+    End Property
+    Public ReadOnly Property qty() As CostManagemetReportItems
+        Get
+            Return myQtyOptions
+        End Get
+    End Property
     ''' <summary>
     ''' All three sets are created here so that FinaliseOptions can call each one without a Nothing
     ''' check.

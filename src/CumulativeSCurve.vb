@@ -119,7 +119,7 @@ Friend Class CumulativeSCurve
             CurrentRow = CurrentRow + 1
         End If
         If options.AC_E Then
-            rowlabel = SubstituteAC_E(Constants.strAC_E(options.dataType))
+            rowlabel = SubstituteAC_E(Constants_Renamed.strAC_E(options.dataType))
             DestSheet.Cells(CurrentRow, 1).Value = rowlabel
             DestSheet.Cells(CurrentRow + 1, 1).Value = rowlabel & " (Estimated)"
             Calc.PrintAC(options.dataType, True, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
@@ -129,7 +129,7 @@ Friend Class CumulativeSCurve
             CurrentRow = CurrentRow + 2
         End If
         If options.AC_L Then
-            rowlabel = SubstituteAC_L(Constants.strAC_L(options.dataType))
+            rowlabel = SubstituteAC_L(Constants_Renamed.strAC_L(options.dataType))
             DestSheet.Cells(CurrentRow, 1).Value = rowlabel
             DestSheet.Cells(CurrentRow + 1, 1).Value = rowlabel & " (Estimated)"
             Calc.PrintAC(options.dataType, False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
@@ -245,7 +245,7 @@ Friend Class CumulativeSCurve
 
         ' X axis titled by period. The Y axis label depends on the data type and its scaling in
         ' Calc.
-        finishGraph("Period", Constants.strlDataType(options.dataType, Calc.GetScaling(options.dataType), Calc))
+        finishGraph("Period", Constants_Renamed.strlDataType(options.dataType, Calc.GetScaling(options.dataType), Calc))
         ' 5 is the maximum set in Setup. The bar is filled just before the form closes.
         progressForm.ProgressBar1.Value = 5
         ProgressWindowLocation.GetSharedInstance.CloseForm(progressForm)

@@ -54,6 +54,11 @@ Friend Class CumulativeSCurveOptions
             Throw New ApplicationException("Invalid data type in CumulativeSCurveOptions.ReportOptions")
         End Get
     End Property
+    Public ReadOnly Property OptionData(ByVal dataType As valueType) As CumulativeSCurveItems
+        Get
+            Return ReportOptions(dataType)
+        End Get
+    End Property
 
     ''' <summary>
     ''' All three sets are always created, which FinaliseOptions relies on.

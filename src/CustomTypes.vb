@@ -313,6 +313,15 @@ Friend Class NonZeroArray(Of t)
     End Property
 
 
+    Public Property Item(ByVal offset As Integer) As t
+        Get
+            Return index(offset)
+        End Get
+        Set(ByVal value As t)
+            index(offset) = value
+        End Set
+    End Property
+
     Public WriteOnly Property EarlyValue() As t
         Set(ByVal value As t)
             lowvalue = value

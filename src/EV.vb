@@ -54,6 +54,11 @@ Friend Class CustomDataReportOptions
             End Select
         End Get
     End Property
+    Public ReadOnly Property Item(ByVal dataType As valueType) As CustomDataReportItems
+        Get
+            Return ReportOptions(dataType)
+        End Get
+    End Property
 
     ''' <summary>
     ''' All three sets are created here because FinaliseOptions calls into each one without a null

@@ -86,7 +86,7 @@ Class EscalationReport
 
         If myReportOptions.summary Then Exit Sub
 
-        CA = OBSCollection.CAContainerFactory(CAfieldType.CA).getRealCADetails(currentgroup.CA)
+        CA = CType(OBSCollection.CAContainerFactory(CAfieldType.CA), CACollection).getRealCADetails(currentgroup.CA)
 
         DestSheet.Cells(CurrentRow, 1).Value = currentgroup.task_Renamed
         DestSheet.Cells(CurrentRow, 3).Value = "PV"

@@ -18,7 +18,7 @@ Public Class ExcelPluginInterface
     ''' The plain GUIDs give a file-based source, the estimate GUIDs an estimate file-based source,
     ''' and any other GUID gives None.
     ''' </summary>
-    Public ReadOnly Property this(descriptor As System.Guid) As ImportSource Implements IEvePlugIn.this
+    Public ReadOnly Property this(descriptor As System.Guid) As ImportSource Implements IEvePlugIn.Item
         Get
             If descriptor.Equals(New Guid(ExcelXLSguid)) Or descriptor.Equals(New Guid(ExcelXLSXguid)) Then
                 Return EVEngine.ImportSource.FileBased

@@ -437,7 +437,7 @@ Friend MustInherit Class GraphBase
         End If
 
         If OptionString <> "" Then TitleString &= ControlChars.NewLine & OptionString
-        If Calc.GetFilter.FilterString <> "" Then
+        If Calc.GetFilter.FilterString(Calc) <> "" Then
             TitleString &= " " & Calc.GetFilter.FilterString(Calc)
         End If
 

@@ -131,6 +131,11 @@ Class HistogramOptions
             End Select
         End Get
     End Property
+    Public ReadOnly Property OptionData(ByVal dataType As valueType) As HistogramItems
+        Get
+            Return ReportOptions(dataType)
+        End Get
+    End Property
 
     Sub New()
         myCostOptions = New HistogramItems(valueType.typeCost)

@@ -36,7 +36,7 @@ Friend Class GroupedProjectDataBase
             ' An empty group starts and stays True, so it reports having cost data although
             ' nothing is summed.
             Dim result As Boolean = True
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 ' And does not short-circuit, so every project's hasCost is read even after one is
                 ' False.
                 result = result And p.hasCost
@@ -49,7 +49,7 @@ Friend Class GroupedProjectDataBase
     Public Overrides ReadOnly Property hasWork As Boolean
         Get
             Dim result As Boolean = True
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 result = result And p.hasWork
             Next
 
@@ -60,7 +60,7 @@ Friend Class GroupedProjectDataBase
     Public Overrides ReadOnly Property hasQty As Boolean
         Get
             Dim result As Boolean = True
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 result = result And p.hasQty
             Next
 
@@ -71,7 +71,7 @@ Friend Class GroupedProjectDataBase
     Public Overrides ReadOnly Property hasSP As Boolean
         Get
             Dim result As Boolean = True
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 result = result And p.hasSP
             Next
 
@@ -88,7 +88,7 @@ Friend Class GroupedProjectDataBase
         ' Totals are plain sums over the projects, e.g. BAC 100 and 250 for the same period and
         ' datatype give 350; an empty group gives 0.
         BAC = 0
-        For Each p In ProjectDataGroup
+        For Each p As PeriodDataBase In ProjectDataGroup
             BAC += p.BAC(period, datatype)
         Next
     End Function
@@ -98,7 +98,7 @@ Friend Class GroupedProjectDataBase
     ''' </summary>
     Public Overrides Function EAC(ByVal period As Integer, ByVal datatype As valueType) As Double
         EAC = 0
-        For Each p In ProjectDataGroup
+        For Each p As PeriodDataBase In ProjectDataGroup
             EAC += p.EAC(period, datatype)
         Next
     End Function
@@ -109,7 +109,7 @@ Friend Class GroupedProjectDataBase
     Public Overrides Function SP(ByVal period As Integer) As Double
         ' Schedule points take no datatype, so each project is asked only for the period.
         SP = 0
-        For Each p In ProjectDataGroup
+        For Each p As PeriodDataBase In ProjectDataGroup
             SP += p.SP(period)
         Next
     End Function
@@ -122,7 +122,7 @@ Friend Class GroupedProjectDataBase
             ' A dataFormat other than Cumulative, Period or MovingAverage matches no branch, so
             ' the result stays 0 for any group.
             EV = 0
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 If dataFormat = PeriodDataType.Cumulative Then
                     EV += p.EVval(period, datatype, early)
                 ElseIf dataFormat = PeriodDataType.Period Then
@@ -142,7 +142,7 @@ Friend Class GroupedProjectDataBase
     Protected Overrides ReadOnly Property PV(ByVal period As Integer, ByVal datatype As valueType, ByVal dataFormat As PeriodDataType) As Double
         Get
             PV = 0
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 If dataFormat = PeriodDataType.Cumulative Then
                     PV += p.PVval(period, datatype)
                 ElseIf dataFormat = PeriodDataType.Period Then
@@ -160,7 +160,7 @@ Friend Class GroupedProjectDataBase
     Protected Overrides ReadOnly Property AC(ByVal period As Integer, ByVal datatype As valueType, ByVal dataFormat As PeriodDataType, ByVal early As Boolean) As Double
         Get
             AC = 0
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 If dataFormat = PeriodDataType.Cumulative Then
                     AC += p.ACval(period, datatype, early)
                 ElseIf dataFormat = PeriodDataType.Period Then
@@ -178,7 +178,7 @@ Friend Class GroupedProjectDataBase
     Protected Overrides ReadOnly Property PSP(ByVal period As Integer, ByVal dataFormat As PeriodDataType) As Double
         Get
             PSP = 0
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 If dataFormat = PeriodDataType.Cumulative Then
                     PSP += p.PSPval(period)
                 ElseIf dataFormat = PeriodDataType.Period Then
@@ -196,7 +196,7 @@ Friend Class GroupedProjectDataBase
     Protected Overrides ReadOnly Property ESP(ByVal period As Integer, ByVal dataFormat As PeriodDataType, ByVal early As Boolean) As Double
         Get
             ESP = 0
-            For Each p In ProjectDataGroup
+            For Each p As PeriodDataBase In ProjectDataGroup
                 If dataFormat = PeriodDataType.Cumulative Then
                     ESP += p.ESPval(period, early)
                 ElseIf dataFormat = PeriodDataType.Period Then

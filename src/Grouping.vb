@@ -260,7 +260,7 @@ Friend Class Grouping
 
         ' This read must happen before the loop, because the loop writes only up to lastUsedPeriod
         ' and the final write replaces this same cell.
-        totalvalue = PeriodTotals.setvalue(datatype, datafield, lastUsedPeriod + 1)
+        totalvalue = PeriodTotals.index(datatype, datafield, lastUsedPeriod + 1)
 
         For currentperiod = 0 To lastUsedPeriod
             cumsum = getCalc.historicalData.HistoricalCumEVdataForPeriod(currentperiod, project, CA, datatype, datafield, getCalc.options, highlight)
@@ -288,7 +288,7 @@ Friend Class Grouping
 
         If lastUsedPeriod < 0 Then Exit Sub
 
-        totalvalue = PeriodTotals.setvalue(valueType.typeCost, datafield, lastUsedPeriod + 1)
+        totalvalue = PeriodTotals.index(valueType.typeCost, datafield, lastUsedPeriod + 1)
 
         For currentperiod = 0 To lastUsedPeriod
             cumsum = getCalc.historicalData.HistoricalCumESPdataForPeriod(currentperiod, project, CA, datafield, _
@@ -316,7 +316,7 @@ Friend Class Grouping
 
         If lastUsedPeriod < 0 Then Exit Sub
 
-        totalvalue = PeriodTotals.setvalue(datatype, datafield, lastUsedPeriod + 1)
+        totalvalue = PeriodTotals.index(datatype, datafield, lastUsedPeriod + 1)
 
         For currentperiod = 0 To lastUsedPeriod
             cumsum = getCalc.historicalData.HistoricalCumACdataForPeriod(currentperiod, project, CA, datatype, _

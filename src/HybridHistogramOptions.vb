@@ -167,6 +167,14 @@ Friend Class HybridHistogramOptions
             End Select
         End Set
     End Property
+    Public Property HistogramOpts(ByVal dataType As valueType) As HistogramItems
+        Get
+            Return histogramReportOptions(dataType)
+        End Get
+        Set(ByVal Value As HistogramItems)
+            histogramReportOptions(dataType) = Value
+        End Set
+    End Property
     ''' <summary>
     ''' Same indexing and exception as the default property, over the plain cumulative S-curve
     ''' members.

@@ -222,7 +222,7 @@ Friend Class IntegratedScheduleVariance
 
 
             ' under that add the days
-            If calc.CalculationType.getcalculation >= calculationtype.days Then
+            If calc.CalculationType.getcalculation >= periodCalculations.CalculationType.Daily Then
                 destreport.Cells(8, (dateStartColumn + currentPeriod)).ColumnWidth = 3.86
                 destreport.Cells(8, (dateStartColumn + currentPeriod)).Value = Microsoft.VisualBasic.DateAndTime.Day(datex)
             End If
@@ -308,11 +308,11 @@ Friend Class IntegratedScheduleVariance
             destreport.Cells(currentrow, 1).Value = calc.projectname()
             formatCells(destreport.Cells(currentrow, 1), dateStartColumn)
             destreport.Cells(currentrow, 2).Value = currenttask.WBS
-            formatCells(destreport.Cells(currentrow, 2))
+            formatCells(destreport.Cells(currentrow, 2), dateStartColumn)
             destreport.Cells(currentrow, 3).Value = currenttask.ReportingField
-            formatCells(destreport.Cells(currentrow, 3))
+            formatCells(destreport.Cells(currentrow, 3), dateStartColumn)
             destreport.Cells(currentrow, 4).Value = CAInf.description
-            formatCells(destreport.Cells(currentrow, 4))
+            formatCells(destreport.Cells(currentrow, 4), dateStartColumn)
             destreport.Cells(currentrow, 5).Value = FormatDate(currenttask.StartDate)
             destreport.Cells(currentrow, 6).Value = FormatDate(currenttask.EndDate)
             destreport.Cells(currentrow, 7).Value = FormatDate(currenttask.baselineStartDate)

@@ -778,7 +778,7 @@ Class MPP12File
                     assignment.SP = task.SP
                     ' A resource-based percent is used only when CumBAC is nonzero. A zero CumBAC
                     ' falls back to the percent from the % complete box.
-                    If percentCField = MPPFileBase.MPPpercentTypes.PercentResource And Not Misc.isZero(task.CumBAC) Then
+                    If percentCField = MPPpercentTypes.PercentResource And Not Misc.isZero(task.CumBAC) Then
                         assignment.percentc = task.CumEV / task.CumBAC
                     ElseIf Misc.isZero(task.CumBAC) Then
                         assignment.percentc = task.MSPPercentC

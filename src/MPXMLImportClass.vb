@@ -1,4 +1,3 @@
-Imports EVEngine.IEveProgressMeter
 Imports EVEngine.MPXMLTaskInformation
 Imports EVEngine.MPXMLResourceInformation
 

@@ -65,14 +65,14 @@ Friend Class MetricsReport
         ' Written at column 3 before any insert. Each insert at col pushes it right, so it ends in
         ' column col above the row totals.
         DestSheet.Cells(totalrow, col).value = "Total"
-        formatCells(DestSheet.Cells(totalrow, col), HorizontalAlignment.AlignLeft)
+        formatCells(DestSheet.Cells(totalrow, col), Utils.alignLeft)
 
         'Write out column headings, and zero the column totals
         Dim group As Grouping, myCAF As Grouping
         ' Each row group fills one sheet row at CurrentRow.
         For Each group In taskGroup.children.Values
             DestSheet.Cells(CurrentRow, 2).Value = group.GroupDescription
-            formatCells(DestSheet.Cells(CurrentRow, 2), HorizontalAlignment.AlignLeft)
+            formatCells(DestSheet.Cells(CurrentRow, 2), Utils.alignLeft)
 
             For Each myCAF In group.children.Values
                 ' A code gets a column the first time any group has it, and later groups reuse
@@ -88,7 +88,7 @@ Friend Class MetricsReport
                     col += 1
 
                     DestSheet.Cells(totalrow, distColNo).Value = myCAF.GroupDescription
-                    formatCells(DestSheet.Cells(totalrow, distColNo), HorizontalAlignment.AlignLeft)
+                    formatCells(DestSheet.Cells(totalrow, distColNo), Utils.alignLeft)
                 Else
                     distColNo = ColIndex.Item(myCAF.myCode)
                 End If
@@ -309,9 +309,9 @@ Friend Class MetricsReport
         DestSheet.Cells(headingrow, 3).value = GetGroupingfieldName(options.col)
         ' The column field name spans the code, total and share columns.
         mergeCells(DestSheet.Range(DestSheet.Cells(headingrow, 3), DestSheet.Cells(headingrow, col + 1)))
-        formatCells(DestSheet.Cells(headingrow, 3), HorizontalAlignment.AlignCenter)
+        formatCells(DestSheet.Cells(headingrow, 3), Utils.alignCenter)
 
-        formatCells(DestSheet.Range(DestSheet.Cells(datarow, 3), DestSheet.Cells(CurrentRow, col + 1)), HorizontalAlignment.AlignRight)
+        formatCells(DestSheet.Range(DestSheet.Cells(datarow, 3), DestSheet.Cells(CurrentRow, col + 1)), Utils.alignRight)
 
         setDisplayAlerts(False)
         'remove distributions

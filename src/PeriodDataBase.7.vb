@@ -36,7 +36,7 @@ Partial Friend Class PeriodDataBase
         ' The guard is needed because when StartPeriod is above endPeriod the loop never runs and
         ' LastCol keeps its default of 0. A range ending at column 0 is no valid cell. The format
         ' is applied once to the whole written row, not to each cell.
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typeCost)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typeCost)
 
     End Sub
 
@@ -63,7 +63,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = PACpercent(i)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typePercent)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typePercent)
 
     End Sub
 
@@ -90,7 +90,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = PVAC(i)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typeCost)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typeCost)
 
     End Sub
 
@@ -117,7 +117,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = PVACpercent(i)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typePercent)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typePercent)
 
 
     End Sub
@@ -360,7 +360,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = SPTC(i, early)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typeCost)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typeCost)
 
     End Sub
 
@@ -522,7 +522,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = SC(i, datatype, early)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typeIndex)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typeIndex)
 
     End Sub
 
@@ -624,7 +624,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = PresentValue(i, interest, early)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typeCost)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typeCost)
 
     End Sub
 
@@ -654,7 +654,7 @@ Partial Friend Class PeriodDataBase
             CurrentSheet.Cells(CurrentRow, LastCol).Value = NPV(i, interest, early)
 
         Next i
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typeCost)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typeCost)
 
     End Sub
 
@@ -687,7 +687,7 @@ Partial Friend Class PeriodDataBase
             ' zero. Otherwise the cell keeps whatever it already held, so this row can mix new
             ' values with old content. And does not short-circuit, so AC is evaluated even when
             ' the ESP test already fails.
-            If ESP(i, PeriodDataBase.PeriodDataType.Cumulative, early) > 0 And AC(i, Misc.valueType.typeCost, PeriodDataBase.PeriodDataType.Cumulative, early) > 0 Then
+            If ESP(i, PeriodDataBase.PeriodDataType.Cumulative, early) > 0 And AC(i, valueType.typeCost, PeriodDataBase.PeriodDataType.Cumulative, early) > 0 Then
                 ' The local variable IRR hides the method of the same name, so the call needs Me;
                 ' without it the name would refer to the Double declared above and the line would
                 ' not compile as a call.
@@ -704,7 +704,7 @@ Partial Friend Class PeriodDataBase
         ' The percent format covers the whole span from Startcell to the last period's column,
         ' including cells skipped above and cells holding "N/A". The text in those cells is left
         ' as text.
-        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), Misc.valueType.typePercent)
+        If StartPeriod <= endPeriod Then FormatRange(CurrentSheet.Range(Startcell, CurrentSheet.Cells(CurrentRow, LastCol)), valueType.typePercent)
 
     End Sub
 #End Region

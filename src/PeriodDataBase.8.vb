@@ -29,7 +29,7 @@ Partial Class PeriodDataBase
             ' This is Double division, so a zero Denominator yields infinity or NaN as the cell
             ' value rather than raising an exception. Zero results are written here, unlike in the
             ' average rows further down.
-            Xcel.Cells(i, count).Value = Me.get_AC(Activityperiod, datatype, PeriodDataType.Cumulative, early) / Denominator
+            Xcel.Cells(i, count).Value = Me.AC(Activityperiod, datatype, PeriodDataType.Cumulative, early) / Denominator
         Next
         ' When StartPeriod is greater than endPeriod the loop never runs and count keeps its
         ' default of 0, which is not a valid worksheet column. This guard keeps Cells(i, 0) from
@@ -59,7 +59,7 @@ Partial Class PeriodDataBase
 
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Xcel.Cells(i, count).Value = Me.get_AC(Activityperiod, datatype, PeriodDataType.Period, early) / Denominator
+            Xcel.Cells(i, count).Value = Me.AC(Activityperiod, datatype, PeriodDataType.Period, early) / Denominator
         Next
         If StartPeriod <= endPeriod Then
             Misc.FormatRange(Xcel.Range(Startcell, Xcel.Cells(i, count)), datatype)
@@ -84,14 +84,14 @@ Partial Class PeriodDataBase
 
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Xcel.Cells(i, count).Value = Me.get_AC(Activityperiod, datatype, PeriodDataType.ToComplete, early) / Denominator
+            Xcel.Cells(i, count).Value = Me.AC(Activityperiod, datatype, PeriodDataType.ToComplete, early) / Denominator
         Next
         If StartPeriod <= endPeriod Then
             Misc.FormatRange(Xcel.Range(Startcell, Xcel.Cells(i, count)), datatype)
         End If
     End Sub
     ''' <summary>
-    ''' Period values of get_PSP divided by Denominator. get_PSP takes no early flag, so this method
+    ''' Period values of PSP divided by Denominator. PSP takes no early flag, so this method
     ''' has none either.
     ''' </summary>
     Public Sub PrintPSPrpFraction(ByVal datatype As valueType, _
@@ -106,14 +106,14 @@ Partial Class PeriodDataBase
 
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Xcel.Cells(i, count).Value = Me.get_PSP(Activityperiod, PeriodDataType.Period) / Denominator
+            Xcel.Cells(i, count).Value = Me.PSP(Activityperiod, PeriodDataType.Period) / Denominator
         Next
         If StartPeriod <= endPeriod Then
             Misc.FormatRange(Xcel.Range(Startcell, Xcel.Cells(i, count)), datatype)
         End If
     End Sub
     ''' <summary>
-    ''' Period values of get_ESP divided by Denominator, with the early flag passed through to the
+    ''' Period values of ESP divided by Denominator, with the early flag passed through to the
     ''' getter.
     ''' </summary>
     Public Sub PrintesprpFraction(ByVal datatype As valueType, _
@@ -129,7 +129,7 @@ Partial Class PeriodDataBase
 
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Xcel.Cells(i, count).Value = Me.get_ESP(Activityperiod, PeriodDataType.Period, early) / Denominator
+            Xcel.Cells(i, count).Value = Me.ESP(Activityperiod, PeriodDataType.Period, early) / Denominator
         Next
         If StartPeriod <= endPeriod Then
             Misc.FormatRange(Xcel.Range(Startcell, Xcel.Cells(i, count)), datatype)
@@ -391,7 +391,7 @@ Partial Class PeriodDataBase
             count = j + Activityperiod - StartPeriod
             ' The value is fetched once into a local, so the zero test and the write use the same
             ' number.
-            Dim value As Double = Me.get_EV(Activityperiod, datatype, PeriodDataType.Average, early)
+            Dim value As Double = Me.EV(Activityperiod, datatype, PeriodDataType.Average, early)
             If Not Misc.isZero(value) Then
                 Xcel.Cells(i, count).Value = value
             End If
@@ -412,7 +412,7 @@ Partial Class PeriodDataBase
         Dim count As Integer
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Dim value As Double = Me.get_EV2(Activityperiod, datatype, PeriodDataType.Average, early)
+            Dim value As Double = Me.EV2(Activityperiod, datatype, PeriodDataType.Average, early)
             If Not Misc.isZero(value) Then
                 Xcel.Cells(i, count).Value = value
             End If
@@ -425,7 +425,7 @@ Partial Class PeriodDataBase
     ''' <summary>
     ''' Split average: periods up to and including statusperiod show the average to status, and
     ''' later periods show the average from status. With statusperiod 4 and periods 1 to 6, periods
-    ''' 1 to 4 use get_EVavgToStatus and periods 5 to 6 use get_EVavgFromStatus.
+    ''' 1 to 4 use EVavgToStatus and periods 5 to 6 use EVavgFromStatus.
     ''' </summary>
     Public Sub PrintEVsplitAverage(ByVal datatype As valueType, _
                                     ByVal early As Boolean, _
@@ -442,12 +442,12 @@ Partial Class PeriodDataBase
             If Activityperiod <= statusperiod Then
                 ' Here the getter is called twice, once for the zero test and once for the write.
                 ' Both calls take the same arguments.
-                If Not Misc.isZero(Me.get_EVavgToStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EVavgToStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EVavgToStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EVavgToStatus(Activityperiod, statusperiod, datatype, early)
                 End If
             Else
-                If Not Misc.isZero(Me.get_EVavgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EVavgFromStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EVavgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EVavgFromStatus(Activityperiod, statusperiod, datatype, early)
                 End If
             End If
 
@@ -473,12 +473,12 @@ Partial Class PeriodDataBase
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
             If Activityperiod <= statusperiod Then
-                If Not Misc.isZero(Me.get_EV2avgToStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EV2avgToStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EV2avgToStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EV2avgToStatus(Activityperiod, statusperiod, datatype, early)
                 End If
             Else
-                If Not Misc.isZero(Me.get_EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)
                 End If
             End If
 
@@ -488,8 +488,8 @@ Partial Class PeriodDataBase
         End If
     End Sub
     ''' <summary>
-    ''' Whether a cell is written depends on get_EVavgVal being nonzero, but the number written
-    ''' comes from get_EVavgVar. A zero variance is therefore still written whenever the average
+    ''' Whether a cell is written depends on EVavgVal being nonzero, but the number written
+    ''' comes from EVavgVar. A zero variance is therefore still written whenever the average
     ''' value is nonzero, and a nonzero variance is skipped when the average value is zero.
     ''' </summary>
     Public Sub PrintEVAverageVariance(ByVal datatype As valueType, _
@@ -503,8 +503,8 @@ Partial Class PeriodDataBase
         Dim count As Integer
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            If Not Misc.isZero(Me.get_EVavgVal(Activityperiod, datatype, early)) Then
-                Xcel.Cells(i, count).Value = Me.get_EVavgVar(Activityperiod, datatype, early)
+            If Not Misc.isZero(Me.EVavgVal(Activityperiod, datatype, early)) Then
+                Xcel.Cells(i, count).Value = Me.EVavgVar(Activityperiod, datatype, early)
             End If
 
         Next
@@ -527,8 +527,8 @@ Partial Class PeriodDataBase
         Dim count As Integer
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            If Not Misc.isZero(Me.get_EV2avgVal(Activityperiod, datatype, early)) Then
-                Xcel.Cells(i, count).Value = Me.get_EV2avgVar(Activityperiod, datatype, early)
+            If Not Misc.isZero(Me.EV2avgVal(Activityperiod, datatype, early)) Then
+                Xcel.Cells(i, count).Value = Me.EV2avgVar(Activityperiod, datatype, early)
             End If
 
         Next
@@ -539,7 +539,7 @@ Partial Class PeriodDataBase
 
     ''' <summary>
     ''' Each cell holds the period value minus the split average that applies to its side of
-    ''' statusperiod. If get_EVrpVal is 120 and the average is 100, the cell gets 20. A period below
+    ''' statusperiod. If EVrpVal is 120 and the average is 100, the cell gets 20. A period below
     ''' its average gives a negative number.
     ''' </summary>
     Public Sub PrintEVsplitAverageVariance(ByVal datatype As valueType, _
@@ -558,16 +558,16 @@ Partial Class PeriodDataBase
                 ' Periods at or before statusperiod are compared with the average to status. The
                 ' cell is skipped when that average is zero, which also keeps the subtraction from
                 ' being written against an empty average.
-                If Not Misc.isZero(Me.get_EVavgToStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EVrpVal(Activityperiod, datatype, early) _
-                                                - Me.get_EVavgToStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EVavgToStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EVrpVal(Activityperiod, datatype, early) _
+                                                - Me.EVavgToStatus(Activityperiod, statusperiod, datatype, early)
                 End If
             Else
                 ' Later periods are compared with the average from status, with the same zero
                 ' skip.
-                If Not Misc.isZero(Me.get_EVavgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EVrpVal(Activityperiod, datatype, early) _
-                                                - Me.get_EVavgFromStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EVavgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EVrpVal(Activityperiod, datatype, early) _
+                                                - Me.EVavgFromStatus(Activityperiod, statusperiod, datatype, early)
                 End If
 
             End If
@@ -594,14 +594,14 @@ Partial Class PeriodDataBase
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
             If Activityperiod <= statusperiod Then
-                If Not Misc.isZero(Me.get_EV2avgToStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EV2rpVal(Activityperiod, datatype, early) _
-                                                - Me.get_EV2avgToStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EV2avgToStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EV2rpVal(Activityperiod, datatype, early) _
+                                                - Me.EV2avgToStatus(Activityperiod, statusperiod, datatype, early)
                 End If
             Else
-                If Not Misc.isZero(Me.get_EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
-                    Xcel.Cells(i, count).Value = Me.get_EV2rpVal(Activityperiod, datatype, early) _
-                                                - Me.get_EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)
+                If Not Misc.isZero(Me.EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)) Then
+                    Xcel.Cells(i, count).Value = Me.EV2rpVal(Activityperiod, datatype, early) _
+                                                - Me.EV2avgFromStatus(Activityperiod, statusperiod, datatype, early)
                 End If
 
             End If
@@ -625,7 +625,7 @@ Partial Class PeriodDataBase
         Dim count As Integer
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Dim value As Double = Me.get_PV(Activityperiod, datatype, PeriodDataType.Average)
+            Dim value As Double = Me.PV(Activityperiod, datatype, PeriodDataType.Average)
             If Not Misc.isZero(value) Then
                 Xcel.Cells(i, count).Value = value
             End If
@@ -648,7 +648,7 @@ Partial Class PeriodDataBase
         Dim count As Integer
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
-            Dim value As Double = Me.get_PV2(Activityperiod, datatype, PeriodDataType.Average)
+            Dim value As Double = Me.PV2(Activityperiod, datatype, PeriodDataType.Average)
             If Not Misc.isZero(value) Then
                 Xcel.Cells(i, count).Value = value
             End If
@@ -675,12 +675,12 @@ Partial Class PeriodDataBase
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
             If Activityperiod <= statusperiod Then
-                If Not Misc.isZero(Me.get_PVavgToStatus(Activityperiod, statusperiod, datatype)) Then
-                    Xcel.Cells(i, count).Value = Me.get_PVavgToStatus(Activityperiod, statusperiod, datatype)
+                If Not Misc.isZero(Me.PVavgToStatus(Activityperiod, statusperiod, datatype)) Then
+                    Xcel.Cells(i, count).Value = Me.PVavgToStatus(Activityperiod, statusperiod, datatype)
                 End If
             Else
-                If Not Misc.isZero(Me.get_PVavgFromStatus(Activityperiod, statusperiod, datatype)) Then
-                    Xcel.Cells(i, count).Value = Me.get_PVavgFromStatus(Activityperiod, statusperiod, datatype)
+                If Not Misc.isZero(Me.PVavgFromStatus(Activityperiod, statusperiod, datatype)) Then
+                    Xcel.Cells(i, count).Value = Me.PVavgFromStatus(Activityperiod, statusperiod, datatype)
                 End If
 
             End If
@@ -706,12 +706,12 @@ Partial Class PeriodDataBase
         For Activityperiod As Integer = StartPeriod To endPeriod
             count = j + Activityperiod - StartPeriod
             If Activityperiod <= statusperiod Then
-                If Not Misc.isZero(Me.get_PV2avgToStatus(Activityperiod, statusperiod, datatype)) Then
-                    Xcel.Cells(i, count).Value = Me.get_PV2avgToStatus(Activityperiod, statusperiod, datatype)
+                If Not Misc.isZero(Me.PV2avgToStatus(Activityperiod, statusperiod, datatype)) Then
+                    Xcel.Cells(i, count).Value = Me.PV2avgToStatus(Activityperiod, statusperiod, datatype)
                 End If
             Else
-                If Not Misc.isZero(Me.get_PV2avgFromStatus(Activityperiod, statusperiod, datatype)) Then
-                    Xcel.Cells(i, count).Value = Me.get_PV2avgFromStatus(Activityperiod, statusperiod, datatype)
+                If Not Misc.isZero(Me.PV2avgFromStatus(Activityperiod, statusperiod, datatype)) Then
+                    Xcel.Cells(i, count).Value = Me.PV2avgFromStatus(Activityperiod, statusperiod, datatype)
                 End If
 
             End If

@@ -280,7 +280,7 @@ Partial Friend Class PeriodDataBase
     End Property
     Protected ReadOnly Property CumPeriodData(ByVal period As Integer, ByVal dataType As valueType, ByVal dataField As offsetConstantEnum) As Double
         Get
-            Return PeriodTotals.CumIndex(dataType, dataField, period)
+            Return PeriodTotals.CumulativeValue(dataType, dataField, period)
         End Get
     End Property
     Protected ReadOnly Property toCompletePeriodData(ByVal period As Integer, ByVal dataType As valueType, ByVal dataField As offsetConstantEnum) As Double
@@ -445,13 +445,6 @@ Partial Friend Class PeriodDataBase
     Public RealPercentCompleteC As Double
     Public RealPercentCompleteW As Double
     Public RealPercentCompleteQ As Double
-    Public Enum PeriodDataType
-        Cumulative
-        Period
-        MovingAverage
-        ToComplete
-        Average
-    End Enum
     Protected ReadOnly Property PercentCompleteBAC(ByVal period As Integer, ByVal datatype As valueType, ByVal dataFormat As PeriodDataType, ByVal early As Boolean) As Double
         Get
             Return EVpercent(period, datatype, dataFormat, early)

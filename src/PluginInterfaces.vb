@@ -21,11 +21,21 @@ Public Interface IEvePlugIn
     ''' <summary>
     ''' This is the default property, so plugin(guid) returns that importer's source kind.
     ''' </summary>
-    Default ReadOnly Property ImportTypeForGuid(ByVal descriptor As Guid) As ImportSource
+    Default ReadOnly Property Item(ByVal descriptor As Guid) As ImportSource
 
     ReadOnly Property IncludeForExtensionsByGuid(ByVal descriptor As Guid) As Boolean
 
     ReadOnly Property ServerMenuForGuid(ByVal descriptor As Guid) As String
+
+    ReadOnly Property FileBasedImporterForGuid(ByVal descriptor As Guid) As IEveFileBasedImporter
+
+    ReadOnly Property ServerBasedImporterForGuid(ByVal descriptor As Guid) As IEveServerBasedImporter
+
+    ReadOnly Property FileExtensionForGuid(ByVal descriptor As Guid) As String
+
+    ReadOnly Property FileDescriptionForGuid(ByVal descriptor As Guid) As String
+
+    ReadOnly Property ServerDescriptionDescriptionForGuid(ByVal descriptor As Guid) As String
 
 End Interface
 Public Enum ImportStrategy

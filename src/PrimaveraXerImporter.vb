@@ -49,10 +49,16 @@ Public Class PrimaveraXerImporter
         PrimaveraData = New PrimaveraDataBase()
     End Sub
     Public Function OpenFile(ByVal path As String, ByVal dataInputObject As IEveDataInput, ByVal utilities As IEveUtilities) As Boolean Implements IEveFileBasedImporter.OpenFile
-        Dim options As New PrimaveraOptions
         dataInput = dataInputObject
         utils = utilities
+        ReadTables(path)
+        Return ReadOptions(dataInputObject)
+    End Function
 
+    ''' <summary>
+    ''' Parses the file's tables into PrimaveraData.
+    ''' </summary>
+    Protected Overridable Sub ReadTables(ByVal path As String)
         Dim fields() As String
         Dim parser As EVETextFieldParser
         parser = New EVETextFieldParser(path)
@@ -94,7 +100,13 @@ Public Class PrimaveraXerImporter
         Loop
 
         parser.close()
+    End Sub
 
+    ''' <summary>
+    ''' Shows the options form with the fields and projects of the tables, and takes the choices.
+    ''' </summary>
+    Private Function ReadOptions(ByVal dataInputObject As IEveDataInput) As Boolean
+        Dim options As New PrimaveraOptions
 
         Try
             ' Optional tables sit inside a Try that swallows the missing-table exception. PROJECT

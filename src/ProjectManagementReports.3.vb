@@ -84,7 +84,7 @@ Partial Class ProjectManagementReports
         For Each sheet In tmpDataFile.Workbook.Worksheets
             ' Only the name prefix is compared, so numbered archive sheets all match. They are
             ' listed in workbook order.
-            If Left(sheet.Name, "Archived Project Controls".Length) = "Archived Project Controls" Then
+            If Strings.Left(sheet.Name, "Archived Project Controls".Length) = "Archived Project Controls" Then
                 PVRlastSheet.Items.Add(sheet.Name)
             End If
         Next

@@ -324,10 +324,10 @@ Partial Friend Class ProjectManagementReports
 
         ' Each of costs, work and qty has its own enabled flag. Only costs also has SP read from
         ' the form.
-        sheetOpts.costs.enabled = chkCSTpvrEnabled.Checked
-        sheetOpts.costs.SP = chkCSTpvrSP.Checked
-        sheetOpts.work.enabled = chkWRKpvrEnabled.Checked
-        sheetOpts.qty.enabled = chkQTYpvrEnabled.Checked
+        sheetOpts(valueType.typeCost).enabled = chkCSTpvrEnabled.Checked
+        sheetOpts(valueType.typeCost).SP = chkCSTpvrSP.Checked
+        sheetOpts(valueType.typeWork).enabled = chkWRKpvrEnabled.Checked
+        sheetOpts(valueType.typeQty).enabled = chkQTYpvrEnabled.Checked
         ' The sheet name is stored exactly as typed, with no check on it here.
         sheetOpts.SourceSheetName = PVRlastSheet.Text
 
@@ -421,7 +421,7 @@ Partial Friend Class ProjectManagementReports
 
         ' Only costs.enabled is set. Work and quantity settings are left at the new object's
         ' starting values.
-        sheetOpts.costs.enabled = EnableEscalationSCurve.Checked
+        sheetOpts(valueType.typeCost).enabled = EnableEscalationSCurve.Checked
 
         ' Unticking this box is the only form input that can change what OptionsExist sees.
         ' Failure leaves GlobalReportOpts.EscalationSCurveOpts unchanged.
@@ -440,7 +440,7 @@ Partial Friend Class ProjectManagementReports
 
         ' As with the S-curve, only costs.enabled is read. Work and quantity parts keep their
         ' starting values.
-        sheetOpts.costs.enabled = EnableEscalationHist.Checked
+        sheetOpts(valueType.typeCost).enabled = EnableEscalationHist.Checked
 
         ' Failure leaves GlobalReportOpts.EscalationhistOpts unchanged. It is replaced only when
         ' OptionsExist returns True.

@@ -59,9 +59,9 @@ Class ProjectTotalArray
 
     Public ReadOnly Property hasSPdata() As Boolean
         Get
-            If FirstData(offsetConstantEnum.DataSP) <> -1 Then Return True
-            If FirstData(offsetConstantEnum.CAMaterialOffset) <> -1 Then Return True
-            If FirstData(offsetConstantEnum.CACostsOffset) <> -1 Then Return True
+            If FirstData(offsetConstantEnum.EVECalculatedRowOffSPEarly) <> -1 Then Return True
+            If FirstData(offsetConstantEnum.EVECalculatedRowOffSPLate) <> -1 Then Return True
+            If FirstData(offsetConstantEnum.EVECalculatedRowOffSPBaseline) <> -1 Then Return True
             Return False
         End Get
     End Property

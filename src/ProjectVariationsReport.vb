@@ -225,15 +225,15 @@ Friend Class ProjectVariationsReport
 			End If
 
 			' Indents the name three spaces per level below the first; level 1 gets no indent.
-			DestSheet.Cells(CurrentRow, start).Value = (Space((level - 1) * 3) & currentTask.task)
+			DestSheet.Cells(CurrentRow, start).Value = (Space((level - 1) * 3) & currentTask.task_Renamed)
 			start = start + 1
 		Else
 			If CType(currentTask, Grouping).IsLowLevel Then
-				DestSheet.Cells(CurrentRow, start).Value = (Space((level - 1) * 3) & currentTask.task)
+				DestSheet.Cells(CurrentRow, start).Value = (Space((level - 1) * 3) & currentTask.task_Renamed)
 			Else
 				' A level of 0 labels the row plain "Total".
 				If level Then
-                    DestSheet.Cells(CurrentRow, start).Value = (Space((level - 1) * 3) & "Total: " & currentTask.task)
+                    DestSheet.Cells(CurrentRow, start).Value = (Space((level - 1) * 3) & "Total: " & currentTask.task_Renamed)
                 Else
                     DestSheet.Cells(CurrentRow, start).Value = ("Total")
                 End If

@@ -690,7 +690,7 @@ Class ReportCrosstab
                 ' rather than stopping the report. GoTo 0 restores normal error handling straight
                 ' after the lookup.
                 On Error Resume Next
-                atot = Calc.actuals.ActualsByCA.Actuals("~*~")
+                atot = Calc.actuals.ActualsByCA("~*~")
                 On Error GoTo 0
             ElseIf ReportType = PeriodReportType.ByWBS Then
                 ' Same guard for the actuals that have no WBS.
@@ -735,12 +735,12 @@ Class ReportCrosstab
                         ' Period i goes to column EVECalculatedColDataStart + i, from period 0 up
                         ' to Calc.LastActualsPeriod.
                         For i = 0 To Calc.LastActualsPeriod
-                            TotalVal += atot.actual(i)
+                            TotalVal += atot.ActualCost(i)
                             ' Period reports write each period's own value for the data type;
                             ' cumulative reports write the running TotalVal.
                             If Not CumulativeReport Then
                                 If reportitems.dataType = valueType.typeCost Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = atot.actual(i)
+                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = atot.ActualCost(i)
                                 ElseIf reportitems.dataType = valueType.typeWork Then
                                     DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = atot.ActualWork(i)
                                 ElseIf reportitems.dataType = valueType.typeQty Then

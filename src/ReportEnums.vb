@@ -149,3 +149,16 @@ Friend Enum DOD1Type
     EVR_E
     EVR_L
 End Enum
+''' <summary>
+''' Format flags for Utils.formatCells. normal sets no flag, so the cells keep a plain font.
+''' </summary>
+Friend Enum FontFormatEnum As Integer
+    normal = 0
+End Enum
+''' <summary>
+''' Format flags for Utils.formatCells on data rows. formatCells has no shading flag, so
+''' shadingData sets none and leaves the cells as they are.
+''' </summary>
+Friend Enum ShadingType As Integer
+    shadingData = 0
+End Enum

@@ -244,19 +244,19 @@ Module ReportsModule
         If reportForm.optSVRep1ByTask.Checked Then
             SVRep1 = New ScheduleVarianceReport1
             If wb Is Nothing Then wb = SourceFile.Workbook
-            SVRep1.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport1.SVreportType.Task)
+            SVRep1.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport1.SVreportType.Task)
             reports.Add(SVRep1)
         End If
         If reportForm.optSVRep1ByCA.Checked Then
             SVRep1 = New ScheduleVarianceReport1
             If wb Is Nothing Then wb = SourceFile.Workbook
-            SVRep1.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport1.SVreportType.CA)
+            SVRep1.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport1.SVreportType.CA)
             reports.Add(SVRep1)
         End If
         If reportForm.optSVRep1ByProject.Checked Then
             SVRep1 = New ScheduleVarianceReport1
             If wb Is Nothing Then wb = SourceFile.Workbook
-            SVRep1.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport1.SVreportType.Project)
+            SVRep1.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport1.SVreportType.Project)
             reports.Add(SVRep1)
         End If
 
@@ -277,19 +277,19 @@ Module ReportsModule
             If reportForm.chkCstSVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.Task, "C")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.Task, "C")
                 reports.Add(SVRep2)
             End If
             If reportForm.chkWrkSVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.Task, "W")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.Task, "W")
                 reports.Add(SVRep2)
             End If
             If reportForm.chkQtySVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.Task, "Q")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.Task, "Q")
                 reports.Add(SVRep2)
             End If
         End If
@@ -297,19 +297,19 @@ Module ReportsModule
             If reportForm.chkCstSVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.CA, "C")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.CA, "C")
                 reports.Add(SVRep2)
             End If
             If reportForm.chkWrkSVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.CA, "W")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.CA, "W")
                 reports.Add(SVRep2)
             End If
             If reportForm.chkQtySVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.CA, "Q")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.CA, "Q")
                 reports.Add(SVRep2)
             End If
         End If
@@ -317,19 +317,19 @@ Module ReportsModule
             If reportForm.chkCstSVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.Project, "C")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.Project, "C")
                 reports.Add(SVRep2)
             End If
             If reportForm.chkWrkSVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.Project, "W")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.Project, "W")
                 reports.Add(SVRep2)
             End If
             If reportForm.chkQtySVR.Checked Then
                 SVRep2 = New ScheduleVarianceReport2
                 If wb Is Nothing Then wb = SourceFile.Workbook
-                SVRep2.Initialise(reportForm, calcdata, wb, ScheduleVarianceReport2.SVreportType.Project, "Q")
+                SVRep2.Initialise(reportForm, calcdata, wb, EVEngine.ScheduleVarianceReport2.SVreportType.Project, "Q")
                 reports.Add(SVRep2)
             End If
         End If
@@ -726,5 +726,49 @@ Module ReportsModule
 
     End Sub
 
+    ''' <summary>
+    ''' Runs the legacy reports and graphs ticked on frm; it follows ReportDriver.RunReports. The
+    ''' reports are built and fed, then finished, and the graphs are then drawn from the finished
+    ''' sheets. Each chart goes into the book that holds its data sheet, so the productivity
+    ''' graphs stay in the source book. Last, the empty and unused hidden sheets of destBook go.
+    ''' </summary>
+    Friend Sub RunCrossTabReports(frm As frmCrossTab, calc As Calculation, srcFile As evefile, destBook As Excel.Workbook)
+        Dim reports As New VB.Collection
+        Dim graphs As New VB.Collection
+        Dim srcGraphs As New VB.Collection
+        Dim tdReport As TimeDisplacementGraph = Nothing
+        Dim item As Object
+
+        If frm.chkEnableProductivityReport.Checked Then ProductivityReport(frm, calc, srcFile, reports)
+        If frm.chkEnableProductivityGraph.Checked Then graphsModule.ProductivityGraph(frm, calc, srcFile, False, srcGraphs)
+        If frm.ChkEnableHistoricalReport.Checked Then HistoricalReport(frm, calc)
+        If frm.chkEnableScheduleVarianceRep1.Checked Then ScheduleVarianceReport1(frm, calc, srcFile, reports, destBook)
+        If frm.chkEnableScheduleVarianceRep2.Checked Then ScheduleVarianceReport2(frm, calc, srcFile, reports, destBook)
+        If frm.chkEnableIRG.Checked Then IntegratedReport(frm, calc, srcFile, reports, destBook)
+        If frm.chkEnableIntegratedSV.Checked Then SVIntegratedReport(frm, calc, srcFile, reports, destBook)
+        If frm.chkEnableCHG.Checked Or frm.chkEnableCHR.Checked Then CombinedHistogram(frm, calc, srcFile, reports, graphs, frm.chkEnableCHR.Checked, destBook)
+        If frm.chkEnableTDG.Checked Then graphsModule.TimeDisplacementGraph(frm, calc, srcFile, False, Nothing, destBook, graphs)
+        If frm.chkEnableTDR.Checked Then graphsModule.TimeDisplacementGraph(frm, calc, srcFile, True, tdReport, destBook, graphs)
+
+        performPeriodReports(reports, calc.head)
+        performPeriodCAReports(reports, calc.filteredCACollection)
+        performByProjectCAReports(reports, calc)
+        performByProjectReports(reports, calc)
+        For Each item In reports
+            item.finish(calc)
+        Next
+        For Each item In graphs
+            item.printvalues()
+            item.assemblegraph(destBook.Charts.Add(Before:=destBook.Sheets(1)))
+        Next
+        For Each item In srcGraphs
+            item.printvalues()
+            item.assemblegraph(srcFile.Workbook.Charts.Add(Before:=srcFile.Workbook.Sheets(1)))
+        Next
+        If Not tdReport Is Nothing Then tdReport.printvalues()
+
+        deleteEmptySheets(destBook)
+        cleanup(destBook)
+    End Sub
 
 End Module

@@ -203,8 +203,9 @@ Public NotInheritable Class ThisAddIn
     End Sub
 
     Protected Overrides Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
-        Dim ribbon As Microsoft.Office.Tools.Ribbon.IRibbonExtension = New RibbonStandard()
-        ' The ribbon manager is built from a single-element array holding only RibbonStandard.
+        Dim ribbon As Microsoft.Office.Tools.Ribbon.IRibbonExtension = New RibbonControl()
+        ' The ribbon manager is built from a single-element array holding only RibbonControl, the
+        ' fullest ribbon: it holds every button of RibbonStandard and RibbonPremium and more.
         Return Globals.Factory.GetRibbonFactory().CreateRibbonManager(New Microsoft.Office.Tools.Ribbon.IRibbonExtension() {ribbon})
 
     End Function

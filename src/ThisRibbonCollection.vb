@@ -3,6 +3,11 @@
 Partial Friend NotInheritable Class ThisRibbonCollection
     Inherits Global.Microsoft.Office.Tools.Ribbon.RibbonCollectionBase
 
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Friend Sub New(ByVal factory As Global.Microsoft.Office.Tools.Ribbon.RibbonFactory)
+        MyBase.New(factory)
+    End Sub
+
     ''' <summary>
     ''' Each getter keeps no state and asks the base collection for the ribbon instance of that
     ''' type, so it returns whatever ribbon the Office host created.

@@ -533,7 +533,7 @@ errtxt:
       End With
    End Sub
 
-   Public Sub bordercells(ByRef Dest As Microsoft.Office.Interop.Excel.Range, ByVal formattype As Integer)
+   Public Sub bordercells(ByRef Dest As Microsoft.Office.Interop.Excel.Range, Optional ByVal formattype As Integer = medLine)
       Dim borderweight As Integer
 
       ' When more than one weight is given, thin wins over medium, and medium wins over thick.
@@ -651,7 +651,7 @@ errtxt:
       ' is 12:00:00 PM.
       BuildDays = DateInterval.Day
       BuildDateTime = New System.DateTime(2000, 1, 1)
-      BuildDateTime = DateAdd(BuildDays, ver.Build, BuildDateTime)
+      BuildDateTime = DateAdd(CType(BuildDays, DateInterval), ver.Build, BuildDateTime)
       BuildDateTime = DateAdd(DateInterval.Second, ver.Revision * 2, BuildDateTime)
       GetAssemblyDateAndTime = BuildDateTime.ToString("dd-MMM-yyyy hh:mm:ss tt")
    End Function
@@ -665,7 +665,7 @@ errtxt:
 
       BuildDays = DateInterval.Day
       BuildDateTime = New System.DateTime(2000, 1, 1)
-      BuildDateTime = DateAdd(BuildDays, ver.Build, BuildDateTime)
+      BuildDateTime = DateAdd(CType(BuildDays, DateInterval), ver.Build, BuildDateTime)
       BuildDateTime = DateAdd(DateInterval.Second, ver.Revision * 2, BuildDateTime)
       GetAssemblyDate = BuildDateTime.ToString("dd-MMM-yyyy")
    End Function

@@ -50,6 +50,11 @@ Friend Class VarianceGraphOptions
             End Select
         End Get
     End Property
+    Public ReadOnly Property Item(ByVal dataType As valueType) As VarianceGraphItems
+        Get
+            Return ReportOptions(dataType)
+        End Get
+    End Property
 
 
 End Class

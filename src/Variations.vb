@@ -9,7 +9,7 @@ Friend Class VariationsReport
         ' No report is created when no variation options are given.
         If reportoptions Is Nothing Then Exit Sub
 
-        Dim newreport As New VariationsReport(GlobalOptions, calcdata, wb, reportoptions, Enums.PeriodReportType.ByWBS)
+        Dim newreport As New VariationsReport(GlobalOptions, calcdata, wb, reportoptions, PeriodReportType.ByWBS)
 
         reports.Add(newreport)
         ByTask.Add(newreport)
@@ -475,9 +475,9 @@ End Class
 
 Friend Class VariationsReportOptions
     Inherits ReportOptionsBase
-    Protected myCostOptions As New VariationsReportItems(Enums.valueType.typeCost)
-    Protected myWorkOptions As New VariationsReportItems(Enums.valueType.typeWork)
-    Protected myQtyOptions As New VariationsReportItems(Enums.valueType.typeQty)
+    Protected myCostOptions As New VariationsReportItems(valueType.typeCost)
+    Protected myWorkOptions As New VariationsReportItems(valueType.typeWork)
+    Protected myQtyOptions As New VariationsReportItems(valueType.typeQty)
     Public IncludeDates As Boolean
 
     Public includeProject As Boolean
@@ -514,11 +514,11 @@ Friend Class VariationsReportOptions
     Default Public ReadOnly Property ReportOptions(ByVal dataType As valueType) As VariationsReportItems
         Get
             Select Case dataType
-                Case Enums.valueType.typeCost
+                Case valueType.typeCost
                     Return myCostOptions
-                Case Enums.valueType.typeWork
+                Case valueType.typeWork
                     Return myWorkOptions
-                Case Enums.valueType.typeQty
+                Case valueType.typeQty
                     Return myQtyOptions
                 Case Else
                     Throw New ApplicationException("Invalid Datatype passed to DetailedReportOptions.ReportOptions")

@@ -156,7 +156,7 @@ Class WBSHeirachy
         ' With no data nothing is loaded and the tree stays empty, which still counts as success.
         If source.hasData = False Then Return True
 
-        errorlist = calc.LoadData(source, options)
+        errorlist = calc.LoadData(source, options, Nothing, False)
 
         If errorlist.HasErrors Then Return False
         IterateTasks(calc.head)

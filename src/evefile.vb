@@ -229,6 +229,15 @@ Friend Class evefile
         End Get
     End Property
 
+    ''' <summary>
+    ''' True when the first data row of the data sheet holds project data.
+    ''' </summary>
+    Public ReadOnly Property hasData() As Boolean
+        Get
+            Return HaveProjectdataInRow(GetFirstDataLine())
+        End Get
+    End Property
+
 #Region "Section 0: Class Management"
 
     ''' <summary>

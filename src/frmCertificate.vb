@@ -250,7 +250,7 @@ Friend Class frmCertificate
                     adate = CDate(DateString)
                     found = False
                     For i = 0 To cboEndPeriod.Items.Count - 1
-                        If (CType(cboEndPeriod.Items.Item(i), PeriodDate).dateVal = adate) Then
+                        If (CType(cboEndPeriod.Items.Item(i), PeriodDate).DateValue = adate) Then
                             found = True
                             ' The new certificate starts in the period after the one the previous
                             ' certificate finished in. The finish date is matched against the

@@ -446,24 +446,30 @@ Partial Friend Class frmCrossTab
             ' Mid is 1-based, so this takes characters 4 to 6, after the three-letter type prefix.
             ' "chkCstPgHtAvg1" gives "CST" and "cboWrkPgHtAvgType" gives "WRK".
             If UCase(Mid(c.Name, 4, 3)) = "CST" Then
-                ' The split-average controls also depend on the first average checkbox. They stay
+                ' The split-average controls also depend on their own average checkbox. They stay
                 ' visible when disabled.
-                If c.Name = "chkCstPgHtSplitAvg" Or c.Name = "cboCstPgHtAvgType" Then
+                If c.Name = "chkCstPgHtSplitAvg1" Or c.Name = "cboCstPgHtAvgType1" Then
                     setChkControl(c, chkCstPgHtAvg1.Checked And hasCost)
+                ElseIf c.Name = "chkCstPgHtSplitAvg2" Or c.Name = "cboCstPgHtAvgType2" Then
+                    setChkControl(c, chkCstPgHtAvg2.Checked And hasCost)
                 Else
                     ' The control is hidden only when the field is absent and visible is False.
                     ' Otherwise it stays shown, and it is disabled if the field is missing.
                     setChkControl(c, hasCost, IIf(hasCost = False And visible = False, False, True))
                 End If
             ElseIf UCase(Mid(c.Name, 4, 3)) = "WRK" Then
-                If c.Name = "chkwrkPgHtSplitAvg" Or c.Name = "cboWrkPgHtAvgType" Then
+                If c.Name = "chkWrkPgHtSplitAvg1" Or c.Name = "cboWrkPgHtAvgType1" Then
                     setChkControl(c, chkWrkPgHtAvg1.Checked And hasWork)
+                ElseIf c.Name = "chkWrkPgHtSplitAvg2" Or c.Name = "cboWrkPgHtAvgType2" Then
+                    setChkControl(c, chkWrkPgHtAvg2.Checked And hasWork)
                 Else
                     setChkControl(c, hasWork, IIf(hasWork = False And visible = False, False, True))
                 End If
             ElseIf UCase(Mid(c.Name, 4, 3)) = "QTY" Then
-                If c.Name = "chkqtyPgHtSplitAvg" Or c.Name = "cboQtyPgHtAvgType" Then
+                If c.Name = "chkQtyPgHtSplitAvg1" Or c.Name = "cboQtyPgHtAvgType1" Then
                     setChkControl(c, chkQtyPgHtAvg1.Checked And hasQuantity)
+                ElseIf c.Name = "chkQtyPgHtSplitAvg2" Or c.Name = "cboQtyPgHtAvgType2" Then
+                    setChkControl(c, chkQtyPgHtAvg2.Checked And hasQuantity)
                 Else
                     setChkControl(c, hasQuantity, IIf(hasQuantity = False And visible = False, False, True))
                 End If
@@ -745,6 +751,66 @@ Partial Friend Class frmCrossTab
 
         FinishDateBox.DeselectAll()
 
+    End Sub
+
+    Private Sub cmdIRGSort_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdIRGSort.Click
+        IRGCAListbox.sortme()
+    End Sub
+
+    Private Sub cmdCHGSort_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCHGSort.Click
+        CHGCAListbox.sortme()
+    End Sub
+
+    Private Sub cmdSVIRGSortCAes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSVIRGSortCAes.Click
+        SVIRGCAListbox.sortme()
+    End Sub
+
+    Private Sub FloatSort_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FloatSort.Click
+        FloatAnalysisBox.sortme()
+    End Sub
+
+    Private Sub FinishDateSort_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FinishDateSort.Click
+        FinishDateBox.sortme()
+    End Sub
+
+    ''' <summary>
+    ''' Each average box enables its split-average box and average-type list. A cleared box also
+    ''' clears its split average.
+    ''' </summary>
+    Private Sub chkCstPgHtAvg1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkCstPgHtAvg1.CheckedChanged
+        chkCstPgHtSplitAvg1.Enabled = chkCstPgHtAvg1.Checked
+        cboCstPgHtAvgType1.Enabled = chkCstPgHtAvg1.Checked
+        If Not chkCstPgHtAvg1.Checked Then chkCstPgHtSplitAvg1.Checked = False
+    End Sub
+
+    Private Sub chkCstPgHtAvg2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkCstPgHtAvg2.CheckedChanged
+        chkCstPgHtSplitAvg2.Enabled = chkCstPgHtAvg2.Checked
+        cboCstPgHtAvgType2.Enabled = chkCstPgHtAvg2.Checked
+        If Not chkCstPgHtAvg2.Checked Then chkCstPgHtSplitAvg2.Checked = False
+    End Sub
+
+    Private Sub chkWrkPgHtAvg1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkWrkPgHtAvg1.CheckedChanged
+        chkWrkPgHtSplitAvg1.Enabled = chkWrkPgHtAvg1.Checked
+        cboWrkPgHtAvgType1.Enabled = chkWrkPgHtAvg1.Checked
+        If Not chkWrkPgHtAvg1.Checked Then chkWrkPgHtSplitAvg1.Checked = False
+    End Sub
+
+    Private Sub chkWrkPgHtAvg2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkWrkPgHtAvg2.CheckedChanged
+        chkWrkPgHtSplitAvg2.Enabled = chkWrkPgHtAvg2.Checked
+        cboWrkPgHtAvgType2.Enabled = chkWrkPgHtAvg2.Checked
+        If Not chkWrkPgHtAvg2.Checked Then chkWrkPgHtSplitAvg2.Checked = False
+    End Sub
+
+    Private Sub chkQtyPgHtAvg1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkQtyPgHtAvg1.CheckedChanged
+        chkQtyPgHtSplitAvg1.Enabled = chkQtyPgHtAvg1.Checked
+        cboQtyPgHtAvgType1.Enabled = chkQtyPgHtAvg1.Checked
+        If Not chkQtyPgHtAvg1.Checked Then chkQtyPgHtSplitAvg1.Checked = False
+    End Sub
+
+    Private Sub chkQtyPgHtAvg2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkQtyPgHtAvg2.CheckedChanged
+        chkQtyPgHtSplitAvg2.Enabled = chkQtyPgHtAvg2.Checked
+        cboQtyPgHtAvgType2.Enabled = chkQtyPgHtAvg2.Checked
+        If Not chkQtyPgHtAvg2.Checked Then chkQtyPgHtSplitAvg2.Checked = False
     End Sub
 
 

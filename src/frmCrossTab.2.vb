@@ -39,6 +39,8 @@ Partial Friend Class frmCrossTab
     ''' </summary>
     Private Sub RemovePage(ByVal page As TabPage)
         GetSharedMultipageAccessor()
+        ' setupCashPosition, run before Load in cash mode, may already have removed the page.
+        If multipage1accessor.indexOf(page.Text) = -1 Then Exit Sub
 
         ' The size is zeroed on the page the accessor finds by title, before that same title is
         ' removed through the accessor.

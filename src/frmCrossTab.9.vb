@@ -62,6 +62,60 @@ Partial Friend Class frmCrossTab
     End Function
 
     ''' <summary>
+    ''' Loads tmpCalc from the selected file with a silenced clone of Options. A file with errors is
+    ''' dropped from the list and the next one is selected; with no file left the dialog cancels.
+    ''' </summary>
+    Private Sub recalculate()
+        Dim cloneOptions As CalculationOptions = Options.Clone
+        Dim currentFileIndex As Integer
+
+        cloneOptions.silenceRollups = True
+        cloneOptions.calculationtype = Options.calculationtype
+        tmpCalc = New Calculation
+        If tmpCalc.LoadData(GetFile(), cloneOptions, Nothing, True).HasErrors Then
+            tmpCalc = Nothing
+            preForm()
+            If CboFiles.Items.Count = 1 Then
+                MsgBox("The project in """ & CboFiles.SelectedItem.ToString & """ has errors.  Run ""Validate Project Data"" to identify the problem." & vbCrLf & "There are no valid project files open")
+                postForm()
+                DialogResult = System.Windows.Forms.DialogResult.Cancel
+            Else
+                MsgBox("The project in """ & CboFiles.SelectedItem.ToString & """ has errors.  Run ""Validate Project Data"" to identify the problem." & vbCrLf & "Removing this project from the list of active projects")
+                postForm()
+                currentFileIndex = CboFiles.SelectedIndex
+                CboFiles.Items.RemoveAt(currentFileIndex)
+                CboFiles.SelectedIndex = Math.Min(currentFileIndex, CboFiles.Items.Count - 1)
+            End If
+            Exit Sub
+        End If
+        UpdateCombos()
+    End Sub
+
+    Private Sub CboFiles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CboFiles.SelectedIndexChanged
+        ' recalculate's RemoveAt can clear the selection before it selects the next file.
+        If CboFiles.SelectedIndex = -1 Then Exit Sub
+        System.Windows.Forms.Application.DoEvents()
+        Options = New CalculationOptions
+        Options.calculationtype.writeSettignsString(GetFile.getReportPeriod)
+        recalculate()
+    End Sub
+
+    Private Sub CmdReportOptions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdReportOptions.Click
+        Dim dlg As New ReportOptions(tmpCalc)
+        dlg.Options = Options
+        If dlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        Options = dlg.Options
+        recalculate()
+    End Sub
+
+    Private Sub CmdPeriod_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdPeriod.Click
+        Dim dlg As New PeriodSelector
+        dlg.Calc = Options.calculationtype
+        If dlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        Options.calculationtype = dlg.Calc
+    End Sub
+
+    ''' <summary>
     ''' number must be between 1 and 26, so that both cboCA and txtCADescription controls with that
     ''' suffix exist. The combo must have a selected CAtwoItemList, or reading Description fails.
     ''' </summary>
@@ -253,6 +307,29 @@ Partial Friend Class frmCrossTab
 
     Private Sub cboCA26_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboCA26.SelectedIndexChanged
         fillTDACADescription(Me, 26)
+    End Sub
+
+    ''' <summary>
+    ''' Fills cboCurveField1 to 26. The item order is the field number TimeDisplacementGraph.printvalues
+    ''' reads from SelectedIndex: quantity values when checked, percentages otherwise.
+    ''' </summary>
+    Private Sub chkTDGUseQty_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTDGUseQty.CheckedChanged
+        Dim fields() As String
+        If chkTDGUseQty.Checked Then
+            fields = New String() {"PV", "EV", "EV(L)", "AQ", "AQ(L)"}
+        Else
+            fields = New String() {"Cost PV%", "Cost EV% (BAC)", "Cost EV(L)% (BAC)", "Cost EV% (EAC)", "Cost EV(L)% (EAC)", "Cost AC% (BAC)", "Cost AC(L)% (BAC)", "PSP%", "ESP%", "ESP(L)%", _
+                                   "Work PV%", "Work EV% (BAC)", "Work EV(L)% (BAC)", "Work EV% (EAC)", "Work EV(L)% (EAC)", "Work AW% (BAC)", "Work AW(L)% (BAC)", _
+                                   "Qty PV%", "Qty EV% (BAC)", "Qty EV(L)% (BAC)", "Qty EV% (EAC)", "Qty EV(L)% (EAC)", "Qty AQ% (BAC)", "Qty AQ(L)% (BAC)"}
+        End If
+        For i As Integer = 1 To 26
+            ' Found by name, since this also runs when saved settings are loaded before the form's Load.
+            With CType(Controls.Find("cboCurveField" & CInt(i), True)(0), System.Windows.Forms.ComboBox)
+                .Items.Clear()
+                .Items.AddRange(fields)
+                .SelectedIndex = 0
+            End With
+        Next
     End Sub
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click

@@ -356,7 +356,7 @@ Friend Class frmProfiles
     ' directly, which does not raise Validating.
     changed = False
 
-    currentProfile = p.profile((CType(lstProfiles.SelectedItem, CAtwoItemList).Value))
+    currentProfile = p.GetProfile((CType(lstProfiles.SelectedItem, CAtwoItemList).Value))
 
     newProfile = False
     populateForm()

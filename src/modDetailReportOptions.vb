@@ -65,6 +65,11 @@ Friend Class DetailReportOptions
             End Select
         End Get
     End Property
+    Public ReadOnly Property Report(ByVal dataType As valueType) As DetailReportItems
+        Get
+            Return ReportOptions(dataType)
+        End Get
+    End Property
 
     Public Sub New()
         myCostOptions = New DetailReportItems(valueType.typeCost)

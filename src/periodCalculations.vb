@@ -243,7 +243,7 @@ Friend Class periodCalculations
          If Month(current) < Month(firstdate) Then
             gap -= 1
          ElseIf Month(current) = Month(firstdate) Then
-            If Day(current) < Day(firstdate) Then
+            If DateAndTime.Day(current) < DateAndTime.Day(firstdate) Then
                gap -= 1
             End If
          End If
@@ -331,12 +331,12 @@ Friend Class periodCalculations
             ' DateSerial rolls out-of-range days and months into the next month or year, so 31 Dec
             ' + 1 gives 1 Jan. Later methods rely on the same roll-over, including month 0 and
             ' month 13.
-            Return DateSerial(Year(periodDate), Month(periodDate), Day(periodDate) + 1)
+            Return DateSerial(Year(periodDate), Month(periodDate), DateAndTime.Day(periodDate) + 1)
          ElseIf PeriodDuration = CalculationType.Weekely Then
             ' Weekday returns 1 to 7 counted from the first day of the week, so 8 - Weekday is the
             ' number of days to the next week start. With Sunday as first day, Wednesday (4) plus
             ' 4 days gives the next Sunday.
-            Return DateSerial(Year(periodDate), Month(periodDate), Day(periodDate) + 8 - Weekday(periodDate, FirstDayOfWeek.System))
+            Return DateSerial(Year(periodDate), Month(periodDate), DateAndTime.Day(periodDate) + 8 - Weekday(periodDate, FirstDayOfWeek.System))
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateSerial(Year(periodDate), Month(periodDate) + 1, 1)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
@@ -350,7 +350,7 @@ Friend Class periodCalculations
          End If
       Else
          If PeriodDuration = CalculationType.Weekely Then
-            Return DateSerial(Year(periodDate), Month(periodDate), Day(periodDate) + 8 - Weekday(periodDate, convertToSystemDayOfWeek(SpecialDayOfWeek)))
+            Return DateSerial(Year(periodDate), Month(periodDate), DateAndTime.Day(periodDate) + 8 - Weekday(periodDate, convertToSystemDayOfWeek(SpecialDayOfWeek)))
          ElseIf PeriodDuration = CalculationType.Monthly Then
             ' Special monthly periods start on SpecialDay + 1.
             If periodDate.Day <= SpecialDay Then
@@ -438,7 +438,7 @@ Friend Class periodCalculations
          ElseIf PeriodDuration = CalculationType.Weekely Then
             Return Weekday(periodDate, FirstDayOfWeek.System)
          ElseIf PeriodDuration = CalculationType.Monthly Then
-            Return Day(periodDate)
+            Return DateAndTime.Day(periodDate)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
             Return DateDiff(DateInterval.Day, DateSerial(Year(periodDate), (Month(periodDate) - 1) \ 3 * 3 + 1, 1), periodDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
          ElseIf PeriodDuration = CalculationType.Yearly Then
@@ -482,7 +482,7 @@ Friend Class periodCalculations
          If PeriodDuration = CalculationType.Daily Then
             Return curdate
          ElseIf PeriodDuration = CalculationType.Weekely Then
-            Return DateSerial(Year(curdate), Month(curdate), Day(curdate) + 7 - Weekday(curdate, FirstDayOfWeek.System))
+            Return DateSerial(Year(curdate), Month(curdate), DateAndTime.Day(curdate) + 7 - Weekday(curdate, FirstDayOfWeek.System))
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateSerial(Year(curdate), Month(curdate) + 1, 1).AddDays(-1)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
@@ -496,7 +496,7 @@ Friend Class periodCalculations
          If PeriodDuration = CalculationType.Weekely Then
             ' Reads the weekday from SpecialDay, which holds the same number as SpecialDayOfWeek
             ' whenever weekly special settings were set or loaded.
-            Return DateSerial(Year(curdate), Month(curdate), Day(curdate) + 7 - Weekday(curdate, convertToSystemDayOfWeek(CType(SpecialDay, EVEdayOfWeek))))
+            Return DateSerial(Year(curdate), Month(curdate), DateAndTime.Day(curdate) + 7 - Weekday(curdate, convertToSystemDayOfWeek(CType(SpecialDay, EVEdayOfWeek))))
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Dim nextmonth As Integer
             If curdate.Day > SpecialDay Then nextmonth = curdate.Month + 1 Else nextmonth = curdate.Month
@@ -534,9 +534,9 @@ Friend Class periodCalculations
       If SpecialCalculation = False Then
          Dim nextdate As Date
          If PeriodDuration = CalculationType.Daily Then
-            nextdate = DateSerial(Year(startdate), Month(startdate), Day(startdate) + Period)
+            nextdate = DateSerial(Year(startdate), Month(startdate), DateAndTime.Day(startdate) + Period)
          ElseIf PeriodDuration = CalculationType.Weekely Then
-            nextdate = DateSerial(Year(startdate), Month(startdate), Day(startdate) + 7 * Period)
+            nextdate = DateSerial(Year(startdate), Month(startdate), DateAndTime.Day(startdate) + 7 * Period)
          ElseIf PeriodDuration = CalculationType.Monthly Then
             ' Day 1 is used so that a late start day cannot roll into the month after, as 31 Jan
             ' plus one month would.
@@ -551,13 +551,13 @@ Friend Class periodCalculations
          Return getLastPeriodDay(nextdate)
       Else
          If PeriodDuration = CalculationType.Weekely Then
-            Dim nextdate As Date = DateSerial(Year(startdate), Month(startdate), Day(startdate) + 7 * Period)
+            Dim nextdate As Date = DateSerial(Year(startdate), Month(startdate), DateAndTime.Day(startdate) + 7 * Period)
             Return getLastPeriodDay(nextdate)
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Dim targetmonth As Integer
             ' First finds the month whose SpecialDay ends startdate's period, then adds Period
             ' months.
-            If Day(startdate) <= SpecialDay Then
+            If DateAndTime.Day(startdate) <= SpecialDay Then
                targetmonth = Month(startdate)
             Else
                targetmonth = Month(startdate) + 1
@@ -585,7 +585,7 @@ Friend Class periodCalculations
          If PeriodDuration = CalculationType.Daily Then
             Return curdate
          ElseIf PeriodDuration = CalculationType.Weekely Then
-            Return DateSerial(Year(curdate), Month(curdate), Day(curdate) - Weekday(curdate, FirstDayOfWeek.System) + 1)
+            Return DateSerial(Year(curdate), Month(curdate), DateAndTime.Day(curdate) - Weekday(curdate, FirstDayOfWeek.System) + 1)
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateSerial(Year(curdate), Month(curdate), 1)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
@@ -597,7 +597,7 @@ Friend Class periodCalculations
          End If
       Else
          If PeriodDuration = CalculationType.Weekely Then
-            Return DateSerial(Year(curdate), Month(curdate), Day(curdate) - Weekday(curdate, convertToSystemDayOfWeek(CType(SpecialDay, EVEdayOfWeek))) + 1)
+            Return DateSerial(Year(curdate), Month(curdate), DateAndTime.Day(curdate) - Weekday(curdate, convertToSystemDayOfWeek(CType(SpecialDay, EVEdayOfWeek))) + 1)
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Dim TargetMonth As Integer
             If curdate.Day <= SpecialDay Then

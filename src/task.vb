@@ -2196,10 +2196,10 @@ parentyesnextline2:
             headerstring = headerstring & " "
         Next count
 
-        pwrite(retstr & headerstring & task_Renamed & " : " & Project & " : " & OutlineLevel & " : " & StartDate & " : " & EndDate & " : " & RealPercentCompleteC)
+        Debug.WriteLine(retstr & headerstring & task_Renamed & " : " & Project & " : " & Level & " : " & StartDate & " : " & EndDate & " : " & RealPercentCompleteC)
 
         If selfIsExcluded Then
-            pwrite(retstr & headerstring & "Data is filtered")
+            Debug.WriteLine(retstr & headerstring & "Data is filtered")
         End If
 
 
