@@ -36,7 +36,7 @@ Public Class MPPImportClass
         Else
             projectFile.Dispose()
             projectFile = Nothing
-            Throw New EVEImporterInvalidDataException(IO.Path.GetFileName(path) & "  is not a Microsoft Project file of version 9, 12 or 14")
+            Throw New EVEImporterInvalidDataException(IO.Path.GetFileName(path) & " is not a Microsoft Project file of version 9, 12 or 14")
         End If
         ' Tasks without dates take this one.
         inputFile.statusDate = Today

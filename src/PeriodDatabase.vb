@@ -151,6 +151,15 @@ Partial Friend Class PeriodDataBase
     End Sub
 
 
+    ''' <summary>
+    ''' One date slot each for cost, work and quantity, and empty period totals.
+    ''' </summary>
+    Public Sub New()
+        ReDim startDates(2), endDates(2), baselineStartDates(2), baselineEndDates(2)
+        ReDim baseline2StartDates(2), baseline2EndDates(2), lateStartDates(2), lateEndDates(2)
+        PeriodTotals = New ProjectTotals
+    End Sub
+
     Protected startDates() As Date
     Protected endDates() As Date
 

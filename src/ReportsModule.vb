@@ -730,7 +730,7 @@ Module ReportsModule
     ''' Runs the legacy reports and graphs ticked on frm; it follows ReportDriver.RunReports. The
     ''' reports are built and fed, then finished, and the graphs are then drawn from the finished
     ''' sheets. Each chart goes into the book that holds its data sheet, so the productivity
-    ''' graphs stay in the source book. Last, the empty and unused hidden sheets of destBook go.
+    ''' graphs stay in the source book. Last, the hidden graph sheets no chart uses leave destBook.
     ''' </summary>
     Friend Sub RunCrossTabReports(frm As frmCrossTab, calc As Calculation, srcFile As evefile, destBook As Excel.Workbook)
         Dim reports As New VB.Collection
@@ -767,7 +767,6 @@ Module ReportsModule
         Next
         If Not tdReport Is Nothing Then tdReport.printvalues()
 
-        deleteEmptySheets(destBook)
         cleanup(destBook)
     End Sub
 

@@ -1,0 +1,35 @@
+Imports Excel = Microsoft.Office.Interop.Excel
+
+''' <summary>
+''' The project jobs of the ribbon, run as the host program runs them.
+''' </summary>
+Public Class ProjectJobsTests
+    <Fact>
+    Public Sub NewEmptyProjectMakesAnEVEBook()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Click("New Empty Project")
+                        Dim wb = ExcelApp.ActiveWorkbook
+                        Assert.True(MenuActions.IsEVEBook(wb))
+                        Dim control As Excel.Worksheet = wb.Worksheets("Control4")
+                        Assert.Equal(Excel.XlSheetVisibility.xlSheetVeryHidden, control.Visible)
+                        Assert.Equal(36.0, CDbl(control.Range("B1").Value))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CsvImportWritesEachTaskRow()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim ws = file.datasheet
+                        Assert.Equal("Design", ws.Cells(2, Inputcolumns.ColDescription + 1).Value)
+                        Assert.Equal("Build", ws.Cells(3, Inputcolumns.ColDescription + 1).Value)
+                        Assert.Equal(3300.0, CDbl(ws.Cells(3, Inputcolumns.ColEAC + 1).Value))
+                        Assert.Equal("CA2", ws.Cells(3, 34).Value) ' column 34: CA
+                        Assert.Null(ws.Cells(4, Inputcolumns.ColDescription + 1).Value)
+                        Dim calc = Harness.Calculate(file)
+                        Assert.Equal(#3/15/2024#, calc.ActualStatusDate)
+                    End Sub)
+    End Sub
+End Class
