@@ -89,6 +89,7 @@ Partial Friend Class frmCrossTab
             Exit Sub
         End If
         UpdateCombos()
+        tabPagesInfo.actionFilterChange(Options.Filter.HasFilter, Options.Filter.CanDoOnlyByfield(CAfieldType.CA))
     End Sub
 
     Private Sub CboFiles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CboFiles.SelectedIndexChanged
@@ -323,8 +324,8 @@ Partial Friend Class frmCrossTab
                                    "Qty PV%", "Qty EV% (BAC)", "Qty EV(L)% (BAC)", "Qty EV% (EAC)", "Qty EV(L)% (EAC)", "Qty AQ% (BAC)", "Qty AQ(L)% (BAC)"}
         End If
         For i As Integer = 1 To 26
-            ' Found by name, since this also runs when saved settings are loaded before the form's Load.
-            With CType(Controls.Find("cboCurveField" & CInt(i), True)(0), System.Windows.Forms.ComboBox)
+            ' Found on the page, which Load takes off Multipage1; controlsToName is only filled at Load.
+            With CType(TimeDisplacementAnalyzer.Controls.Find("cboCurveField" & CInt(i), True)(0), System.Windows.Forms.ComboBox)
                 .Items.Clear()
                 .Items.AddRange(fields)
                 .SelectedIndex = 0

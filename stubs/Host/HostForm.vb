@@ -13,8 +13,9 @@ Public Class HostForm
     Private ReadOnly addIn As EVEngine.ThisAddIn
     Private WithEvents books As New ListBox With {.Dock = DockStyle.Left, .Width = 180}
     Private WithEvents sheets As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
-    Private WithEvents grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False}
+    Private WithEvents grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .RowHeadersWidth = 60}
     Private showing As Boolean
+    Private shownSheet As Excel.Worksheet
 
     <STAThread>
     Public Shared Sub Main(args As String())
@@ -108,10 +109,14 @@ Public Class HostForm
         ShowCells()
     End Sub
 
-    ''' <summary>Fills the grid with the used range of the active sheet and a margin of empty cells.</summary>
+    ''' <summary>
+    ''' Fills the grid with the used range of the active sheet and a margin of empty cells; the
+    ''' same sheet shown again keeps its scroll position and current cell.
+    ''' </summary>
     Private Sub ShowCells()
         showing = True
         Dim top = grid.FirstDisplayedScrollingRowIndex
+        Dim current = grid.CurrentCellAddress
         grid.Rows.Clear()
         grid.Columns.Clear()
         Dim sheet = TryCast(excelApp.ActiveSheet, Excel.Worksheet)
@@ -130,8 +135,12 @@ Public Class HostForm
                     grid(c - 1, r - 1).Value = values(r, c)
                 Next
             Next
-            If top > 0 AndAlso top < lastRow Then grid.FirstDisplayedScrollingRowIndex = top
+            If sheet Is shownSheet AndAlso current.Y >= 0 AndAlso current.Y < lastRow AndAlso current.X < lastColumn Then
+                grid.CurrentCell = grid(current.X, current.Y)
+                If top < lastRow Then grid.FirstDisplayedScrollingRowIndex = top
+            End If
         End If
+        shownSheet = sheet
         showing = False
     End Sub
 
