@@ -28,6 +28,8 @@ Public Class HostForm
         For Each r As RibbonBase In ribbon.Ribbons
             r.PerformLoad()
         Next
+        ' An exception that escapes an event handler is shown and the window stays, as .NET does.
+        AddHandler Application.ThreadException, Sub(sender, e) MessageBox.Show(e.Exception.ToString(), "EVEngine Host")
         Application.Run(New HostForm(excelApp, addIn, ribbon))
     End Sub
 

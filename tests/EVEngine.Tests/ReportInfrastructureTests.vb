@@ -94,32 +94,43 @@ Public Class ReportInfrastructureTests
                     End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Options that run the cost S-curve, which writes its dates in row 2 from column 2, from
+    ''' period -1 to the last period.
+    ''' </summary>
+    Private Shared Function SCurveOptions() As GlobalReportOptions
+        Dim opts As New GlobalReportOptions
+        opts.CumulativeSCurveOpts = New CumulativeSCurveOptions
+        opts.CumulativeSCurveOpts(valueType.typeCost).PV = True
+        opts.CumulativeSCurveOpts.FinaliseOptions()
+        Return opts
+    End Function
+
     <Fact>
-    Public Sub CreateDatesRunsFromFirstToLastPeriod()
+    Public Sub CreateDatesRunsFromPeriodBeforeFirstToLast()
         Harness.Run(Sub()
                         CloseAll()
-                        Dim file = SampleBook()
-                        Dim opts As New GlobalReportOptions
-                        opts.CumulativeSCurveOpts = New CumulativeSCurveOptions
-                        opts.CumulativeSCurveOpts(valueType.typeCost).PV = True
-                        opts.CumulativeSCurveOpts.FinaliseOptions()
-
-                        ' The S-curve writes its dates in row 2 from column 2, from period -1 (the
-                        ' month before the first task starts) to the last period.
                         Dim book = ExcelApp.Workbooks.Add()
-                        ReportDriver.RunReports(opts, Harness.Calculate(file), book)
+                        ReportDriver.RunReports(SCurveOptions(), Harness.Calculate(SampleBook()), book)
                         Dim ws As Excel.Worksheet = book.Worksheets("grCumS")
+                        ' Period -1 is the month before the first task starts.
                         Assert.Equal(#12/31/2023#, ws.Cells(2, 2).Value)
                         Assert.Equal(#1/31/2024#, ws.Cells(2, 3).Value)
                         Assert.Equal(#4/30/2024#, ws.Cells(2, 6).Value)
                         Assert.Null(ws.Cells(2, 7).Value)
+                    End Sub)
+    End Sub
 
-                        ' Quarterly periods are written as quarter names.
+    <Fact>
+    Public Sub CreateDatesNamesQuarters()
+        Harness.Run(Sub()
+                        CloseAll()
                         Dim quarterly As New CalculationOptions
                         quarterly.calculationtype.setCalculation(periodCalculations.CalculationType.Quarterly)
-                        book = ExcelApp.Workbooks.Add()
-                        ReportDriver.RunReports(opts, Harness.Calculate(file, quarterly), book)
-                        ws = book.Worksheets("grCumS")
+                        Dim book = ExcelApp.Workbooks.Add()
+                        ReportDriver.RunReports(SCurveOptions(), Harness.Calculate(SampleBook(), quarterly), book)
+                        Dim ws As Excel.Worksheet = book.Worksheets("grCumS")
+                        ' The tasks run from January to April 2024: Q1 and Q2, with Q4 2023 before them.
                         Assert.Equal("Q4 2023", ws.Cells(2, 2).Value)
                         Assert.Equal("Q1 2024", ws.Cells(2, 3).Value)
                         Assert.Equal("Q2 2024", ws.Cells(2, 4).Value)

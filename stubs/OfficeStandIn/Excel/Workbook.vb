@@ -72,7 +72,7 @@ Namespace Microsoft.Office.Interop.Excel
             Dim uri As Uri = Nothing
             If Uri.TryCreate(Filename, UriKind.Absolute, uri) AndAlso (uri.Scheme = "http" OrElse uri.Scheme = "https") Then
                 Using ms As New IO.MemoryStream()
-                    Book.SaveAs(ms)
+                    SaveBook(ms)
                     Using client As New Net.WebClient()
                         client.UseDefaultCredentials = True
                         client.UploadData(uri, "PUT", ms.ToArray())
@@ -80,9 +80,27 @@ Namespace Microsoft.Office.Interop.Excel
                 End Using
                 _name = IO.Path.GetFileName(uri.LocalPath)
             Else
-                Book.SaveAs(Filename)
+                Using fs = IO.File.Create(Filename)
+                    SaveBook(fs)
+                End Using
                 _name = IO.Path.GetFileName(Filename)
             End If
+        End Sub
+
+        ' Under .NET Framework ClosedXML writes numbers with 15 significant digits; Excel keeps
+        ' every digit of a double, so each number is written again in round-trip form.
+        Private Sub SaveBook(stream As IO.Stream)
+            Book.SaveAs(stream)
+            Using doc = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(stream, True)
+                For Each sheet In doc.WorkbookPart.Workbook.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Sheet)()
+                    Dim ws = Book.Worksheet(sheet.Name.Value)
+                    Dim part = CType(doc.WorkbookPart.GetPartById(sheet.Id.Value), DocumentFormat.OpenXml.Packaging.WorksheetPart)
+                    For Each c In part.Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)()
+                        If c.CellFormula IsNot Nothing OrElse Not ws.Cell(c.CellReference.Value).Value.IsNumber Then Continue For
+                        c.CellValue.Text = ws.Cell(c.CellReference.Value).Value.GetNumber().ToString("G17", Globalization.CultureInfo.InvariantCulture)
+                    Next
+                Next
+            End Using
         End Sub
 
         ' ClosedXML keeps only worksheets: their positions follow the tab order.
