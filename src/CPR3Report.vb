@@ -335,7 +335,9 @@ Friend Class CPR3Report
         Options = opts
         calc = currentCalculation
         Dim hist As Dictionary(Of Date, String)
-        hist = DoD3History.dod3HistorySheets(destBook)
+        ' History sheets live in the project's workbook, where DoD3History writes them and the
+        ' form lists them, whatever the destination book.
+        hist = DoD3History.dod3HistorySheets(calc.datafile.Workbook)
         Dim i As Integer
         If hist.ContainsKey(calc.statusdate) Then
             ' Answering No returns before anything in the workbook is touched.
@@ -343,14 +345,14 @@ Friend Class CPR3Report
                 Return False
             End If
             setDisplayAlerts(False)
-            destBook.Sheets(hist(calc.statusdate)).delete()
+            calc.datafile.Workbook.Sheets(hist(calc.statusdate)).delete()
             restoreDisplayAlerts()
             ' This check runs after the existing sheet for this status date has been deleted.
             If opts.HistoricSheetName = hist(calc.statusdate) Then
                 MsgBox("You tried to run this report using the same period for historical data.")
                 Return False
             End If
-            hist = DoD3History.dod3HistorySheets(destBook)
+            hist = DoD3History.dod3HistorySheets(calc.datafile.Workbook)
         End If
         destsheet = addWorksheet(destBook, "CPR3")
         If hasSharepoint Then
@@ -365,9 +367,9 @@ Friend Class CPR3Report
         ' no historic sheet was read.
         previoustasks = New DoD3History(Nothing, calc, Nothing, opts)
         If opts.HistoricSheetName <> "" Then
-            ' The history sheet is looked up by name in the same workbook as the new sheet. A name
-            ' that does not exist throws.
-            previoustasks.setSource(CType(destsheet.Parent, Excel.Workbook).Worksheets(opts.HistoricSheetName))
+            ' The history sheet is looked up by name in the project's workbook. A name that does
+            ' not exist throws.
+            previoustasks.setSource(calc.datafile.Workbook.Worksheets(opts.HistoricSheetName))
             previoustasks.readReport(calc)
             startperiod = previoustasks.getPeriodDifference
             ' History can only move the start earlier than period 0, never later.

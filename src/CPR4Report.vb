@@ -34,7 +34,7 @@ Class CPR4Report
 
         ' This uses the same cape formula as fillFields, so the total row fills TO COMPLETE under
         ' exactly the same condition as the task rows.
-        cape = startperiod + 5 + (options.GroupingCount * 4) - 1
+        cape = startperiod + 6 + (options.GroupingCount * 4) - 1
 
         With destsheet
             col = 1
@@ -104,11 +104,11 @@ Class CPR4Report
             ' If there any need to group into quartely periods we print them here until we hit 
             ' the report period given
 
-            If endperiod > startperiod + 5 Then
+            If endperiod > startperiod + 6 Then
                 ' The grouped totals are recomputed from calc with the same loop bounds as
                 ' fillFields. They therefore match the task columns, including the endperiod
                 ' raised in Initialise.
-                For j As Integer = startperiod + (5 + myoptions.GroupingCount) To endperiod Step myoptions.GroupingCount
+                For j As Integer = startperiod + (6 + myoptions.GroupingCount) To endperiod Step myoptions.GroupingCount
                     cumtodate = 0
                     For k As Integer = 0 To myoptions.GroupingCount - 1
                         cumtodate = cumtodate + calc.ACrpVal(j - k, valueType.typeWork, True)
@@ -185,9 +185,9 @@ Class CPR4Report
         Dim cape As Integer
 
         ' cape is taken as the last period before the grouped columns run out. For example, with
-        ' startperiod 4 and GroupingCount 3, cape = 4 + 5 + 12 - 1 = 20, so to-complete is written
-        ' only when endperiod is beyond 20.
-        cape = startperiod + 5 + (options.GroupingCount * 4) - 1
+        ' startperiod 4 and GroupingCount 3, cape = 4 + 6 + 12 - 1 = 21, so to-complete is written
+        ' only when endperiod is beyond 21.
+        cape = startperiod + 6 + (options.GroupingCount * 4) - 1
 
         With destsheet
             currenttask.PrintPVrp(valueType.typeWork, startperiod, startperiod, .Cells(currentrow, col))
@@ -196,8 +196,8 @@ Class CPR4Report
             col = col + 1
             currenttask.PrintAC(valueType.typeWork, True, startperiod, startperiod, .Cells(currentrow, col))
             col = col + 1
-            ' Only column 7 receives a forecast value here. The task rows leave columns 8 to 12
-            ' empty, and finish only borders them.
+            ' The six periods after the status period go in columns 7 to 12, under the dates that
+            ' Initialise writes.
             currenttask.PrintACrp(valueType.typeWork, True, startperiod + 1, _
                 Math.Min(endperiod, startperiod + 6), .Cells(currentrow, col))
 
@@ -210,16 +210,16 @@ Class CPR4Report
             ' If there any need to group into quartely periods we print them here until we hit 
             ' the report period given
 
-            If endperiod > startperiod + 5 Then
+            If endperiod > startperiod + 6 Then
 
                 ' This loop must mirror the heading loop in Initialise, with the same start, step
                 ' and cap, so each sum lands under the date that labels it.
-                For j As Integer = startperiod + (5 + options.GroupingCount) To endperiod Step options.GroupingCount
+                For j As Integer = startperiod + (6 + options.GroupingCount) To endperiod Step options.GroupingCount
                     cumtodate = 0
                     For k As Integer = 0 To options.GroupingCount - 1
                         ' This sums the actual work of periods j - GroupingCount + 1 through j.
                         ' For example, with startperiod 4 and GroupingCount 3, the first column (j
-                        ' = 12) adds periods 10, 11 and 12.
+                        ' = 13) adds periods 11, 12 and 13.
                         cumtodate = cumtodate + currenttask.ACrpVal(j - k, valueType.typeWork, True)
                     Next
                     .Cells(currentrow, col).value = cumtodate
@@ -451,9 +451,10 @@ Class CPR4Report
             ' Column numbers continue from (5) through every column from 7 to 16, including blank
             ' ones, so TO COMPLETE is always (15) and EAC (16).
             value2 = 5
-            ' This writes one column per period from startperiod to startperiod + 5, or fewer if
-            ' endperiod comes first. Any unused columns up to 12 are filled by the loop below.
-            For i = startperiod To Math.Min(endperiod, startperiod + 5)
+            ' This writes one column per period from startperiod + 1 to startperiod + 6, the six
+            ' periods after the status period that the forecast values cover, or fewer if endperiod
+            ' comes first. Any unused columns up to 12 are filled by the loop below.
+            For i = startperiod + 1 To Math.Min(endperiod, startperiod + 6)
                 rTemp = .Cells(HeadingStartRow + 1, col)
                 bordercells(rTemp, 2)
                 .Cells(HeadingStartRow + 1, col).value = FormatDate(calc.CalculationType.getLastDateForPeriod(calc.firstdate, i))
@@ -486,23 +487,23 @@ Class CPR4Report
             ' the report period given
             ' AS we get to each reporting period we iterate through this until we get to the reporting period
             ' EndPeriod is moved to the next report period
-            If endperiod > startperiod + 5 Then
+            If endperiod > startperiod + 6 Then
 
                 ' Make say start+4 end is 10 then we increment endperiod to 13 add 3 to 4, 10  to 13 increments
-                If ((endperiod - (startperiod + 5)) Mod (options.GroupingCount)) <> 0 Then
+                If ((endperiod - (startperiod + 6)) Mod (options.GroupingCount)) <> 0 Then
                     ' This pushes endperiod up so a partial last group still gets a column. For
-                    ' example, with startperiod 4, endperiod 10 and GroupingCount 3, (10 - 9) Mod
-                    ' 3 is 1, so endperiod becomes 13 and the loop below writes one column for
-                    ' period 12. Without the bump it would write none. endperiod is a field, so
+                    ' example, with startperiod 4, endperiod 11 and GroupingCount 3, (11 - 10) Mod
+                    ' 3 is 1, so endperiod becomes 14 and the loop below writes one column for
+                    ' period 13. Without the bump it would write none. endperiod is a field, so
                     ' fillFields and finish also use the raised value. GroupingCount must be at
                     ' least 1 because it is the Mod divisor here and the loop step.
                     endperiod = endperiod + options.GroupingCount
                 End If
                 myoptions = options
                 ' Each grouped column is labelled with the last date of period i, the final period
-                ' of its group. The first group ends at startperiod + 5 + GroupingCount, directly
+                ' of its group. The first group ends at startperiod + 6 + GroupingCount, directly
                 ' after the six single-period columns.
-                For i = startperiod + (5 + myoptions.GroupingCount) To endperiod Step myoptions.GroupingCount
+                For i = startperiod + (6 + myoptions.GroupingCount) To endperiod Step myoptions.GroupingCount
                     rTemp = .Cells(HeadingStartRow + 1, col)
                     bordercells(rTemp, 2)
                     .Cells(HeadingStartRow + 1, col).value = FormatDate(calc.CalculationType.getLastDateForPeriod(calc.firstdate, i))

@@ -3,7 +3,8 @@ Imports Microsoft.Office.Interop
 ''' <summary>
 ''' The jobs behind the ribbon buttons. Each Sub is passed to RibonActions.PerformMenuAction, which
 ''' catches and shows any exception and clears the shared state afterwards. Where a form's answers
-''' feed a run, the run is a Friend Sub that takes the form, so it can be called without the dialog.
+''' feed a run, the run is a Friend Sub that takes the form and the loaded calculation, so it can be
+''' called without the dialog.
 ''' </summary>
 Module MenuActions
 
@@ -54,8 +55,8 @@ Module MenuActions
     End Function
 
     ''' <summary>
-    ''' Loads and calculates the file. When LoadData returns errors they are shown and Nothing is
-    ''' returned.
+    ''' Loads the file, and calculates it unless the options suppress that. When LoadData returns
+    ''' errors they are shown and Nothing is returned.
     ''' </summary>
     Friend Function LoadCalc(ByVal file As evefile, ByVal options As CalculationOptions) As Calculation
         Dim calc As New Calculation

@@ -27,8 +27,8 @@ Partial Friend Class ProjectManagementReports
         sheetOpts.costs.SV_L = GetCheckboxValue(chkCSTcdrSVL)
         sheetOpts.costs.CV_E = GetCheckboxValue(chkCSTcdrCVE)
         sheetOpts.costs.CV_L = GetCheckboxValue(chkCSTcdrCVL)
-        sheetOpts.costs.SPV_E = GetCheckboxValue(chkCSTcdrSPVL)
-        sheetOpts.costs.SPV_L = GetCheckboxValue(chkCSTcdrSPVE)
+        sheetOpts.costs.SPV_E = GetCheckboxValue(chkCSTcdrSPVE)
+        sheetOpts.costs.SPV_L = GetCheckboxValue(chkCSTcdrSPVL)
         sheetOpts.costs.SPI_E = GetCheckboxValue(chkCSTcdrSPIE)
         sheetOpts.costs.SPI_L = GetCheckboxValue(chkCSTcdrSPIL)
         sheetOpts.costs.CPI_E = GetCheckboxValue(chkCSTcdrCPIE)
@@ -53,7 +53,7 @@ Partial Friend Class ProjectManagementReports
         sheetOpts.costs.CV_PERCENT_E = GetCheckboxValue(chkCSTcdrPctCVE)
         sheetOpts.costs.CV_PERCENT_L = GetCheckboxValue(chkCSTcdrPctCVL)
         sheetOpts.costs.SPV_PERCENT_E = GetCheckboxValue(chkSPcdrPctSPVE)
-        sheetOpts.costs.SPV_PERCENT_L = GetCheckboxValue(chkSPcdrPctSPVE)
+        sheetOpts.costs.SPV_PERCENT_L = GetCheckboxValue(chkSPcdrPctSPVL)
 
         sheetOpts.costs.P_PERCENT_E = GetCheckboxValue(chkSPcdrPctPE)
         sheetOpts.costs.P_PERCENT_L = GetCheckboxValue(chkSPcdrPctPL)
@@ -229,8 +229,8 @@ Partial Friend Class ProjectManagementReports
 
 
         sheetOpts.qty.PV_PERCENT = GetCheckboxValue(chkQTYcdrPctPV)
-        sheetOpts.qty.SV_PERCENT_E = GetCheckboxValue(chkQTYcdrPctCVE)
-        sheetOpts.qty.SV_PERCENT_L = GetCheckboxValue(chkQTYcdrPctCVL)
+        sheetOpts.qty.SV_PERCENT_E = GetCheckboxValue(chkQTYcdrPctSVE)
+        sheetOpts.qty.SV_PERCENT_L = GetCheckboxValue(chkQTYcdrPctSVL)
         sheetOpts.qty.CV_PERCENT_E = GetCheckboxValue(chkQTYcdrPctCVE)
         sheetOpts.qty.CV_PERCENT_L = GetCheckboxValue(chkQTYcdrPctCVL)
 

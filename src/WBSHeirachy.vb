@@ -146,7 +146,6 @@ Class WBSHeirachy
     Private Function importTasks() As Boolean
         Dim options As New CalculationOptions
         Dim errorlist As ErrorList
-        calc = New Calculation
 
         options.Actuals = False
         options.historical = False
@@ -156,9 +155,12 @@ Class WBSHeirachy
         ' With no data nothing is loaded and the tree stays empty, which still counts as success.
         If source.hasData = False Then Return True
 
-        errorlist = calc.LoadData(source, options, Nothing, False)
-
-        If errorlist.HasErrors Then Return False
+        ' A calculation given to the constructor is used as it is.
+        If calc Is Nothing Then
+            calc = New Calculation
+            errorlist = calc.LoadData(source, options, Nothing, False)
+            If errorlist.HasErrors Then Return False
+        End If
         IterateTasks(calc.head)
         If FixSummaryTasks() = False Then Return False
         Return True
@@ -666,5 +668,14 @@ Class WBSHeirachy
     Public Sub New(ByVal sourceFile As evefile, ByVal seperator As String)
         source = sourceFile
         Delimiter = seperator
+    End Sub
+
+    ''' <summary>
+    ''' For a calculation of the file already loaded with the options importTasks sets, so the
+    ''' file is not loaded again.
+    ''' </summary>
+    Friend Sub New(ByVal sourceFile As evefile, ByVal seperator As String, ByVal loaded As Calculation)
+        Me.New(sourceFile, seperator)
+        calc = loaded
     End Sub
 End Class

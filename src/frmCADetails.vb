@@ -410,7 +410,8 @@ Friend Class frmCADetails
         ' The book names arrive as one colon-separated string. The loop takes each name before a
         ' colon, and the part after the last colon is added below.
         bookList = tempFile.getEVEBooks
-        ActiveBook = LCase(Trim(evefile.GetActiveBookName))
+        ' With no book open there is no active book to name; the list below is then empty.
+        If bookList <> "" Then ActiveBook = LCase(Trim(evefile.GetActiveBookName))
 
         ' switch to set index to active book
         positionSeperator = InStr(1, bookList, ":")

@@ -12,6 +12,7 @@ Friend Module Harness
     Private WithEvents clicker As System.Windows.Forms.Timer
     ''' <summary>Dialogs that opened with no answer queued for them (they were cancelled).</summary>
     Friend ReadOnly Unanswered As New List(Of String)
+    Private handlerFailure As Exception
 
     ''' <summary>
     ''' Runs body on the add-in's UI thread and rethrows what it throws.
@@ -29,11 +30,13 @@ Friend Module Harness
                 work.Add(Sub()
                              answers.Clear()
                              Unanswered.Clear()
+                             handlerFailure = Nothing
                              Try
                                  body()
                              Catch ex As Exception
                                  failure = ex
                              End Try
+                             If failure Is Nothing Then failure = handlerFailure
                              done.Set()
                          End Sub)
                 done.Wait()
@@ -86,7 +89,12 @@ Friend Module Harness
             Else
                 Dim handler = answers(i).Value
                 answers.RemoveAt(i)
-                handler(f)
+                Try
+                    handler(f)
+                Catch ex As Exception
+                    If handlerFailure Is Nothing Then handlerFailure = ex
+                    f.DialogResult = DialogResult.Cancel
+                End Try
             End If
             Exit For
         Next

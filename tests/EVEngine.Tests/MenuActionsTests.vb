@@ -1,0 +1,241 @@
+Imports Excel = Microsoft.Office.Interop.Excel
+
+''' <summary>
+''' The project, edit, historical, WBS and project-controls jobs of the ribbon and the pieces they
+''' share (choosing the EVE book, cancelled forms, the destination book of the report forms).
+''' </summary>
+Public Class MenuActionsTests
+
+    ''' <summary>Queues an answer for the next message box and keeps its text.</summary>
+    Private Shared Sub AnswerMessage(ByVal shown As List(Of String), Optional ByVal button As String = Nothing)
+        Answer("MessageBoxForm", Sub(f)
+                                     shown.Add(MessageText(f))
+                                     If button Is Nothing Then PressOK(f) Else PressButton(f, button)
+                                 End Sub)
+    End Sub
+
+    ''' <summary>Clicks the button whose text (without its mnemonic) is caption.</summary>
+    Private Shared Sub PressButton(ByVal f As Form, ByVal caption As String)
+        For Each b In f.Controls.OfType(Of Button)()
+            If b.Text.Replace("&", "") = caption Then b.PerformClick() : Return
+        Next
+        Throw New ArgumentException("No button " & caption)
+    End Sub
+
+    ''' <summary>The range last selected on the active sheet (the stand-in keeps it out of sight).</summary>
+    Private Shared Function Selected() As Excel.Range
+        Return CType(GetType(Excel.Worksheet).GetField("Selection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ExcelApp.ActiveSheet), Excel.Range)
+    End Function
+
+    <Fact>
+    Public Sub JobsWithNoEVEBookOpenTellTheUser()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        For Each label In {"Validate Project Data", "Change Status Date", "Update Historical Data", "Clear Historical Data",
+                                           "Create WBS Summary", "Build WBS Structure", "Level WBS Hierarchy", "Create Project Controls Sheet",
+                                           "Update from Controls Sheet", "Create Management Reserve Sheet", "Edit Project Data",
+                                           "Edit Project Controls Data", "Edit CA Details"}
+                            Dim shown As New List(Of String)
+                            AnswerMessage(shown)
+                            Click(label)
+                            log.Add(label & ": " & String.Join("|", shown) & " " & String.Join("|", Unanswered) & " " & ExcelApp.Workbooks.Count)
+                            Unanswered.Clear()
+                        Next
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    <Fact>
+    Public Sub Probe()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        file.datasheet.Cells(3, 14).Value = 1.5
+                        Answer("ValidateFileOptions")
+                        Answer("ErrorListForm", Sub(f)
+                                                    Dim v = CType(f, ErrorListForm)
+                                                    For Each it As ListViewItem In v.lstErrors.Items
+                                                        log.Add(it.Text & "|" & it.SubItems(1).Text & "|" & it.SubItems(2).Text)
+                                                    Next
+                                                    v.lstErrors.Items(0).Selected = True
+                                                    Dim sel = Selected()
+                                                    log.Add("active " & CType(ExcelApp.ActiveSheet, Excel.Worksheet).Name & " " & sel.Worksheet.Name & " " & sel.Row & "," & sel.Column)
+                                                    PressOK(f)
+                                                End Sub)
+                        Click("Validate Project Data")
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        file.datasheet.Cells(3, 14).Value = 0.25
+                        Answer("ValidateFileOptions")
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Dim shown As New List(Of String)
+                        AnswerMessage(shown)
+                        Click("Validate Project Data")
+                        log.AddRange(shown)
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        Answer("frmStausDate", Sub(f)
+                                                   Dim d = CType(f, frmStausDate)
+                                                   log.Add("picker " & d.StatusDatePicker.Value.ToString("s"))
+                                                   d.StatusDatePicker.Value = #4/30/2024#
+                                                   PressOK(f)
+                                               End Sub)
+                        Click("Change Status Date")
+                        log.Add("B2 " & CStr(file.ControlSheet.Range("B2").Value))
+                        log.Add("status " & Harness.Calculate(file).ActualStatusDate.ToString("s"))
+                        log.AddRange(Unanswered)
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    <Fact>
+    Public Sub Probe2()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Answer("HisotricalOptions", Sub(f)
+                                                        Dim h = CType(f, HisotricalOptions)
+                                                        log.Add("float " & h.DaysFloat.Enabled & " " & h.DaysFloat.Text & " period " & h.ReportPeriodSelect.Enabled & " " & h.ReportPeriodDescr.Text)
+                                                        h.DaysFloat.Text = "5"
+                                                        PressOK(f)
+                                                    End Sub)
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Click("Update Historical Data")
+                        log.Add("B4 " & CStr(file.ControlSheet.Range("B4").Value) & " B5 " & CStr(file.ControlSheet.Range("B5").Value) & " hist " & WorksheetExists("EVE Historical Data", file.Workbook))
+                        log.AddRange(Unanswered.Select(Function(u) u.Substring(0, Math.Min(60, u.Length))))
+                        Unanswered.Clear()
+                        Assert.True(file.checkHistoricalOptions())
+                        Dim options As New CalculationOptions
+                        options.calculationtype.writeSettignsString(file.GetHistoricalPeriod())
+                        Dim calc = Harness.Calculate(file, options)
+                        Dim hist As New historical(calc)
+                        hist.populateHistoricalData(calc)
+                        Dim ws As Excel.Worksheet = file.Workbook.Worksheets("EVE Historical Data")
+                        For r = 1 To 70
+                            Dim line = ""
+                            For c = 1 To 5
+                                line &= CStr(ws.Cells(r, c).Value) & ";"
+                            Next
+                            log.Add(r & ": " & line)
+                        Next
+                        Click("Clear Historical Data")
+                        log.Add("B4 " & CStr(file.ControlSheet.Range("B4").Value) & " B5 " & CStr(file.ControlSheet.Range("B5").Value) & " " & String.Join(",", file.Workbook.Worksheets.Cast(Of Excel.Worksheet).Select(Function(w) w.Name)))
+                        log.AddRange(Unanswered)
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    <Fact>
+    Public Sub Probe3()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim shown As New List(Of String)
+                        AnswerMessage(shown, "No")
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Click("Create Project Controls Sheet")
+                        log.AddRange(shown)
+                        log.Add("pc " & WorksheetExists("Project Controls", file.Workbook))
+                        log.AddRange(Unanswered.Select(Function(u) u.Substring(0, Math.Min(60, u.Length))))
+                        Unanswered.Clear()
+                        Dim calc = Harness.Calculate(file)
+                        MenuActions.CreateControlsSheet(calc, False)
+                        Dim ws As Excel.Worksheet = file.Workbook.Worksheets("Project Controls")
+                        For r = 1 To 4
+                            Dim line = ""
+                            For c = 1 To 30
+                                line &= c & "=" & CStr(ws.Cells(r, c).Value) & ";"
+                            Next
+                            log.Add(r & ": " & line)
+                        Next
+                        log.Add("guid " & CStr(file.datasheet.Cells(2, 43).Value) & " " & CStr(file.datasheet.Cells(3, 43).Value))
+                        log.Add("color " & CStr(ws.Cells(3, Control1Cols.F).Interior.ColorIndex))
+                        ws.Cells(3, Control1Cols.F).Value = 1.2
+                        log.Add("EAC' " & CStr(ws.Cells(3, Control1Cols.EACnew).Value) & " AC%C " & CStr(ws.Cells(3, Control1Cols.ACPercentComp).Value))
+                        Click("Update from Controls Sheet")
+                        For r = 2 To 3
+                            log.Add(r & " data: 14=" & CStr(file.datasheet.Cells(r, 14).Value) & " 15=" & CStr(file.datasheet.Cells(r, 15).Value) & " 16=" & CStr(file.datasheet.Cells(r, 16).Value) & " 17=" & CStr(file.datasheet.Cells(r, 17).Value))
+                        Next
+                        log.Add(String.Join(",", file.Workbook.Worksheets.Cast(Of Excel.Worksheet).Select(Function(w) w.Name)))
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        Click("Create Management Reserve Sheet")
+                        Dim mr As Excel.Worksheet = file.Workbook.Worksheets("Management Reserve")
+                        log.Add("MR " & CStr(mr.Cells(1, 1).Value) & CStr(mr.Cells(1, 2).Value) & CStr(mr.Cells(1, 3).Value) & CStr(mr.Cells(1, 4).Value))
+                        mr.Cells(2, 2).Value = 500
+                        shown.Clear()
+                        AnswerMessage(shown, "No")
+                        Click("Create Management Reserve Sheet")
+                        log.AddRange(shown)
+                        log.Add("kept " & CStr(file.Workbook.Worksheets("Management Reserve").Cells(2, 2).Value))
+                        log.AddRange(Unanswered)
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    Private Shared Function Dump(ws As Excel.Worksheet, rows As Integer, cols As Integer) As List(Of String)
+        Dim res As New List(Of String)
+        For r = 1 To rows
+            Dim line = ""
+            For c = 1 To cols
+                line &= c & "=" & CStr(ws.Cells(r, c).Value) & ";"
+            Next
+            res.Add(ws.Name & " " & r & ": " & line)
+        Next
+        Return res
+    End Function
+
+    <Fact>
+    Public Sub Probe4()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file As New evefile
+                        file.createBook()
+                        Answer("SelectImportType")
+                        file.openDataFile(WriteCsv(#3/15/2024#, _
+                            "Phase one|2024-01-01|2024-04-30|0|0|0|0|1|CA1", _
+                            "Design|2024-01-01|2024-02-29|0.75|1000|1100|1200|1.1|CA1", _
+                            "Build|2024-02-01|2024-04-30|0.25|3000|3300|3600|1.2|CA2", _
+                            "Close|2024-04-01|2024-04-30|0|500|500|500|2|CA2"))
+                        file.datasheet.Cells(2, 4).Value = "Yes"
+                        file.datasheet.Cells(3, 3).Value = 2
+                        file.datasheet.Cells(4, 3).Value = 2
+                        Answer("WBSHeirachyOptions")
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Click("Create WBS Summary")
+                        log.Add("sum " & WorksheetExists("Summary Tasks", file.Workbook))
+                        log.AddRange(Unanswered.Select(Function(u) u.Substring(0, Math.Min(60, u.Length))))
+                        Unanswered.Clear()
+                        Dim options As New CalculationOptions
+                        options.Actuals = False
+                        options.historical = False
+                        options.calculationtype.setCalculation(periodCalculations.CalculationType.Weekely)
+                        Dim calc = Harness.Calculate(file, options)
+                        Assert.True(New WBSHeirachy(file, ".", calc).CreateDetailsSheet())
+                        log.AddRange(Dump(file.Workbook.Worksheets("Summary Tasks"), 4, 13))
+                        log.AddRange(Dump(file.datasheet, 6, 5))
+                        log.Add("guid " & CStr(file.datasheet.Cells(2, 43).Value))
+                        calc = Harness.Calculate(file)
+                        Dim flat As New WBSHeirachyFlatten(file, calc)
+                        flat.Setup()
+                        ReportDriver.runPeriodReports(New List(Of ReportBase) From {flat}, New List(Of ReportBase), calc.head)
+                        flat.Finish()
+                        log.AddRange(Dump(file.datasheet, 6, 18))
+                        calc = Harness.Calculate(file, options)
+                        Assert.True(New WBSHeirachy(file, ".", calc).CreateDataSheet())
+                        log.AddRange(Dump(file.datasheet, 7, 18))
+                        For r = 2 To 6
+                           log.Add(r & " wbs " & CStr(file.datasheet.Cells(r, 33).Value) & " ca " & CStr(file.datasheet.Cells(r, 34).Value) & " guid " & CStr(file.datasheet.Cells(r, 43).Value))
+                        Next
+                        calc = Harness.Calculate(file)
+                        log.AddRange(Unanswered)
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+End Class
