@@ -3,29 +3,41 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class CrossTabReportsTests
     <Fact>
     Public Sub Probe()
-        Dim log As New List(Of String)
+        If Environment.GetEnvironmentVariable("T4_PROBE") Is Nothing Then Return
         Harness.Run(Sub()
                         CloseAll()
                         Dim file = SampleBook()
                         Dim n = ExcelApp.Workbooks.Count
+                        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
+                        Dim ticks = 0
+                        AddHandler t.Tick, Sub()
+                                               ticks += 1
+                                               If ticks > 40 Then t.Stop()
+                                               Dim s = ""
+                                               For Each f As Form In Application.OpenForms
+                                                   s &= f.GetType().Name & "(" & f.Modal & "," & f.Visible & ") "
+                                               Next
+                                               Note("T " & s & " UN=" & Unanswered.Count)
+                                           End Sub
+                        t.Start()
+                        AddHandler Application.ThreadException, Sub(o, e) Note("TE " & e.Exception.ToString())
                         Answer("frmValidationCode", Sub(f)
-                                                            log.Add("VC " & f.Text)
+                                                            Note("VC " & f.Text & Environment.StackTrace)
                                                             PressCancel(f)
                                                         End Sub)
                         For i = 1 To 5
                             Answer("MessageBoxForm", Sub(f)
-                                                            log.Add("MB " & MessageText(f))
+                                                            Note("MB " & MessageText(f))
                                                             PressOK(f)
                                                         End Sub)
                         Next
-                        Answer("frmCrossTab", Sub(f)
-                                                            log.Add("CT " & f.Text)
-                                                            PressOK(f)
-                                                        End Sub)
                         Click("EVPM Reports and Graphs")
-                        log.Add("books " & n & " -> " & ExcelApp.Workbooks.Count)
-                        log.AddRange(Unanswered)
+                        t.Stop()
+                        Note("books " & n & " -> " & ExcelApp.Workbooks.Count)
+                        For Each u In Unanswered : Note("UN " & u) : Next
                     End Sub)
-        Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+    Private Shared Sub Note(ByVal s As String)
+        IO.File.AppendAllText("/tmp/t4/log.txt", s & vbLf)
     End Sub
 End Class

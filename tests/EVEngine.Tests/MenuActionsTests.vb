@@ -202,37 +202,65 @@ Public Class MenuActionsTests
                             "Design|2024-01-01|2024-02-29|0.75|1000|1100|1200|1.1|CA1", _
                             "Build|2024-02-01|2024-04-30|0.25|3000|3300|3600|1.2|CA2", _
                             "Close|2024-04-01|2024-04-30|0|500|500|500|2|CA2"))
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 1\n")
                         file.datasheet.Cells(2, 4).Value = "Yes"
                         file.datasheet.Cells(3, 3).Value = 2
                         file.datasheet.Cells(4, 3).Value = 2
                         Answer("WBSHeirachyOptions")
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 2\n")
                         Answer("frmValidationCode", AddressOf PressCancel)
                         Click("Create WBS Summary")
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 3\n")
                         log.Add("sum " & WorksheetExists("Summary Tasks", file.Workbook))
                         log.AddRange(Unanswered.Select(Function(u) u.Substring(0, Math.Min(60, u.Length))))
                         Unanswered.Clear()
+                        Dim shown As New List(Of String)
+                        For k = 1 To 5
+                            Answer("MessageBoxForm", Sub(f)
+                                                         shown.Add(MessageText(f) & " @" & IO.File.ReadAllText("/tmp/t3prog.txt").Length)
+                                                         PressOK(f)
+                                                     End Sub)
+                        Next
                         Dim options As New CalculationOptions
                         options.Actuals = False
                         options.historical = False
                         options.calculationtype.setCalculation(periodCalculations.CalculationType.Weekely)
                         Dim calc = Harness.Calculate(file, options)
+                        Dim t = calc.head
+                        Dim stack As New Stack(Of task)
+                        stack.Push(calc.head)
+                        While stack.Count > 0
+                            t = stack.Pop()
+                            log.Add("task " & t.task_Renamed & " sum " & t.Summary & " use " & t.UseTask & " ev " & t.EVval(calc.realStatusPeriod, valueType.typeCost, True) & " evS " & t.EVval(calc.statusPeriod, valueType.typeCost, True) & " bac " & t.bacValue & " rsp " & calc.realStatusPeriod & " last " & calc.lastperiod)
+                            If t.Child IsNot Nothing Then stack.Push(t.Child)
+                            If t.GetSibling IsNot Nothing Then stack.Push(t.GetSibling)
+                        End While
                         Assert.True(New WBSHeirachy(file, ".", calc).CreateDetailsSheet())
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 4\n")
                         log.AddRange(Dump(file.Workbook.Worksheets("Summary Tasks"), 4, 13))
                         log.AddRange(Dump(file.datasheet, 6, 5))
                         log.Add("guid " & CStr(file.datasheet.Cells(2, 43).Value))
                         calc = Harness.Calculate(file)
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 5\n")
                         Dim flat As New WBSHeirachyFlatten(file, calc)
                         flat.Setup()
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 6\n")
                         ReportDriver.runPeriodReports(New List(Of ReportBase) From {flat}, New List(Of ReportBase), calc.head)
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 7\n")
                         flat.Finish()
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 8\n")
                         log.AddRange(Dump(file.datasheet, 6, 18))
                         calc = Harness.Calculate(file, options)
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 9\n")
                         Assert.True(New WBSHeirachy(file, ".", calc).CreateDataSheet())
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 10\n")
                         log.AddRange(Dump(file.datasheet, 7, 18))
                         For r = 2 To 6
                            log.Add(r & " wbs " & CStr(file.datasheet.Cells(r, 33).Value) & " ca " & CStr(file.datasheet.Cells(r, 34).Value) & " guid " & CStr(file.datasheet.Cells(r, 43).Value))
                         Next
                         calc = Harness.Calculate(file)
+                        IO.File.AppendAllText("/tmp/t3prog.txt", "step 11\n")
+                        log.AddRange(shown)
                         log.AddRange(Unanswered)
                     End Sub)
         IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))

@@ -79,7 +79,7 @@ Public Class ReportInfrastructureTests
                         opts.CumulativeSCurveOpts.FinaliseOptions()
                         Dim book = ExcelApp.Workbooks.Add()
                         ReportDriver.RunReports(opts, calc, book)
-                        Dim names = book.Sheets.Cast(Of Object)().Select(Function(s) CStr(CallByName(s, "Name", CallType.Get))).ToList()
+                        Dim names = book.Sheets.Cast(Of Object)().Select(Function(s) CStr(s.Name)).ToList()
                         For Each n In {"CP-PSR - Cst", "CP-PSR - Wrk", "CP-PSR - Qty", "grCP-CumS", "CP-CumS - Cst"}
                             Assert.Contains(n, names)
                         Next

@@ -389,7 +389,8 @@ Namespace Microsoft.Office.Interop.Excel
         Public Function Delete(Optional Shift As Object = Nothing) As Object
             For Each rc In Rects.OrderByDescending(Function(x) x.R1 * 1.0 * MaxCol + x.C1)
                 If rc.C1 = 1 AndAlso rc.C2 = MaxCol Then
-                    XL.Rows(rc.R1, rc.R2).Delete()
+                    ' One shift of the whole block: ClosedXML's Rows().Delete goes row by row.
+                    XL.Range(rc.R1, 1, rc.R2, MaxCol).Delete(XLShiftDeletedCells.ShiftCellsUp)
                 ElseIf rc.R1 = 1 AndAlso rc.R2 = MaxRow Then
                     XL.Columns(rc.C1, rc.C2).Delete()
                 ElseIf IsGiven(Shift) AndAlso CInt(Shift) = XlDirection.xlToLeft Then
