@@ -431,6 +431,7 @@ Module MenuActions
     ''' </summary>
     Friend Sub RunInvestmentAnalysis(ByVal frm As frmInvestmentAnalysis, ByVal calc As Calculation)
         Dim opts As GlobalReportOptions = frm.GlobalReportOpts
+        calc.amInvetstmentAnalysis = True
         RunIntoDestBook(frm.destBookName, frm.SharepointURL,
             Sub(book As Excel.Workbook)
                 If frm.IncludeUndiscounted.Checked Then ReportDriver.RunReports(Undiscounted(opts, False), calc, book)

@@ -218,7 +218,7 @@ Public Class MenuActionsTests
                         For k = 1 To 5
                             Answer("MessageBoxForm", Sub(f)
                                                          shown.Add(MessageText(f) & " @" & IO.File.ReadAllText("/tmp/t3prog.txt").Length)
-                                                         PressOK(f)
+                                                         PressButton(f, "No")
                                                      End Sub)
                         Next
                         Dim options As New CalculationOptions
@@ -254,7 +254,7 @@ Public Class MenuActionsTests
                         IO.File.AppendAllText("/tmp/t3prog.txt", "step 9\n")
                         Assert.True(New WBSHeirachy(file, ".", calc).CreateDataSheet())
                         IO.File.AppendAllText("/tmp/t3prog.txt", "step 10\n")
-                        log.AddRange(Dump(file.datasheet, 7, 18))
+                        log.AddRange(Dump(file.datasheet, 6, 43).Select(Function(x) x.Substring(x.IndexOf("19="))))
                         For r = 2 To 6
                            log.Add(r & " wbs " & CStr(file.datasheet.Cells(r, 33).Value) & " ca " & CStr(file.datasheet.Cells(r, 34).Value) & " guid " & CStr(file.datasheet.Cells(r, 43).Value))
                         Next
@@ -262,6 +262,112 @@ Public Class MenuActionsTests
                         IO.File.AppendAllText("/tmp/t3prog.txt", "step 11\n")
                         log.AddRange(shown)
                         log.AddRange(Unanswered)
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    <Fact>
+    Public Sub Probe5()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file As New evefile
+                        file.createBook()
+                        Answer("SelectImportType")
+                        file.openDataFile(WriteCsv(#3/15/2024#, _
+                            "Phase one|2024-01-01|2024-04-30|0|4000|4400|4800|1|CA1", _
+                            "Design|2024-01-01|2024-02-29|0.75|1000|1100|1200|1.1|CA1", _
+                            "Build|2024-02-01|2024-04-30|0.25|3000|3300|3600|1.2|CA2", _
+                            "Close|2024-04-01|2024-04-30|0|500|500|500|2|CA2"))
+                        file.datasheet.Cells(2, 4).Value = "Yes"
+                        file.datasheet.Cells(3, 3).Value = 2
+                        file.datasheet.Cells(4, 3).Value = 2
+                        file.datasheet.Cells(2, 14).Value = 0.4375 : file.datasheet.Cells(2, 2).Value = "S1"
+                        Dim shown As New List(Of String)
+                        AnswerMessage(shown, "No")
+                        AnswerMessage(shown, "No")
+                        Dim calc = Harness.Calculate(file)
+                        log.AddRange(shown)
+                        log.Add("---")
+                        log.AddRange(Unanswered)
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    <Fact>
+    Public Sub Probe6()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Answer("DataEntryForm", Sub(f)
+                                                    Dim d = CType(f, DataEntryForm)
+                                                    log.Add("desc " & d.Description.Text & " next " & d.NextButton.Enabled & " prev " & d.PreviousButton.Enabled & " bac " & d.BAC.Text & " ca " & d.CA.Text)
+                                                    d.Description.Focus()
+                                                    d.Description.Text = "Design phase"
+                                                    d.BAC.Focus()
+                                                    log.Add("cell " & CStr(file.datasheet.Cells(2, 5).Value))
+                                                    d.NextButton.PerformClick()
+                                                    log.Add("desc " & d.Description.Text & " next " & d.NextButton.Enabled & " prev " & d.PreviousButton.Enabled)
+                                                    d.BAC.Focus()
+                                                    d.BAC.Text = "3500"
+                                                    d.Description.Focus()
+                                                    log.Add("bac cell " & CStr(file.datasheet.Cells(3, 15).Value) & " text " & d.BAC.Text)
+                                                    f.Close()
+                                                End Sub)
+                        Click("Edit Project Data")
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        Answer("frmProfiles", Sub(f)
+                                                  Dim p = CType(f, frmProfiles)
+                                                  log.Add("profiles " & p.lstProfiles.Items.Count & " sel " & p.lstProfiles.SelectedIndex & " " & p.txtDescription.Text)
+                                                  p.cmdAdd.PerformClick()
+                                                  p.txtShortName.Text = "t3wave"
+                                                  p.txtDescription.Text = "Wave"
+                                                  Dim boxes = {p.txtPercent0, p.txtPercent1, p.txtPercent2, p.txtPercent3, p.txtPercent4, p.txtPercent5, p.txtPercent6, p.txtPercent7, p.txtPercent8, p.txtPercent9}
+                                                  For k = 0 To 9
+                                                      boxes(k).Focus()
+                                                      boxes(k).Text = CStr(10 * (k + 1))
+                                                  Next
+                                                  p.cmdSave.Focus()
+                                                  log.Add("total " & p.lblPercent9.Text)
+                                                  p.cmdSave.PerformClick()
+                                                  log.Add("profiles " & p.lstProfiles.Items.Count)
+                                                  PressOK(f)
+                                              End Sub)
+                        Click("Profiles")
+                        Dim prof = New Profiles().GetProfile("t3wave")
+                        log.Add("saved " & prof.Name & " " & prof(0) & " " & prof(9))
+                        Call New Profiles().deleteProfile(prof)
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        Answer("AboutBox", Sub(f)
+                                               Dim a = CType(f, AboutBox)
+                                               log.Add("about " & a.AppName.Text & "|" & a.lblLicenseCode.Text & "|" & a.lblCopyright.Text & "|" & a.lblVersion.Text)
+                                               PressOK(f)
+                                           End Sub)
+                        Click("About EVEngine")
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        Dim shown As New List(Of String)
+                        Answer("frmValidationCode", Sub(f)
+                                                        Dim v = CType(f, frmValidationCode)
+                                                        v.txtExpiry.Text = "never"
+                                                        v.txtCustNumber.Text = "someone"
+                                                        v.txtKey.Text = "0123456789abcdef0123456789abcdef"
+                                                        AnswerMessage(shown)
+                                                        v.cmd_ok.PerformClick()
+                                                        log.Add("after ok visible " & f.Visible & " result " & f.DialogResult.ToString())
+                                                        PressCancel(f)
+                                                    End Sub)
+                        Click("Enter License Code")
+                        log.AddRange(shown)
+                        log.Add("key " & (Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Obravex\EVE\LiteRegistration") Is Nothing))
+                        log.AddRange(Unanswered)
+                        Unanswered.Clear()
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Click("Edit CA Details")
+                        log.AddRange(Unanswered.Select(Function(u) u.Substring(0, Math.Min(60, u.Length))))
                     End Sub)
         IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
     End Sub
