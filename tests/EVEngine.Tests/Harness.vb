@@ -13,6 +13,8 @@ Friend Module Harness
     ''' <summary>Dialogs that opened with no answer queued for them (they were cancelled).</summary>
     Friend ReadOnly Unanswered As New List(Of String)
     Private handlerFailure As Exception
+    ''' <summary>Dialogs already answered; one may still show while it closes.</summary>
+    Private ReadOnly handled As New List(Of Form)
 
     ''' <summary>
     ''' Runs body on the add-in's UI thread and rethrows what it throws.
@@ -31,6 +33,7 @@ Friend Module Harness
                              answers.Clear()
                              Unanswered.Clear()
                              handlerFailure = Nothing
+                             handled.Clear()
                              Try
                                  body()
                              Catch ex As Exception
@@ -81,7 +84,8 @@ Friend Module Harness
 
     Private Sub clicker_Tick() Handles clicker.Tick
         For Each f As Form In Application.OpenForms
-            If Not (f.Modal AndAlso f.Visible) Then Continue For
+            If Not (f.Modal AndAlso f.Visible) OrElse handled.Contains(f) Then Continue For
+            handled.Add(f)
             Dim i = answers.FindIndex(Function(a) a.Key = f.GetType().Name)
             If i < 0 Then
                 Unanswered.Add(f.GetType().Name & ": " & f.Text)
