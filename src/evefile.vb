@@ -1255,11 +1255,11 @@ Friend Class evefile
 
         myHistoricalOptionsForm.myFile = Me
         myHistoricalOptionsForm.ShowDialog()
+        postForm()
         If myHistoricalOptionsForm.DialogResult = Windows.Forms.DialogResult.Cancel Then
             Return False
         End If
 
-        postForm()
 
         ' Only values the form reports as set are written, so a value already stored is not
         ' cleared.

@@ -340,9 +340,9 @@ Friend Class periodCalculations
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateSerial(Year(periodDate), Month(periodDate) + 1, 1)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
-            ' Month of the next quarter start. For May, (5 - 1) \ 3 * 3 + 4 = 7, which is 1 July.
+            ' Month of the next quarter start. For May, ((5 - 1) \ 3) * 3 + 4 = 7, which is 1 July.
             ' Month 13 becomes January of the next year.
-            Return DateSerial(Year(periodDate), (Month(periodDate) - 1) \ 3 * 3 + 4, 1)
+            Return DateSerial(Year(periodDate), ((Month(periodDate) - 1) \ 3) * 3 + 4, 1)
          ElseIf PeriodDuration = CalculationType.Yearly Then
             Return DateSerial(Year(periodDate) + 1, 1, 1)
          Else
@@ -392,7 +392,7 @@ Friend Class periodCalculations
             Return DateDiff(DateInterval.Day, periodDate, DateSerial(Year(periodDate), Month(periodDate) + 1, 1), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
          ElseIf PeriodDuration = CalculationType.Quarterly Then
-            Return DateDiff(DateInterval.Day, periodDate, DateSerial(Year(periodDate), (Month(periodDate) - 1) \ 3 * 3 + 4, 1), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+            Return DateDiff(DateInterval.Day, periodDate, DateSerial(Year(periodDate), ((Month(periodDate) - 1) \ 3) * 3 + 4, 1), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
          ElseIf PeriodDuration = CalculationType.Yearly Then
             Return DateDiff(DateInterval.Day, periodDate, DateSerial(Year(periodDate) + 1, 1, 1), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
          Else
@@ -440,7 +440,7 @@ Friend Class periodCalculations
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateAndTime.Day(periodDate)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
-            Return DateDiff(DateInterval.Day, DateSerial(Year(periodDate), (Month(periodDate) - 1) \ 3 * 3 + 1, 1), periodDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
+            Return DateDiff(DateInterval.Day, DateSerial(Year(periodDate), ((Month(periodDate) - 1) \ 3) * 3 + 1, 1), periodDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
          ElseIf PeriodDuration = CalculationType.Yearly Then
             ' Counting from 31 Dec of the year before gives the day of the year.
             Return DateDiff(DateInterval.Day, DateSerial(Year(periodDate) - 1, 12, 31), periodDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
@@ -486,7 +486,7 @@ Friend Class periodCalculations
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateSerial(Year(curdate), Month(curdate) + 1, 1).AddDays(-1)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
-            Return DateSerial(Year(curdate), (Month(curdate) - 1) \ 3 * 3 + 4, 1).AddDays(-1)
+            Return DateSerial(Year(curdate), ((Month(curdate) - 1) \ 3) * 3 + 4, 1).AddDays(-1)
          ElseIf PeriodDuration = CalculationType.Yearly Then
             Return DateSerial(Year(curdate), 12, 31)
          Else
@@ -589,7 +589,7 @@ Friend Class periodCalculations
          ElseIf PeriodDuration = CalculationType.Monthly Then
             Return DateSerial(Year(curdate), Month(curdate), 1)
          ElseIf PeriodDuration = CalculationType.Quarterly Then
-            Return DateSerial(Year(curdate), (Month(curdate) - 1) \ 3 * 3 + 1, 1)
+            Return DateSerial(Year(curdate), ((Month(curdate) - 1) \ 3) * 3 + 1, 1)
          ElseIf PeriodDuration = CalculationType.Yearly Then
             Return DateSerial(Year(curdate), 1, 1)
          Else

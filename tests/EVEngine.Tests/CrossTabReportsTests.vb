@@ -1,43 +1,352 @@
+Imports System.Threading
 Imports Excel = Microsoft.Office.Interop.Excel
 
+''' <summary>
+''' "EVPM Reports and Graphs" and "Cash Position": frmCrossTab, the ReportBase reports and the legacy
+''' reports it runs through RunCrossTab.
+''' </summary>
 Public Class CrossTabReportsTests
+
+    ' Sample book: Design (CA1) 1-Jan..29-Feb-2024, BAC 1000, 75% done; Build (CA2) 1-Feb..30-Apr-2024,
+    ' BAC 3000, 25% done; status date 15-Mar-2024, status period February (period 1, ends 29-Feb).
+
+    ''' <summary>
+    ''' Shows the form as the button does, modeless so the test can work it. With no key the preview
+    ''' of the chosen file stops at the licence check (answered with Cancel) and Load ends there; the
+    ''' host shows what LoadData then throws, here it is only kept.
+    ''' </summary>
+    Private Shared Function ShowWithoutKey(ByVal frm As frmCrossTab) As frmCrossTab
+        Dim thrown As ThreadExceptionEventHandler = Sub(o, e)
+                                                    End Sub
+        AddHandler Application.ThreadException, thrown
+        Answer("frmValidationCode", AddressOf PressCancel)
+        Try
+            frm.Show()
+        Finally
+            RemoveHandler Application.ThreadException, thrown
+        End Try
+        Return frm
+    End Function
+
+    Private Shared Sub Tick(ByVal frm As Form, ByVal ParamArray names() As String)
+        For Each n In names
+            CType(frm.Controls.Find(n, True)(0), CheckBox).Checked = True
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a button on a page that Load takes off the form (the licensed preview brings such
+    ''' pages back): the page is put back and shown first.
+    ''' </summary>
+    Private Shared Sub ClickOnPage(ByVal frm As frmCrossTab, ByVal b As Button)
+        Dim page As Control = b
+        Do Until TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        If Not frm.Multipage1.TabPages.Contains(page) Then frm.Multipage1.TabPages.Add(page)
+        frm.Multipage1.SelectedTab = page
+        b.PerformClick()
+    End Sub
+
+    ''' <summary>The first row from 1 to 60 whose cell in column col reads text.</summary>
+    Private Shared Function RowOf(ByVal ws As Excel.Worksheet, ByVal col As Integer, ByVal text As String) As Integer
+        For r = 1 To 60
+            If Trim(CStr(ws.Cells(r, col).Value)) = text Then Return r
+        Next
+        Throw New Xunit.Sdk.XunitException("No row " & text & " on " & ws.Name)
+    End Function
+
+    ''' <summary>
+    ''' The button opens frmCrossTab, whose preview of the active book already reaches the licence
+    ''' check: with no key the licence form shows while the form loads, and no report is written.
+    ''' </summary>
     <Fact>
-    Public Sub Probe()
-        If Environment.GetEnvironmentVariable("T4_PROBE") Is Nothing Then Return
+    Public Sub ReportsButtonStopsAtLicenceCheck()
         Harness.Run(Sub()
                         CloseAll()
                         Dim file = SampleBook()
-                        Dim n = ExcelApp.Workbooks.Count
-                        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
-                        Dim ticks = 0
-                        AddHandler t.Tick, Sub()
-                                               ticks += 1
-                                               If ticks > 40 Then t.Stop()
-                                               Dim s = ""
-                                               For Each f As Form In Application.OpenForms
-                                                   s &= f.GetType().Name & "(" & f.Modal & "," & f.Visible & ") "
-                                               Next
-                                               Note("T " & s & " UN=" & Unanswered.Count)
-                                           End Sub
-                        t.Start()
-                        AddHandler Application.ThreadException, Sub(o, e) Note("TE " & e.Exception.ToString())
+                        Dim sheets = file.Workbook.Worksheets.Count
+                        Dim opened = False, fromPreview = False
+                        Answer("frmCrossTab", Sub(f)
+                                                  opened = True
+                                                  PressCancel(f)
+                                              End Sub)
                         Answer("frmValidationCode", Sub(f)
-                                                            Note("VC " & f.Text & Environment.StackTrace)
-                                                            PressCancel(f)
-                                                        End Sub)
-                        For i = 1 To 5
-                            Answer("MessageBoxForm", Sub(f)
-                                                            Note("MB " & MessageText(f))
-                                                            PressOK(f)
-                                                        End Sub)
-                        Next
+                                                        fromPreview = Environment.StackTrace.Contains("frmCrossTab.recalculate")
+                                                        PressCancel(f)
+                                                    End Sub)
                         Click("EVPM Reports and Graphs")
-                        t.Stop()
-                        Note("books " & n & " -> " & ExcelApp.Workbooks.Count)
-                        For Each u In Unanswered : Note("UN " & u) : Next
+                        Assert.True(opened)
+                        Assert.True(fromPreview)
+                        Assert.Empty(Unanswered)
+                        Assert.Equal(1, ExcelApp.Workbooks.Count)
+                        Assert.Equal(sheets, file.Workbook.Worksheets.Count)
                     End Sub)
     End Sub
-    Private Shared Sub Note(ByVal s As String)
-        IO.File.AppendAllText("/tmp/t4/log.txt", s & vbLf)
+
+    ''' <summary>
+    ''' doReports: the form's OK turns the ticked boxes into options; RunCrossTab writes the
+    ''' Performance Summary Report (RunReports) and the Schedule EAC Report by project (legacy) into
+    ''' one new book.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportsJobWritesTickedReportsIntoNewBook()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim frm As New frmCrossTab
+                        frm.loadSavedControllSettings("FRMCrossTab")
+                        ShowWithoutKey(frm)
+                        Tick(frm, "chkEnablePerfReportSummary", "chkCSTprsEVME", "chkEnableScheduleVarianceRep2", "chkCstSVR", "optSVRep2ByProject")
+                        frm.optSVRep2ByTask.Checked = False
+                        frm.optSVRep2ByCA.Checked = False
+                        frm.cmdOk.PerformClick()
+                        Assert.Equal(DialogResult.OK, frm.DialogResult)
+                        frm.Close()
+
+                        Dim calc = Harness.Calculate(file, frm.Options)
+                        MenuActions.RunCrossTab(frm, calc)
+                        Assert.Equal(2, ExcelApp.Workbooks.Count)
+                        Dim book = ExcelApp.Workbooks(2)
+                        Dim names = book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(w) w.Name).ToList()
+                        Assert.Equal({"PSR - Cst", "SEAC-Cost - By Project"}, names.OrderBy(Function(n) n).ToArray())
+
+                        Dim psr As Excel.Worksheet = book.Worksheets("PSR - Cst")
+                        Dim pvRow = RowOf(psr, 3, "PV"), evRow = RowOf(psr, 3, "EV")
+                        For p = 0 To 3
+                            Assert.Equal(calc.PVval(p, valueType.typeCost), CDbl(psr.Cells(pvRow, 4 + p).Value), 6)
+                        Next
+                        Assert.Equal(1500.0, CDbl(psr.Cells(evRow, 5).Value), 6)
+
+                        ' One row for the project: PV and EV at the status period, SPI = EV / PV,
+                        ' duration 1-Jan..30-Apr = 121 days, 60 of them up to 29-Feb.
+                        Dim seac As Excel.Worksheet = book.Worksheets("SEAC-Cost - By Project")
+                        Dim pv = 1000 + 3000 * 29 / 90
+                        Assert.Equal(pv, CDbl(seac.Cells(9, 5).Value), 6)
+                        Assert.Equal(1500.0, CDbl(seac.Cells(9, 6).Value), 6)
+                        Assert.Equal(1500 / pv, CDbl(seac.Cells(9, 7).Value), 6)
+                        Assert.Equal(121.0, CDbl(seac.Cells(9, 8).Value))
+                        Assert.Equal(60.0, CDbl(seac.Cells(9, 9).Value))
+                        Assert.Null(seac.Cells(10, 1).Value)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' doCashPosition: the form in cash mode offers only its four pages; the calculation spreads
+    ''' CA1's values 31 days later (its BAC payment terms), and the S-curve comes out with the CP-
+    ''' prefix.
+    ''' </summary>
+    <Fact>
+    Public Sub CashPositionJobSpreadsByPaymentTerms()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim caSheet As Excel.Worksheet = file.CADataSheet
+                        caSheet.Cells(RowOf(caSheet, 1, "CA1"), 9).Value = 31
+                        Dim frm As New frmCrossTab
+                        frm.frmtype = "Cash Position"
+                        frm.loadSavedControllSettings("FRMCashPosition")
+                        frm.setupCashPosition()
+                        ShowWithoutKey(frm)
+                        Assert.Equal({"Performance Graphs", "Variance and Indices Graphs", "Performance Report - Detail", "Custom Data Report"}, _
+                                     frm.Multipage1.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text).ToArray())
+                        Tick(frm, "chkEnablePerfGraphs", "chkCstPgCSPV")
+                        frm.cmdOk.PerformClick()
+                        Assert.Equal(DialogResult.OK, frm.DialogResult)
+                        Assert.True(frm.GlobalReportOpts.CashPosition)
+                        frm.Close()
+
+                        frm.Options.CashPosition = True
+                        Dim calc = Harness.Calculate(file, frm.Options)
+                        MenuActions.RunCrossTab(frm, calc)
+                        Dim ws As Excel.Worksheet = ExcelApp.Workbooks(2).Worksheets("grCP-CumS")
+                        Dim pvRow = RowOf(ws, 1, "PV")
+                        ' Design moves to 1-Feb..31-Mar: nothing planned in January, 29/60 of it in
+                        ' February; Build keeps its dates.
+                        Dim cumPV = {0, 1000 * 29 / 60 + 3000 * 29 / 90, 1000 + 3000 * 60 / 90, 4000}
+                        For p = 0 To 3
+                            Assert.Equal(cumPV(p), calc.PVval(p, valueType.typeCost), 6)
+                            Assert.Equal(cumPV(p), CDbl(ws.Cells(pvRow, 3 + p).Value), 6)
+                        Next
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A legacy report fed through the perform* subs: the Schedule EAC Report by task
+    ''' (performPeriodReports), by CA (performPeriodCAReports) and by project
+    ''' (performByProjectReports), each on its own sheet.
+    ''' </summary>
+    <Fact>
+    Public Sub ScheduleEACReportIsFedByTaskCAAndProject()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim calc = Harness.Calculate(file)
+                        Dim frm = ShowWithoutKey(New frmCrossTab)
+                        Tick(frm, "chkEnableScheduleVarianceRep2", "chkCstSVR", "optSVRep2ByTask", "optSVRep2ByCA", "optSVRep2ByProject")
+                        frm.Close()
+                        Dim book = ExcelApp.Workbooks.Add()
+                        ReportsModule.RunCrossTabReports(frm, calc, file, book)
+
+                        ' Build at 29-Feb: PV 3000 * 29/90, EV 25% of 3000; 90 days long, 29 gone,
+                        ' 61 left, stretched by 1 / SPI.
+                        Dim pv = 3000 * 29 / 90, spi = 750 / pv
+                        Dim task As Excel.Worksheet = book.Worksheets("SEAC-Cost - By Task")
+                        Dim byCA As Excel.Worksheet = book.Worksheets("SEAC-Cost - By CA")
+                        For Each ws In {task, byCA}
+                            Assert.Equal("CA1", ws.Cells(9, 3).Value)
+                            Assert.Equal({1000.0, 750.0, 0.75, 60.0, 60.0, 0.0}, Enumerable.Range(5, 6).Select(Function(c) CDbl(ws.Cells(9, c).Value)).ToArray())
+                            Assert.Equal("CA2", ws.Cells(10, 3).Value)
+                            Assert.Equal(pv, CDbl(ws.Cells(10, 5).Value), 6)
+                            Assert.Equal(spi, CDbl(ws.Cells(10, 7).Value), 6)
+                            Assert.Equal({90.0, 29.0, 61.0}, Enumerable.Range(8, 3).Select(Function(c) CDbl(ws.Cells(10, c).Value)).ToArray())
+                            Assert.Equal(61 / spi, CDbl(ws.Cells(10, 11).Value), 6)
+                            Assert.Null(ws.Cells(11, 3).Value)
+                        Next
+                        Assert.Equal("Design", task.Cells(9, 4).Value)
+                        Dim project As Excel.Worksheet = book.Worksheets("SEAC-Cost - By Project")
+                        Assert.Equal(1000 + pv, CDbl(project.Cells(9, 5).Value), 6)
+                        Assert.Equal(1500.0, CDbl(project.Cells(9, 6).Value), 6)
+                        Assert.Null(project.Cells(10, 1).Value)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' OK keeps the form open, saying why, when no report is ticked, and when the Integrated Report
+    ''' is ticked with no CA chosen for it.
+    ''' </summary>
+    <Fact>
+    Public Sub OkIsRefusedWithoutAReport()
+        Harness.Run(Sub()
+                        CloseAll()
+                        SampleBook()
+                        Dim frm As New frmCrossTab
+                        frm.loadSavedControllSettings("FRMCrossTab")
+                        ShowWithoutKey(frm)
+                        Dim shown As New List(Of String)
+                        For i = 1 To 2
+                            Answer("MessageBoxForm", Sub(f)
+                                                         shown.Add(MessageText(f))
+                                                         PressOK(f)
+                                                     End Sub)
+                        Next
+                        frm.cmdOk.PerformClick()
+                        Assert.Equal(DialogResult.None, frm.DialogResult)
+                        frm.chkEnableIRG.Checked = True
+                        frm.cmdOk.PerformClick()
+                        Assert.Equal(DialogResult.None, frm.DialogResult)
+                        frm.Close()
+                        Assert.Equal({"You have not selected a graph or report.", "You have selected The Integrated report but have not selected any CAs."}, shown.ToArray())
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Each sort button puts its CA list in code order, keeps each CA's tick, and stores the new
+    ''' order on the control sheet.
+    ''' </summary>
+    <Fact>
+    Public Sub SortButtonsOrderCAListsByCode()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim calc = Harness.Calculate(file)
+                        Dim frm = ShowWithoutKey(New frmCrossTab)
+                        Dim CAs = calc.GetCACollection
+                        Dim rows = {RowOf(file.CADataSheet, 1, "CA1"), RowOf(file.CADataSheet, 1, "CA2")}
+                        For Each pair In {Tuple.Create(frm.IRGCAListbox, frm.cmdIRGSort), Tuple.Create(frm.CHGCAListbox, frm.cmdCHGSort), _
+                                          Tuple.Create(frm.SVIRGCAListbox, frm.cmdSVIRGSortCAes), Tuple.Create(frm.FloatAnalysisBox, frm.FloatSort), _
+                                          Tuple.Create(frm.FinishDateBox, frm.FinishDateSort)}
+                            Dim list = pair.Item1
+                            CAs.getCADetails("CA1").position = 1
+                            CAs.getCADetails("CA2").position = 0
+                            list.AddListEntries(calc)
+                            list.SetItemChecked(1, False)
+                            Assert.Equal("CA1", CType(list.Items(1), CAtwoItemList).Value)
+                            ClickOnPage(frm, pair.Item2)
+                            Assert.Equal({"CA1", "CA2"}, list.Items.Cast(Of CAtwoItemList)().Select(Function(i) CStr(i.Value)).ToArray())
+                            Assert.Equal({False, True}, {list.GetItemChecked(0), list.GetItemChecked(1)})
+                            Assert.Equal({0.0, 1.0}, rows.Select(Function(r) CDbl(file.ControlSheet.Cells(r, 27).Value)).ToArray())
+                            list.SetItemChecked(0, True)
+                        Next
+                        frm.Close()
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Each histogram average box enables its split-average box and average-type list; clearing it
+    ''' also clears the split box. The locks for a cost-only file keep that rule for cost.
+    ''' </summary>
+    <Fact>
+    Public Sub AverageBoxesEnableSplitAndType()
+        Harness.Run(Sub()
+                        CloseAll()
+                        SampleBook()
+                        Dim frm = ShowWithoutKey(New frmCrossTab)
+                        Dim find = Function(n As String) frm.Controls.Find(n, True)(0)
+                        For Each kind In {"Cst", "Wrk", "Qty"}
+                            For Each n In {"1", "2"}
+                                Dim avg = CType(find("chk" & kind & "PgHtAvg" & n), CheckBox)
+                                Dim split = CType(find("chk" & kind & "PgHtSplitAvg" & n), CheckBox)
+                                Dim type = find("cbo" & kind & "PgHtAvgType" & n)
+                                avg.Checked = True
+                                Assert.True(split.Enabled And type.Enabled, kind & n)
+                                split.Checked = True
+                                avg.Checked = False
+                                Assert.False(split.Checked Or split.Enabled Or type.Enabled, kind & n)
+                            Next
+                        Next
+                        frm.chkCstPgHtAvg1.Checked = True
+                        frm.setLocks(True, False, False, True, True)
+                        Assert.True(find("chkCstPgHtSplitAvg1").Enabled And find("cboCstPgHtAvgType1").Enabled)
+                        Assert.False(find("chkCstPgHtSplitAvg2").Enabled Or find("cboCstPgHtAvgType2").Enabled)
+                        Assert.False(find("chkWrkPgHtAvg1").Enabled)
+                        frm.Close()
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' chkTDGUseQty fills every curve list with the 5 quantity curves, or with the 24 percent
+    ''' curves, in the order the Time Displacement Report reads them.
+    ''' </summary>
+    <Fact>
+    Public Sub TDGUseQtyFillsCurveListsTheReportReads()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim calc = Harness.Calculate(file)
+                        Dim frm = ShowWithoutKey(New frmCrossTab)
+                        Dim curve = Function(i As Integer) CType(frm.controlsToName("cboCurveField" & i), ComboBox)
+                        Dim names = Function() curve(26).Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
+                        frm.chkTDGUseQty.Checked = True
+                        Assert.Equal({"PV", "EV", "EV(L)", "AQ", "AQ(L)"}, names())
+                        frm.chkTDGUseQty.Checked = False
+                        Assert.Equal(24, names().Length)
+                        Assert.Equal({"Cost PV%", "Cost EV% (BAC)"}, names().Take(2).ToArray())
+                        For i = 1 To 26
+                            Assert.Equal(24, curve(i).Items.Count)
+                            Assert.Equal(0, curve(i).SelectedIndex)
+                        Next
+
+                        ' The CA lists as the preview fills them: "None", then CA1 and CA2.
+                        Dim combos As New Collection
+                        For i = 1 To 26
+                            combos.Add(frm.controlsToName("cboCA" & i))
+                        Next
+                        fillCACodes(combos, calc, "None", False)
+                        CType(combos(1), ComboBox).SelectedIndex = 1
+                        CType(combos(2), ComboBox).SelectedIndex = 2
+                        curve(2).SelectedIndex = 1
+                        frm.chkEnableTDR.Checked = True
+                        frm.Close()
+                        Dim book = ExcelApp.Workbooks.Add()
+                        ReportsModule.RunCrossTabReports(frm, calc, file, book)
+                        Dim ws As Excel.Worksheet = book.Worksheets("TSR")
+                        ' Row 10: CA1's cumulative PV as a share of its BAC; row 11: CA2's EV% (BAC).
+                        ' Columns 3 to 6 are January to April.
+                        Assert.Contains("Cost PV%", CStr(ws.Cells(10, 1).Value))
+                        Assert.Equal({31 / 60, 1.0, 1.0, 1.0}, Enumerable.Range(3, 4).Select(Function(c) CDbl(ws.Cells(10, c).Value)).ToArray())
+                        Assert.Contains("Cost EV% (BAC)", CStr(ws.Cells(11, 1).Value))
+                        Assert.Equal({0.0, 0.25}, Enumerable.Range(3, 2).Select(Function(c) CDbl(ws.Cells(11, c).Value)).ToArray())
+                    End Sub)
     End Sub
 End Class

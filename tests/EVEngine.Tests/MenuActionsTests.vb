@@ -177,6 +177,25 @@ Public Class MenuActionsTests
         IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
     End Sub
 
+    ''' <summary>
+    ''' Answers the message box that a dialog's own button opens while the dialog stays up (the
+    ''' harness answers only the first open dialog).
+    ''' </summary>
+    Private Shared Sub AnswerInside(ByVal handler As Action(Of Form))
+        Dim t As New Timer With {.Interval = 10}
+        AddHandler t.Tick, Sub()
+                               Dim m = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible)
+                               If m Is Nothing Then Return
+                               t.Stop()
+                               handler(m)
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Sub Tr(ByVal m As String)
+        IO.File.AppendAllText("/tmp/t3prog.txt", m & vbLf)
+    End Sub
+
     Private Shared Function Dump(ws As Excel.Worksheet, rows As Integer, cols As Integer) As List(Of String)
         Dim res As New List(Of String)
         For r = 1 To rows
@@ -299,20 +318,25 @@ Public Class MenuActionsTests
         Dim log As New List(Of String)
         Harness.Run(Sub()
                         CloseAll()
+                        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
                         Dim file = SampleBook()
                         Answer("DataEntryForm", Sub(f)
                                                     Dim d = CType(f, DataEntryForm)
-                                                    log.Add("desc " & d.Description.Text & " next " & d.NextButton.Enabled & " prev " & d.PreviousButton.Enabled & " bac " & d.BAC.Text & " ca " & d.CA.Text)
+                                                    Tr("desc " & d.Description.Text & " next " & d.NextButton.Enabled & " prev " & d.PreviousButton.Enabled & " bac " & d.BAC.Text & " ca " & d.CA.Text)
                                                     d.Description.Focus()
                                                     d.Description.Text = "Design phase"
                                                     d.BAC.Focus()
-                                                    log.Add("cell " & CStr(file.datasheet.Cells(2, 5).Value))
+                                                    Tr("cell " & CStr(file.datasheet.Cells(2, 5).Value))
+                                                    Tr("isnum " & IsNumeric(d.BAC.Text) & " " & System.Globalization.CultureInfo.CurrentCulture.Name)
+                                                    Tr("cdbl " & CDbl(d.BAC.Text))
+                                                    d.NextButton.Focus()
+                                                    Tr("focus next")
                                                     d.NextButton.PerformClick()
-                                                    log.Add("desc " & d.Description.Text & " next " & d.NextButton.Enabled & " prev " & d.PreviousButton.Enabled)
+                                                    Tr("desc " & d.Description.Text & " next " & d.NextButton.Enabled & " prev " & d.PreviousButton.Enabled)
                                                     d.BAC.Focus()
                                                     d.BAC.Text = "3500"
                                                     d.Description.Focus()
-                                                    log.Add("bac cell " & CStr(file.datasheet.Cells(3, 15).Value) & " text " & d.BAC.Text)
+                                                    Tr("bac cell " & CStr(file.datasheet.Cells(3, 15).Value) & " text " & d.BAC.Text)
                                                     f.Close()
                                                 End Sub)
                         Click("Edit Project Data")
@@ -320,7 +344,7 @@ Public Class MenuActionsTests
                         Unanswered.Clear()
                         Answer("frmProfiles", Sub(f)
                                                   Dim p = CType(f, frmProfiles)
-                                                  log.Add("profiles " & p.lstProfiles.Items.Count & " sel " & p.lstProfiles.SelectedIndex & " " & p.txtDescription.Text)
+                                                  Tr("profiles " & p.lstProfiles.Items.Count & " sel " & p.lstProfiles.SelectedIndex & " " & p.txtDescription.Text)
                                                   p.cmdAdd.PerformClick()
                                                   p.txtShortName.Text = "t3wave"
                                                   p.txtDescription.Text = "Wave"
@@ -330,20 +354,20 @@ Public Class MenuActionsTests
                                                       boxes(k).Text = CStr(10 * (k + 1))
                                                   Next
                                                   p.cmdSave.Focus()
-                                                  log.Add("total " & p.lblPercent9.Text)
+                                                  Tr("total " & p.lblPercent9.Text)
                                                   p.cmdSave.PerformClick()
-                                                  log.Add("profiles " & p.lstProfiles.Items.Count)
+                                                  Tr("profiles " & p.lstProfiles.Items.Count)
                                                   PressOK(f)
                                               End Sub)
                         Click("Profiles")
                         Dim prof = New Profiles().GetProfile("t3wave")
-                        log.Add("saved " & prof.Name & " " & prof(0) & " " & prof(9))
-                        Call New Profiles().deleteProfile(prof)
+                        Tr("saved " & prof.Name & " " & prof(0) & " " & prof(9))
+                        SaveSetting("EVEngine", "Profiles", "ProfileList", "")
                         log.AddRange(Unanswered)
                         Unanswered.Clear()
                         Answer("AboutBox", Sub(f)
                                                Dim a = CType(f, AboutBox)
-                                               log.Add("about " & a.AppName.Text & "|" & a.lblLicenseCode.Text & "|" & a.lblCopyright.Text & "|" & a.lblVersion.Text)
+                                               Tr("about " & a.AppName.Text & "|" & a.lblLicenseCode.Text & "|" & a.lblCopyright.Text & "|" & a.lblVersion.Text)
                                                PressOK(f)
                                            End Sub)
                         Click("About EVEngine")
@@ -355,19 +379,74 @@ Public Class MenuActionsTests
                                                         v.txtExpiry.Text = "never"
                                                         v.txtCustNumber.Text = "someone"
                                                         v.txtKey.Text = "0123456789abcdef0123456789abcdef"
-                                                        AnswerMessage(shown)
+                                                        AnswerInside(Sub(m)
+                                                                         shown.Add(MessageText(m))
+                                                                         PressOK(m)
+                                                                     End Sub)
                                                         v.cmd_ok.PerformClick()
-                                                        log.Add("after ok visible " & f.Visible & " result " & f.DialogResult.ToString())
+                                                        Tr("after ok visible " & f.Visible & " result " & f.DialogResult.ToString())
                                                         PressCancel(f)
                                                     End Sub)
                         Click("Enter License Code")
                         log.AddRange(shown)
-                        log.Add("key " & (Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Obravex\EVE\LiteRegistration") Is Nothing))
+                        Tr("key " & (Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Obravex\EVE\LiteRegistration") Is Nothing))
                         log.AddRange(Unanswered)
                         Unanswered.Clear()
                         Answer("frmValidationCode", AddressOf PressCancel)
                         Click("Edit CA Details")
                         log.AddRange(Unanswered.Select(Function(u) u.Substring(0, Math.Min(60, u.Length))))
+                    End Sub)
+        IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
+    End Sub
+
+    <Fact>
+    Public Sub Probe7()
+        Dim log As New List(Of String)
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim books As New List(Of Excel.Workbook)
+                        For Each dest In {"", "[New workbook]", file.Workbook.Name}
+                            Dim got As Excel.Workbook = Nothing
+                            MenuActions.RunIntoDestBook(dest, "", Sub(b)
+                                                                      got = b
+                                                                      Dim ws As Excel.Worksheet = b.Worksheets.Add()
+                                                                      ws.Name = "Report"
+                                                                      ws.Cells(1, 1).Value = 42
+                                                                      log.Add("in run sp " & hasSharepoint)
+                                                                  End Sub)
+                            log.Add("dest '" & dest & "' -> " & got.Name & " same " & (got Is file.Workbook) & " books " & ExcelApp.Workbooks.Count & " sheets " & String.Join(",", got.Worksheets.Cast(Of Excel.Worksheet).Select(Function(w) w.Name)))
+                        Next
+                        Dim port As Integer
+                        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                        probe.Start() : port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port : probe.Stop()
+                        Using listener As New Net.HttpListener
+                            listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+                            listener.Start()
+                            Dim received = Threading.Tasks.Task.Run(Function()
+                                                                         Dim ctx = listener.GetContext()
+                                                                         Dim ms As New IO.MemoryStream
+                                                                         ctx.Request.InputStream.CopyTo(ms)
+                                                                         Dim r = ctx.Request.HttpMethod & " " & ctx.Request.Url.AbsolutePath & " " & ms.Length
+                                                                         ctx.Response.StatusCode = 201
+                                                                         ctx.Response.Close()
+                                                                         Return Tuple.Create(r, ms.ToArray())
+                                                                     End Function)
+                            Dim count = ExcelApp.Workbooks.Count
+                            MenuActions.RunIntoDestBook("", "http://127.0.0.1:" & port & "/sites/eve/Reports.xlsx", Sub(b)
+                                                                      Dim ws As Excel.Worksheet = b.Worksheets.Add()
+                                                                      ws.Name = "Report"
+                                                                      ws.Cells(1, 1).Value = 42
+                                                                      log.Add("in run sp " & hasSharepoint)
+                                                                  End Sub)
+                            log.Add("after sp " & hasSharepoint & " books " & count & "->" & ExcelApp.Workbooks.Count & " name " & ExcelApp.Workbooks(ExcelApp.Workbooks.Count).Name)
+                            log.Add(received.Result.Item1)
+                            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "t3" & Guid.NewGuid().ToString("N") & ".xlsx")
+                            IO.File.WriteAllBytes(path, received.Result.Item2)
+                            Dim wb = ExcelApp.Workbooks.Open(path)
+                            log.Add("put book " & String.Join(",", wb.Worksheets.Cast(Of Excel.Worksheet).Select(Function(w) w.Name)) & " " & CStr(wb.Worksheets("Report").Cells(1, 1).Value))
+                        End Using
+                        log.AddRange(Unanswered)
                     End Sub)
         IO.File.WriteAllText("/tmp/t3log.txt", String.Join(vbLf, log)) : Assert.Equal("", String.Join(vbLf, log))
     End Sub
