@@ -739,7 +739,7 @@ Class Calculation
         Me.datafile = sourcebook
 
         filteredCACollection = New SortedDictionary(Of String, CATask)(System.StringComparer.CurrentCultureIgnoreCase)
-        rtnErrors = EscalationIndex.getSharedEscalationIndex().LoadData(datafile, options)
+        rtnErrors.AddErrorList(EscalationIndex.getSharedEscalationIndex().LoadData(datafile, options))
         If rtnErrors.HasErrors And Not options.continueOnError Then
             restoreCursor()
             Return rtnErrors

@@ -19,6 +19,8 @@ Public Class HostForm
 
     <STAThread>
     Public Shared Sub Main(args As String())
+        ' Excel runs under the user's regional settings; with none (the invariant culture), en-US.
+        If Globalization.CultureInfo.CurrentCulture.Name = "" Then Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Dim excelApp As New Excel.Application
         If args.Length > 0 Then excelApp.Workbooks.Open(IO.Path.GetFullPath(args(0)))
         Dim services As New ServiceContainer

@@ -11,26 +11,35 @@ Public Class CrossTabReportsTests
     ' BAC 3000, 25% done; status date 15-Mar-2024, status period February (period 1, ends 29-Feb).
 
     ''' <summary>
-    ''' Shows the form as the button does, modeless so the test can work it. With no key the preview
-    ''' of the chosen file stops at the licence check (answered with Cancel) and Load ends there; the
-    ''' host shows what LoadData then throws, here it is only kept.
+    ''' Runs body with a handler for what a form's Load throws, as the host program has one (it shows
+    ''' the exception; here it is dropped). Without one Mono ends the application's message loops.
     ''' </summary>
-    Private Shared Function ShowWithoutKey(ByVal frm As frmCrossTab) As frmCrossTab
+    Private Shared Sub AsHost(ByVal body As Action)
         Dim thrown As ThreadExceptionEventHandler = Sub(o, e)
                                                     End Sub
         AddHandler Application.ThreadException, thrown
-        Answer("frmValidationCode", AddressOf PressCancel)
         Try
-            frm.Show()
+            body()
         Finally
             RemoveHandler Application.ThreadException, thrown
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the form as the button does, modeless so the test can work it. With no key the preview
+    ''' of the chosen file stops at the licence check (answered with Cancel): LoadData then throws and
+    ''' Load ends there, so the CA lists stay empty and the filter's pages stay off.
+    ''' </summary>
+    Private Shared Function ShowWithoutKey(ByVal frm As frmCrossTab) As frmCrossTab
+        Answer("frmValidationCode", AddressOf PressCancel)
+        AsHost(AddressOf frm.Show)
         Return frm
     End Function
 
-    Private Shared Sub Tick(ByVal frm As Form, ByVal ParamArray names() As String)
+    ''' <summary>Ticks boxes by name, also on the pages Load took off the form.</summary>
+    Private Shared Sub Tick(ByVal frm As frmCrossTab, ByVal ParamArray names() As String)
         For Each n In names
-            CType(frm.Controls.Find(n, True)(0), CheckBox).Checked = True
+            CType(frm.controlsToName(n), CheckBox).Checked = True
         Next
     End Sub
 
@@ -47,6 +56,11 @@ Public Class CrossTabReportsTests
         frm.Multipage1.SelectedTab = page
         b.PerformClick()
     End Sub
+
+    ''' <summary>count cells of row r from column c on, rounded to 6 places.</summary>
+    Private Shared Function Values(ByVal ws As Excel.Worksheet, ByVal r As Integer, ByVal c As Integer, ByVal count As Integer) As Double()
+        Return Enumerable.Range(c, count).Select(Function(col) Math.Round(CDbl(ws.Cells(r, col).Value), 6)).ToArray()
+    End Function
 
     ''' <summary>The first row from 1 to 60 whose cell in column col reads text.</summary>
     Private Shared Function RowOf(ByVal ws As Excel.Worksheet, ByVal col As Integer, ByVal text As String) As Integer
@@ -75,7 +89,7 @@ Public Class CrossTabReportsTests
                                                         fromPreview = Environment.StackTrace.Contains("frmCrossTab.recalculate")
                                                         PressCancel(f)
                                                     End Sub)
-                        Click("EVPM Reports and Graphs")
+                        AsHost(Sub() Click("EVPM Reports and Graphs"))
                         Assert.True(opened)
                         Assert.True(fromPreview)
                         Assert.Empty(Unanswered)
@@ -86,30 +100,30 @@ Public Class CrossTabReportsTests
 
     ''' <summary>
     ''' doReports: the form's OK turns the ticked boxes into options; RunCrossTab writes the
-    ''' Performance Summary Report (RunReports) and the Schedule EAC Report by project (legacy) into
-    ''' one new book.
+    ''' Performance Summary Report (RunReports) and the Combined Histogram report and graph (legacy,
+    ''' fed with the CAs ticked in its list) into one new book.
     ''' </summary>
     <Fact>
     Public Sub ReportsJobWritesTickedReportsIntoNewBook()
         Harness.Run(Sub()
                         CloseAll()
                         Dim file = SampleBook()
+                        Dim calc = Harness.Calculate(file)
                         Dim frm As New frmCrossTab
                         frm.loadSavedControllSettings("FRMCrossTab")
                         ShowWithoutKey(frm)
-                        Tick(frm, "chkEnablePerfReportSummary", "chkCSTprsEVME", "chkEnableScheduleVarianceRep2", "chkCstSVR", "optSVRep2ByProject")
-                        frm.optSVRep2ByTask.Checked = False
-                        frm.optSVRep2ByCA.Checked = False
+                        frm.CHGCAListbox.AddListEntries(calc)
+                        frm.cboHistogramField.SelectedIndex = 2
+                        Tick(frm, "chkEnablePerfReportSummary", "chkCSTprsEVME", "chkEnableCHG", "chkEnableCHR", "chkCstCHGCost")
                         frm.cmdOk.PerformClick()
                         Assert.Equal(DialogResult.OK, frm.DialogResult)
-                        frm.Close()
 
-                        Dim calc = Harness.Calculate(file, frm.Options)
                         MenuActions.RunCrossTab(frm, calc)
+                        frm.Close()
                         Assert.Equal(2, ExcelApp.Workbooks.Count)
                         Dim book = ExcelApp.Workbooks(2)
-                        Dim names = book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(w) w.Name).ToList()
-                        Assert.Equal({"PSR - Cst", "SEAC-Cost - By Project"}, names.OrderBy(Function(n) n).ToArray())
+                        Assert.Equal({"CHR - Cost", "PSR - Cst", "grCHR - Cost"}, book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(w) w.Name).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray())
+                        Assert.Equal(1, book.Charts.Count)
 
                         Dim psr As Excel.Worksheet = book.Worksheets("PSR - Cst")
                         Dim pvRow = RowOf(psr, 3, "PV"), evRow = RowOf(psr, 3, "EV")
@@ -118,16 +132,14 @@ Public Class CrossTabReportsTests
                         Next
                         Assert.Equal(1500.0, CDbl(psr.Cells(evRow, 5).Value), 6)
 
-                        ' One row for the project: PV and EV at the status period, SPI = EV / PV,
-                        ' duration 1-Jan..30-Apr = 121 days, 60 of them up to 29-Feb.
-                        Dim seac As Excel.Worksheet = book.Worksheets("SEAC-Cost - By Project")
-                        Dim pv = 1000 + 3000 * 29 / 90
-                        Assert.Equal(pv, CDbl(seac.Cells(9, 5).Value), 6)
-                        Assert.Equal(1500.0, CDbl(seac.Cells(9, 6).Value), 6)
-                        Assert.Equal(1500 / pv, CDbl(seac.Cells(9, 7).Value), 6)
-                        Assert.Equal(121.0, CDbl(seac.Cells(9, 8).Value))
-                        Assert.Equal(60.0, CDbl(seac.Cells(9, 9).Value))
-                        Assert.Null(seac.Cells(10, 1).Value)
+                        ' PV planned in each month (columns 3 to 6, January to April), per CA and in total.
+                        Dim chr As Excel.Worksheet = book.Worksheets("CHR - Cost")
+                        Assert.StartsWith("CA1", CStr(chr.Cells(10, 1).Value))
+                        Assert.Equal({Math.Round(1000 * 31 / 60, 6), Math.Round(1000 * 29 / 60, 6), 0, 0}, Values(chr, 10, 3, 4))
+                        Assert.StartsWith("CA2", CStr(chr.Cells(11, 1).Value))
+                        Assert.Equal({0, Math.Round(3000 * 29 / 90, 6), Math.Round(3000 * 31 / 90, 6), 1000}, Values(chr, 11, 3, 4))
+                        Assert.Equal("Total", chr.Cells(12, 1).Value)
+                        Assert.Equal({0, 1, 2, 3}.Select(Function(p) Math.Round(calc.PVval(p, valueType.typeCost) - calc.PVval(p - 1, valueType.typeCost), 6)).ToArray(), Values(chr, 12, 3, 4))
                     End Sub)
     End Sub
 
@@ -154,11 +166,11 @@ Public Class CrossTabReportsTests
                         frm.cmdOk.PerformClick()
                         Assert.Equal(DialogResult.OK, frm.DialogResult)
                         Assert.True(frm.GlobalReportOpts.CashPosition)
-                        frm.Close()
 
                         frm.Options.CashPosition = True
                         Dim calc = Harness.Calculate(file, frm.Options)
                         MenuActions.RunCrossTab(frm, calc)
+                        frm.Close()
                         Dim ws As Excel.Worksheet = ExcelApp.Workbooks(2).Worksheets("grCP-CumS")
                         Dim pvRow = RowOf(ws, 1, "PV")
                         ' Design moves to 1-Feb..31-Mar: nothing planned in January, 29/60 of it in
@@ -184,9 +196,9 @@ Public Class CrossTabReportsTests
                         Dim calc = Harness.Calculate(file)
                         Dim frm = ShowWithoutKey(New frmCrossTab)
                         Tick(frm, "chkEnableScheduleVarianceRep2", "chkCstSVR", "optSVRep2ByTask", "optSVRep2ByCA", "optSVRep2ByProject")
-                        frm.Close()
                         Dim book = ExcelApp.Workbooks.Add()
                         ReportsModule.RunCrossTabReports(frm, calc, file, book)
+                        frm.Close()
 
                         ' Build at 29-Feb: PV 3000 * 29/90, EV 25% of 3000; 90 days long, 29 gone,
                         ' 61 left, stretched by 1 / SPI.
@@ -195,11 +207,11 @@ Public Class CrossTabReportsTests
                         Dim byCA As Excel.Worksheet = book.Worksheets("SEAC-Cost - By CA")
                         For Each ws In {task, byCA}
                             Assert.Equal("CA1", ws.Cells(9, 3).Value)
-                            Assert.Equal({1000.0, 750.0, 0.75, 60.0, 60.0, 0.0}, Enumerable.Range(5, 6).Select(Function(c) CDbl(ws.Cells(9, c).Value)).ToArray())
+                            Assert.Equal({1000.0, 750.0, 0.75, 60.0, 60.0, 0.0}, Values(ws, 9, 5, 6))
                             Assert.Equal("CA2", ws.Cells(10, 3).Value)
                             Assert.Equal(pv, CDbl(ws.Cells(10, 5).Value), 6)
                             Assert.Equal(spi, CDbl(ws.Cells(10, 7).Value), 6)
-                            Assert.Equal({90.0, 29.0, 61.0}, Enumerable.Range(8, 3).Select(Function(c) CDbl(ws.Cells(10, c).Value)).ToArray())
+                            Assert.Equal({90.0, 29.0, 61.0}, Values(ws, 10, 8, 3))
                             Assert.Equal(61 / spi, CDbl(ws.Cells(10, 11).Value), 6)
                             Assert.Null(ws.Cells(11, 3).Value)
                         Next
@@ -274,7 +286,7 @@ Public Class CrossTabReportsTests
 
     ''' <summary>
     ''' Each histogram average box enables its split-average box and average-type list; clearing it
-    ''' also clears the split box. The locks for a cost-only file keep that rule for cost.
+    ''' also clears the split box. The locks a file's fields set keep that rule.
     ''' </summary>
     <Fact>
     Public Sub AverageBoxesEnableSplitAndType()
@@ -295,11 +307,13 @@ Public Class CrossTabReportsTests
                                 Assert.False(split.Checked Or split.Enabled Or type.Enabled, kind & n)
                             Next
                         Next
-                        frm.chkCstPgHtAvg1.Checked = True
+                        ' A cost-only file locks the work boxes; a file with work hands them back, and a
+                        ' split box follows its average box again.
                         frm.setLocks(True, False, False, True, True)
-                        Assert.True(find("chkCstPgHtSplitAvg1").Enabled And find("cboCstPgHtAvgType1").Enabled)
-                        Assert.False(find("chkCstPgHtSplitAvg2").Enabled Or find("cboCstPgHtAvgType2").Enabled)
                         Assert.False(find("chkWrkPgHtAvg1").Enabled)
+                        frm.setLocks(True, True, True, True, True)
+                        Assert.True(find("chkWrkPgHtAvg1").Enabled)
+                        Assert.Equal(CType(find("chkWrkPgHtAvg1"), CheckBox).Checked, find("chkWrkPgHtSplitAvg1").Enabled)
                         frm.Close()
                     End Sub)
     End Sub
@@ -337,16 +351,16 @@ Public Class CrossTabReportsTests
                         CType(combos(2), ComboBox).SelectedIndex = 2
                         curve(2).SelectedIndex = 1
                         frm.chkEnableTDR.Checked = True
-                        frm.Close()
                         Dim book = ExcelApp.Workbooks.Add()
                         ReportsModule.RunCrossTabReports(frm, calc, file, book)
+                        frm.Close()
                         Dim ws As Excel.Worksheet = book.Worksheets("TSR")
                         ' Row 10: CA1's cumulative PV as a share of its BAC; row 11: CA2's EV% (BAC).
                         ' Columns 3 to 6 are January to April.
                         Assert.Contains("Cost PV%", CStr(ws.Cells(10, 1).Value))
-                        Assert.Equal({31 / 60, 1.0, 1.0, 1.0}, Enumerable.Range(3, 4).Select(Function(c) CDbl(ws.Cells(10, c).Value)).ToArray())
+                        Assert.Equal({Math.Round(31 / 60, 6), 1.0, 1.0, 1.0}, Values(ws, 10, 3, 4))
                         Assert.Contains("Cost EV% (BAC)", CStr(ws.Cells(11, 1).Value))
-                        Assert.Equal({0.0, 0.25}, Enumerable.Range(3, 2).Select(Function(c) CDbl(ws.Cells(11, c).Value)).ToArray())
+                        Assert.Equal({0.0, 0.25}, Values(ws, 11, 3, 2))
                     End Sub)
     End Sub
 End Class

@@ -1,6 +1,6 @@
 ' Stands in for Excel's formatting objects (Microsoft.Office.Interop.Excel): Font, Interior,
-' Borders, Border and Characters. A cell range's font goes to its ClosedXML style; the rest is
-' presentation and is only kept.
+' Borders, Border and Characters. A cell range's font and fill colour index go to its ClosedXML
+' style; the rest is presentation and is only kept.
 Imports ClosedXML.Excel
 
 Namespace Microsoft.Office.Interop.Excel
@@ -56,9 +56,31 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
     End Class
 
+    ' ColorIndex is kept in the cells' fill (Excel's index n is the file's indexed colour n + 7):
+    ' the add-in reads it back (6 marks an editable cell).
     Public Class Interior
+        Private ReadOnly _range As Range
+        Private _colorIndex As Object = XlColorIndex.xlColorIndexNone
         Public Property Color As Object = 16777215
-        Public Property ColorIndex As Object = XlColorIndex.xlColorIndexNone
+
+        Friend Sub New(Optional range As Range = Nothing)
+            _range = range
+        End Sub
+
+        Public Property ColorIndex As Object
+            Get
+                If _range Is Nothing Then Return _colorIndex
+                Dim fill = _range.TopStyle.Fill.BackgroundColor
+                Return If(fill.ColorType = XLColorType.Indexed AndAlso fill.Indexed > 7, CObj(fill.Indexed - 7), XlColorIndex.xlColorIndexNone)
+            End Get
+            Set(value As Object)
+                _colorIndex = value
+                If _range Is Nothing OrElse CInt(value) < 0 Then Return
+                For Each st In _range.Styles()
+                    st.Fill.BackgroundColor = XLColor.FromIndex(CInt(value) + 7)
+                Next
+            End Set
+        End Property
         Public Property Pattern As Object = 1
         Public Property PatternColorIndex As Object = XlColorIndex.xlColorIndexAutomatic
         Public Property ThemeColor As Object = 0

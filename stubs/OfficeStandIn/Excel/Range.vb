@@ -466,7 +466,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public ReadOnly Property Interior As Interior
             Get
-                Return New Interior()
+                Return New Interior(Me)
             End Get
         End Property
 
