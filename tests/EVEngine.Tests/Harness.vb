@@ -49,6 +49,7 @@ Friend Module Harness
     End Sub
 
     Private Sub UiLoop()
+        If Globalization.CultureInfo.CurrentCulture.Name = "" Then Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Dim excelApp As New Excel.Application
         Dim services As New ServiceContainer
         services.AddService(GetType(Excel.Application), excelApp)

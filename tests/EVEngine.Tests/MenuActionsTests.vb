@@ -543,40 +543,33 @@ Public Class MenuActionsTests
 
     ''' <summary>
     ''' The form shows the first task; an edited box is written to its cell when the user leaves
-    ''' it, and Next moves to the following task. (Costs are shown as "$#,##0", which the form reads
-    ''' back as a number under a culture whose currency is the dollar.)
+    ''' it, and Next moves to the following task.
     ''' </summary>
     <Fact>
     Public Sub EditProjectDataWritesTheEditedCells()
         Harness.Run(Sub()
-                        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-                        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-                        Try
-                            CloseAll()
-                            Dim file = SampleBook()
-                            Dim first As String = Nothing, second As String = Nothing
-                            Answer("DataEntryForm", Sub(f)
-                                                        Dim d = CType(f, DataEntryForm)
-                                                        first = d.Description.Text
-                                                        d.Description.Focus()
-                                                        d.Description.Text = "Design phase"
-                                                        d.NextButton.Focus()
-                                                        d.NextButton.PerformClick()
-                                                        second = d.Description.Text
-                                                        d.BAC.Focus()
-                                                        d.BAC.Text = "3500"
-                                                        d.Description.Focus()
-                                                        f.Close()
-                                                    End Sub)
-                            Click("Edit Project Data")
-                            Assert.Equal({"Design", "Build"}, {first, second})
-                            Assert.Equal("Design phase", file.datasheet.Cells(2, 5).Value)
-                            Assert.Equal(3500.0, CDbl(file.datasheet.Cells(3, 15).Value))
-                            Assert.Equal(1000.0, CDbl(file.datasheet.Cells(2, 15).Value))
-                            Assert.Empty(Unanswered)
-                        Finally
-                            Threading.Thread.CurrentThread.CurrentCulture = culture
-                        End Try
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim first As String = Nothing, second As String = Nothing
+                        Answer("DataEntryForm", Sub(f)
+                                                    Dim d = CType(f, DataEntryForm)
+                                                    first = d.Description.Text
+                                                    d.Description.Focus()
+                                                    d.Description.Text = "Design phase"
+                                                    d.NextButton.Focus()
+                                                    d.NextButton.PerformClick()
+                                                    second = d.Description.Text
+                                                    d.BAC.Focus()
+                                                    d.BAC.Text = "3500"
+                                                    d.Description.Focus()
+                                                    f.Close()
+                                                End Sub)
+                        Click("Edit Project Data")
+                        Assert.Equal({"Design", "Build"}, {first, second})
+                        Assert.Equal("Design phase", file.datasheet.Cells(2, 5).Value)
+                        Assert.Equal(3500.0, CDbl(file.datasheet.Cells(3, 15).Value))
+                        Assert.Equal(1000.0, CDbl(file.datasheet.Cells(2, 15).Value))
+                        Assert.Empty(Unanswered)
                     End Sub)
     End Sub
 
