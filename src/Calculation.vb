@@ -1500,16 +1500,16 @@ ByVal CA As String, ByVal project As String)
             'Some, but not necessarily all of these will be false, depending
             'upon the user's data
             If baccas <> 0 Then
-                currenttask.transpose(offsetConstantEnum.EVECalculatedRowOffBACEarly, baccas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
+                currenttask.transpose(offsetConstantEnum.DataBAC, baccas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
             End If
             If bac2cas <> 0 Then
-                currenttask.transpose(offsetConstantEnum.EVECalculatedRowOffBAC2Early, bac2cas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
+                currenttask.transpose(offsetConstantEnum.DataBAC2, bac2cas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
             End If
             If eaccas <> 0 Then
-                currenttask.transpose(offsetConstantEnum.EVECalculatedRowOffEACEarly, eaccas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
+                currenttask.transpose(offsetConstantEnum.DataEAC, eaccas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
             End If
             If spcas <> 0 Then
-                currenttask.transpose(offsetConstantEnum.EVECalculatedRowOffSPEarly, spcas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
+                currenttask.transpose(offsetConstantEnum.DataSP, spcas, Me, PeriodTotals, TotalsByProject, filteredCACollection, CAByProject)
             End If
         End If
         If Not currenttask.Child Is Nothing Then
