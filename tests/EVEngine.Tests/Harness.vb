@@ -5,6 +5,9 @@ Imports System.Threading
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports Microsoft.Office.Tools.Ribbon
 
+' Every test works the add-in's one UI thread, so the test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Friend Module Harness
     Private ribbon As RibbonManager
     Private ReadOnly work As New System.Collections.Concurrent.BlockingCollection(Of Action)
@@ -40,6 +43,10 @@ Friend Module Harness
                                  failure = ex
                              End Try
                              If failure Is Nothing Then failure = handlerFailure
+                             ' Finalizers free native drawing resources; let them run while this
+                             ' thread waits, not while the next test draws.
+                             GC.Collect()
+                             GC.WaitForPendingFinalizers()
                              done.Set()
                          End Sub)
                 done.Wait()
