@@ -222,7 +222,7 @@ Public Class CSVImport
                     earlyFinish = CDate(inData(6))
                 End If
                 If Not IsDate(inData(7)) Then
-                    If LCase(inData(7)) = "na" Or LCase(inData(7)) = "n/a" Or Trim(inData(8)) = "" Then
+                    If LCase(inData(7)) = "na" Or LCase(inData(7)) = "n/a" Or Trim(inData(7)) = "" Then
                         ' Missing baseline dates ("na", "n/a" or empty) fall back along a chain:
                         ' baseline 1 takes the early dates, and baseline 2 takes baseline 1.
                         bl1Start = earlyStart
@@ -243,7 +243,7 @@ Public Class CSVImport
                     bl1Finish = CDate(inData(8))
                 End If
                 If Not IsDate(inData(9)) Then
-                    If LCase(inData(9)) = "na" Or LCase(inData(9)) = "n/a" Or Trim(inData(8)) = "" Then
+                    If LCase(inData(9)) = "na" Or LCase(inData(9)) = "n/a" Or Trim(inData(9)) = "" Then
                         ' bl2Start copies bl1Start, so baseline 1 must be resolved before this
                         ' block.
                         bl2Start = bl1Start
@@ -254,7 +254,7 @@ Public Class CSVImport
                     bl2Start = CDate(inData(9))
                 End If
                 If Not IsDate(inData(10)) Then
-                    If LCase(inData(10)) = "na" Or LCase(inData(10)) = "n/a" Or Trim(inData(8)) = "" Then
+                    If LCase(inData(10)) = "na" Or LCase(inData(10)) = "n/a" Or Trim(inData(10)) = "" Then
                         bl2Finish = bl1Finish
                     Else
                         Throw New EVEImporterInvalidDataException("Baseline2 Finish must be a date in input row " & LineNumber)

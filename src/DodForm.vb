@@ -181,8 +181,13 @@ Friend Class DodForm
             ShareRatio.Text = settingssheet.Range("C4").Value.ToString
             ContractCeiling.Text = settingssheet.Range("C5").Value.ToString
             EstContractCeiling.Text = settingssheet.Range("C6").Value.ToString
-            LastDelivery.Text = FormatDate(CDate(settingssheet.Range("C7").Value.ToString))
-            ContractEffectiveDate.Text = FormatDate(CDate(settingssheet.Range("C8").Value.ToString))
+            ' saveoptions writes the two dates only when Format 3 is enabled.
+            If Not settingssheet.Range("C7").Value Is Nothing Then
+                LastDelivery.Text = FormatDate(CDate(settingssheet.Range("C7").Value.ToString))
+            End If
+            If Not settingssheet.Range("C8").Value Is Nothing Then
+                ContractEffectiveDate.Text = FormatDate(CDate(settingssheet.Range("C8").Value.ToString))
+            End If
 
             'col4
             If Not settingssheet.Range("D1").Value Is Nothing Then

@@ -87,10 +87,10 @@ Class ManagementReserve
                 End If
                 hasProject = True
             End If
-            If item.itemDate < calc.StartDate Then
+            If item.itemDate < calc.firstdate Then
                 errors.AddError(New EVEError("The Management Reserve date is before the project start", EVEError.ErrorLevel.FatalError, ws, i, 1))
                 If errors.HasErrors() And Not options.continueOnError Then Return errors
-            ElseIf item.itemDate > calc.EndDate Then
+            ElseIf item.itemDate > calc.lastdate Then
                 errors.AddError(New EVEError("The Management Reserve date is after the project end", EVEError.ErrorLevel.FatalError, ws, i, 1))
                 If errors.HasErrors() And Not options.continueOnError Then Return errors
             End If

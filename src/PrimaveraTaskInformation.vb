@@ -142,15 +142,31 @@ Friend Class PrimaveraTaskInformation
     End Function
 
     ''' <summary>
-    ''' A task with assignments or expenses goes out as a summary line, one line for each of them one
-    ''' level below, and its SP on a line of its own with the resource "SP" (the importer gives such
-    ''' a line its parent's cost percent). A task without them goes out as one line carrying its SP.
+    ''' BAC, BAC2, EAC, BACW, BACW2, EACW, BACQ, BACQ2 and EACQ summed over the assignments and
+    ''' expenses, then SP: the values of the task's summary line, which agree with the lines below it.
+    ''' </summary>
+    Public Function Totals() As Double()
+        Dim sums() As Double = {0, 0, 0, 0, 0, 0, 0, 0, 0, SP}
+        For Each line As Object In assignments.Cast(Of Object)().Concat(expenses)
+            Dim values() As Double = {line.BAC, line.BAC2, line.EAC, line.BACW, line.BACW2, line.EACW, line.BACQ, line.BACQ2, line.EACQ}
+            For i As Integer = 0 To 8
+                sums(i) += values(i)
+            Next
+        Next
+        Return sums
+    End Function
+
+    ''' <summary>
+    ''' A task with assignments or expenses goes out as a summary line carrying their totals, one
+    ''' line for each of them one level below, and its SP on a line of its own with the resource "SP"
+    ''' (the importer gives such a line its parent's cost percent). A task without them goes out as one line carrying its SP.
     ''' Without the outline no summary line goes out.
     ''' </summary>
     Public Sub addData(ByVal dataInput As IEveDataInput)
         Dim summary As Boolean = assignments.Count > 0 Or expenses.Count > 0
         If Not (summary And ignoreOutline) Then
-            dataInput.AddProjectLine(project, code, level, summary, ActivityName, percentC, percentW, percentQ, EarlyStart, EarlyFinish, BaselineStart, baselinefinish, Baseline2Start, baseline2finish, latestart, latefinish, 0, 0, 0, If(summary, 0, SP), 0, 0, 0, 0, 0, 0, 0, 0, 0, "", "", wbs, CA, OBS, "", stage, area, UserDefined1, UserDefined2, profile)
+            Dim t() As Double = Totals()
+            dataInput.AddProjectLine(project, code, level, summary, ActivityName, percentC, percentW, percentQ, EarlyStart, EarlyFinish, BaselineStart, baselinefinish, Baseline2Start, baseline2finish, latestart, latefinish, t(0), t(1), t(2), t(9), 0, t(3), t(4), t(5), 0, t(6), t(7), t(8), 0, "", "", wbs, CA, OBS, "", stage, area, UserDefined1, UserDefined2, profile)
         End If
         For Each assignment As PrimaveraAssignmentInformation In assignments
             assignment.addAssignment(dataInput)

@@ -61,13 +61,22 @@ Friend Class PrimaveraWBSInformation
     End Property
 
     ''' <summary>
-    ''' A node goes out as a summary line (its full code as id), then its tasks, then the nodes
-    ''' under it. Without the outline only the tasks go out.
+    ''' A node goes out as a summary line (its full code as id) carrying the totals of the tasks
+    ''' below it, then its tasks, then the nodes under it. Without the outline only the tasks go out.
     ''' </summary>
     Public Sub addData(ByVal dataInput As IEveDataInput)
         If Not ProjectNodeFlad And Not ignoreOutline Then
             Dim d() As Date = SpanDates()
-            dataInput.AddProjectLine(project.projectName, wbs, level, True, Name, 0, 0, 0, d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7), 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, "", "", wbs, "", "", "", "", "", "", "", "")
+            Dim t(9) As Double
+            Dim below As New List(Of PrimaveraTaskInformation)
+            CollectTasks(below)
+            For Each task As PrimaveraTaskInformation In below
+                Dim taskTotals() As Double = task.Totals()
+                For i As Integer = 0 To 9
+                    t(i) += taskTotals(i)
+                Next
+            Next
+            dataInput.AddProjectLine(project.projectName, wbs, level, True, Name, 0, 0, 0, d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7), t(0), t(1), t(2), t(9), 0, t(3), t(4), t(5), 0, t(6), t(7), t(8), 0, "", "", wbs, "", "", "", "", "", "", "", "")
         End If
         For Each task As PrimaveraTaskInformation In tasks
             task.addData(dataInput)

@@ -88,8 +88,8 @@ Partial Friend Class frmCrossTab
             End If
             Exit Sub
         End If
-        UpdateCombos()
         tabPagesInfo.actionFilterChange(Options.Filter.HasFilter, Options.Filter.CanDoOnlyByfield(CAfieldType.CA))
+        UpdateCombos()
     End Sub
 
     Private Sub CboFiles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CboFiles.SelectedIndexChanged

@@ -144,6 +144,43 @@ Public Class CrossTabReportsTests
     End Sub
 
     ''' <summary>
+    ''' A CA Equals filter (Report Options) brings the Productivity page back; on a file without
+    ''' quantities the preview's locks reach its quantity boxes, so the job builds no quantity
+    ''' report or graph (the graph stopped at "Value can't be NaN or infinity").
+    ''' </summary>
+    <Fact>
+    Public Sub CAFilterPageGetsTheFileLocks()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim frm = ShowWithoutKey(New frmCrossTab)
+                        ' The preview again, as Report Options runs it, with the filter. Its load stops
+                        ' short of the licence check; the test calculates behind it (as Harness.Calculate
+                        ' does) when UpdateCombos first reads the loaded file.
+                        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                        Dim calculated = False
+                        AddHandler frm.controlsToName("chkEnableAccruedActualsReport").EnabledChanged,
+                            Sub()
+                                If calculated Then Return
+                                calculated = True
+                                Dim c = CType(GetType(frmCrossTab).GetField("tmpCalc", flags).GetValue(frm), Calculation)
+                                c.CalculateLicensed(c.options, Nothing, False, 0)
+                            End Sub
+                        frm.Options.Filter.PrimaryFilterText = "CA1"
+                        frm.Options.SupressCalculation = True
+                        GetType(frmCrossTab).GetMethod("recalculate", flags).Invoke(frm, Nothing)
+                        Assert.True(frm.Multipage1.TabPages.Contains(frm.ProductivityReportsAndGraphs))
+                        Assert.False(frm.chkCAQparACoverAQ.Checked Or frm.chkCAQparACoverAQ.Enabled)
+                        frm.chkEnableProductivityReport.Checked = True
+                        frm.chkEnableProductivityGraph.Checked = True
+                        frm.cmdOk.PerformClick()
+                        Assert.Equal(DialogResult.OK, frm.DialogResult)
+                        MenuActions.RunCrossTab(frm, Harness.Calculate(file, frm.Options))
+                        frm.Close()
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' doCashPosition: the form in cash mode offers only its four pages; the calculation spreads
     ''' CA1's values 31 days later (its BAC payment terms), and the S-curve comes out with the CP-
     ''' prefix.

@@ -111,7 +111,10 @@ Public Class DodTests
                         Dim file = DodBook(#3/15/2024#, Tasks)
                         Dim calc = Harness.Calculate(file)
                         Assert.Equal(ReportPeriod, calc.realStatusPeriod)
-                        MenuActions.RunDod(DodRun(1, 2, 3, 4, 5), calc)
+                        Dim frm = DodRun(1, 2, 3, 4, 5)
+                        frm.GlobalReportOpts.DoD1Opts.Overhead = 100
+                        frm.GlobalReportOpts.DoD1Opts.ManagementReserve = 50
+                        MenuActions.RunDod(frm, calc)
                         Dim book = ExcelApp.ActiveWorkbook
                         Assert.NotSame(file.Workbook, book)
                         Dim names = {"Design", "Build", "Test"}
@@ -123,6 +126,8 @@ Public Class DodTests
                             AssertCostRow(ws, 11 + i, FindTask(calc.head, names(i)))
                         Next
                         AssertCostRow(ws, 14, calc)
+                        ' TOTAL (row 21) under BAC adds the overhead and the management reserve.
+                        Assert.Equal(calc.BAC(ReportPeriod, valueType.typeCost) + 150, Num(ws, 21, 18), 6)
 
                         ' Format 2 groups by CA: CA1 holds Design and Test, so its cumulative PV is
                         ' Design's 1000 plus Test's 29 of 60 days of 600.
@@ -144,6 +149,8 @@ Public Class DodTests
                         Next
                         Assert.Equal(calc.PVval(ReportPeriod, valueType.typeCost), Num(ws, 16, 4), 6)
                         Assert.Equal(calc.BAC(ReportPeriod, valueType.typeCost), Num(ws, 22, 18), 6)
+                        ' E6, the target budget, is A6 (project budget) plus B6 (negotiated changes).
+                        Assert.Equal(calc.BAC(ReportPeriod, valueType.typeCost), Num(ws, 6, 5), 6)
 
                         ' Format 4 (work): report period PV and actual, cumulative actual, then the
                         ' forecast of each later period under its own date, and the EAC.
@@ -257,6 +264,35 @@ Public Class DodTests
                             Assert.Equal(Num(ws, row, 18), total, 6)
                         Next
                         Assert.Equal(264.0 + 33.0, Num(ws, 10, 18), 6)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A run with Format 3 unticked stores no Format 3 dates with the options, and the form reads
+    ''' the options again when it opens next. Without a key its Load stops at the licence check
+    ''' before reading them, so LoadOptions is called here as Load calls it next.
+    ''' </summary>
+    <Fact>
+    Public Sub OptionsLoadAgainAfterARunWithoutFormat3()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = DodBook(#3/15/2024#, Tasks)
+                        Dim frm As New DodForm
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Answer("DodForm", Sub(f)
+                                              frm.DOD1Enable.Checked = True
+                                              frm.cmdOK.PerformClick()
+                                          End Sub)
+                        Assert.Equal(DialogResult.OK, frm.ShowDialog())
+                        MenuActions.RunDod(frm, Harness.Calculate(file))
+                        frm = New DodForm
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Answer("DodForm", Sub(f)
+                                              GetType(DodForm).GetMethod("LoadOptions", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing)
+                                              PressCancel(f)
+                                          End Sub)
+                        frm.ShowDialog()
+                        Assert.Empty(Unanswered)
                     End Sub)
     End Sub
 

@@ -13,13 +13,13 @@ Public Class ManagementReportsTests
     ' status period is February. Monthly periods: 0 = Jan, 1 = Feb, 2 = Mar, 3 = Apr.
 
     ''' <summary>
-    ''' Presses the form's OK as a click does. The forms are not shown: their Load previews the
-    ''' chosen file with a full calculation, which without a key stops at the licence check, so the
-    ''' tests set what Load would set.
+    ''' Presses the form's OK as a click does; a form left open keeps DialogResult None. The forms
+    ''' are not shown: their Load previews the chosen file with a full calculation, which without a
+    ''' key stops at the licence check, so the tests set what Load would set.
     ''' </summary>
-    Private Shared Sub PressOKUnshown(ByVal f As Form)
+    Private Shared Sub PressOKUnshown(ByVal f As Form, Optional ByVal result As DialogResult = DialogResult.OK)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.AcceptButton, {EventArgs.Empty})
-        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(result, f.DialogResult)
     End Sub
 
     ''' <summary>
@@ -133,6 +133,35 @@ Public Class ManagementReportsTests
     End Sub
 
     <Fact>
+    Public Sub ManagementReserveInsideTheProjectReachesTheGraph()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        ' One reserve row of 500 for CA1 on 15-Feb-2024, in period 1.
+                        Dim mr = file.createManagementReserveSheet()
+                        mr.Cells(2, 1).Value = #2/15/2024#
+                        mr.Cells(2, 2).Value = 500
+                        mr.Cells(2, 4).Value = "CA1"
+                        Dim frm = NewPMRForm()
+                        frm.EnableManagementReserveGraph.Checked = True
+                        frm.cstmrMGR.Checked = True
+                        PressOKUnshown(frm)
+                        MenuActions.RunPMR(frm, Harness.Calculate(file))
+                        Dim ws As Excel.Worksheet = ExcelApp.ActiveWorkbook.Worksheets("grMgmtRes")
+                        Dim r = RowOf(ws, 3, 1, "MR")
+                        ' Columns 2 to 6 are periods -1 to 3: nothing before February, 500 after.
+                        For p = -1 To 3
+                            Assert.Equal(If(p < 1, 0, 500), CDbl(ws.Cells(r, p + 3).Value), 6)
+                        Next
+
+                        ' A row after the project's last date (30-Apr-2024) is refused.
+                        mr.Cells(2, 1).Value = #5/1/2024#
+                        Dim errors = New Calculation().LoadData(file, New CalculationOptions With {.SupressCalculation = True}, Nothing, False)
+                        Assert.Equal("The Management Reserve date is after the project end", errors.errors.Single().ErrorString)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EscalationReportsNeedTheEscalationSheet()
         Harness.Run(Sub()
                         CloseAll()
@@ -231,7 +260,17 @@ Public Class ManagementReportsTests
     Public Sub InvestmentAnalysisDiscountsTheCashPositionAtTheFormsRate()
         Harness.Run(Sub()
                         CloseAll()
-                        Dim book = RunInvestment("12", "0", Sub(frm)
+                        Dim book = RunInvestment("ten", "0", Sub(frm)
+                                                                 ' The refused rate keeps the form open
+                                                                 ' for the rate typed next.
+                                                                 Dim told = ""
+                                                                 Answer("MessageBoxForm", Sub(m)
+                                                                                              told = MessageText(m)
+                                                                                              PressOK(m)
+                                                                                          End Sub)
+                                                                 PressOKUnshown(frm, DialogResult.None)
+                                                                 Assert.Equal("Discount rate must be a number", told)
+                                                                 frm.txtDiscountRate.Text = "12"
                                                                  frm.chkspcdrPE.Checked = True
                                                                  frm.chkCSTcdrACE.Checked = False
                                                                  frm.IncludeUndiscounted.Checked = True

@@ -335,6 +335,26 @@ Public Class MenuActionsTests
                     End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A weekly period chosen on the job's form is stored so that it reads back weekly.
+    ''' </summary>
+    <Fact>
+    Public Sub HistoricalDataKeepsAWeeklyPeriod()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Answer("HisotricalOptions", Sub(f)
+                                                        CType(f, HisotricalOptions).reportPeriod.writeSettignsString("1,1,0,0,0")
+                                                        PressOK(f)
+                                                    End Sub)
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Click("Update Historical Data")
+                        Dim period As New periodCalculations
+                        period.writeSettignsString(file.GetHistoricalPeriod())
+                        Assert.Equal("Weekly", period.printCalculationType())
+                    End Sub)
+    End Sub
+
 #End Region
 
 #Region "WBS Hierarchy"

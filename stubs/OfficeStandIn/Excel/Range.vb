@@ -121,8 +121,12 @@ Namespace Microsoft.Office.Interop.Excel
                         Return Cell(f.R1 + (i - 1) \ f.Width, f.C1 + (i - 1) Mod f.Width)
                 End Select
             End Get
+            ' A cell handed back to itself, as VB hands back a ByRef argument Cells(r, c) after the
+            ' call, stays as it is: its formula is kept.
             Set(value As Range)
-                Item(RowIndex, ColumnIndex).Value = If(value Is Nothing, Nothing, If(value.Sheet Is Nothing, value.Detached, value.Value))
+                Dim target = Item(RowIndex, ColumnIndex)
+                If value IsNot Nothing AndAlso value.Sheet Is target.Sheet AndAlso value.Rects.SequenceEqual(target.Rects) Then Return
+                target.Value = If(value Is Nothing, Nothing, If(value.Sheet Is Nothing, value.Detached, value.Value))
             End Set
         End Property
 
@@ -293,8 +297,9 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         ' As Excel takes a typed entry: "" empties the cell, a leading apostrophe keeps the rest as
-        ' text, "=" starts a formula; numbers (also with thousands separators, "$" or "%"), dates
-        ' and TRUE/FALSE written as text become numbers, dates and booleans.
+        ' text, "=" starts a formula; numbers (also with "$", "%" or thousands separators between
+        ' groups of three digits, as in "1,234,567"), dates and TRUE/FALSE written as text become
+        ' numbers, dates and booleans; other text stays text ("1,1,0,0,0").
         Friend Shared Sub WriteCell(cell As IXLCell, value As Object)
             If value Is Nothing OrElse TypeOf value Is DBNull Then
                 cell.Value = Blank.Value
@@ -303,7 +308,9 @@ Namespace Microsoft.Office.Interop.Excel
                 Dim num = s.Trim().Replace("$", "")
                 Dim neg = num.StartsWith("(") AndAlso num.EndsWith(")")
                 If neg Then num = num.Substring(1, num.Length - 2)
-                Const styles = NumberStyles.Float Or NumberStyles.AllowThousands
+                Dim grp = System.Text.RegularExpressions.Regex.Escape(CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator)
+                Dim grouped = System.Text.RegularExpressions.Regex.IsMatch(num, "^[-+]?\d{1,3}(" & grp & "\d{3})+(?!\d)[^" & grp & "]*$")
+                Dim styles = NumberStyles.Float Or If(grouped, NumberStyles.AllowThousands, NumberStyles.None)
                 If s = "" Then
                     cell.Value = Blank.Value
                 ElseIf s.StartsWith("'") Then

@@ -67,22 +67,20 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ' Writes the book as .xlsx; an http(s) address receives the file by HTTP PUT.
+        ' Writes the book as .xlsx; an http(s) address receives the file by HTTP PUT. ClosedXML
+        ' builds each later save from the stream it saved to last, so that stream stays open.
         Public Sub SaveAs(Filename As String, Optional FileFormat As Object = Nothing)
             Dim uri As Uri = Nothing
+            Dim ms As New IO.MemoryStream()
+            SaveBook(ms)
             If Uri.TryCreate(Filename, UriKind.Absolute, uri) AndAlso (uri.Scheme = "http" OrElse uri.Scheme = "https") Then
-                Using ms As New IO.MemoryStream()
-                    SaveBook(ms)
-                    Using client As New Net.WebClient()
-                        client.UseDefaultCredentials = True
-                        client.UploadData(uri, "PUT", ms.ToArray())
-                    End Using
+                Using client As New Net.WebClient()
+                    client.UseDefaultCredentials = True
+                    client.UploadData(uri, "PUT", ms.ToArray())
                 End Using
                 _name = IO.Path.GetFileName(uri.LocalPath)
             Else
-                Using fs = IO.File.Create(Filename)
-                    SaveBook(fs)
-                End Using
+                IO.File.WriteAllBytes(Filename, ms.ToArray())
                 _name = IO.Path.GetFileName(Filename)
             End If
         End Sub
