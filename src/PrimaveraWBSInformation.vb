@@ -66,10 +66,10 @@ Friend Class PrimaveraWBSInformation
     ''' </summary>
     Public Sub addData(ByVal dataInput As IEveDataInput)
         If Not ProjectNodeFlad And Not ignoreOutline Then
-            Dim d() As Date = SpanDates()
-            Dim t(9) As Double
             Dim below As New List(Of PrimaveraTaskInformation)
             CollectTasks(below)
+            Dim d() As Date = SpanDates(below)
+            Dim t(9) As Double
             For Each task As PrimaveraTaskInformation In below
                 Dim taskTotals() As Double = task.Totals()
                 For i As Integer = 0 To 9
@@ -95,12 +95,10 @@ Friend Class PrimaveraWBSInformation
 
     ''' <summary>
     ''' Early, baseline, baseline 2 and late start and finish, in that order, spanning every task
-    ''' below the node; the status date for all eight where no task is below it.
+    ''' below the node (below); the status date for all eight where no task is below it.
     ''' </summary>
-    Private Function SpanDates() As Date()
+    Private Function SpanDates(ByVal below As List(Of PrimaveraTaskInformation)) As Date()
         Dim span() As Date = {statusdate, statusdate, statusdate, statusdate, statusdate, statusdate, statusdate, statusdate}
-        Dim below As New List(Of PrimaveraTaskInformation)
-        CollectTasks(below)
         For Each task As PrimaveraTaskInformation In below
             Dim taskDates() As Date = {task.EarlyStart, task.EarlyFinish, task.BaselineStart, task.baselinefinish, task.Baseline2Start, task.baseline2finish, task.latestart, task.latefinish}
             For i As Integer = 0 To 6 Step 2
