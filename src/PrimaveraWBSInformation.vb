@@ -61,8 +61,8 @@ Friend Class PrimaveraWBSInformation
     End Property
 
     ''' <summary>
-    ''' A node goes out as a summary line (its full code as id) carrying the totals of the tasks
-    ''' below it, then its tasks, then the nodes under it. Without the outline only the tasks go out.
+    ''' A node goes out as a summary line (its full code as id) carrying the totals and the weighted
+    ''' percents of the tasks below it, then its tasks, then the nodes under it. Without the outline only the tasks go out.
     ''' </summary>
     Public Sub addData(ByVal dataInput As IEveDataInput)
         If Not ProjectNodeFlad And Not ignoreOutline Then
@@ -70,13 +70,19 @@ Friend Class PrimaveraWBSInformation
             CollectTasks(below)
             Dim d() As Date = SpanDates(below)
             Dim t(9) As Double
+            Dim earned(2) As Double
             For Each task As PrimaveraTaskInformation In below
                 Dim taskTotals() As Double = task.Totals()
                 For i As Integer = 0 To 9
                     t(i) += taskTotals(i)
                 Next
+                earned(0) += task.percentC * taskTotals(0)
+                earned(1) += task.percentW * taskTotals(3)
+                earned(2) += task.percentQ * taskTotals(6)
             Next
-            dataInput.AddProjectLine(project.projectName, wbs, level, True, Name, 0, 0, 0, d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7), t(0), t(1), t(2), t(9), 0, t(3), t(4), t(5), 0, t(6), t(7), t(8), 0, "", "", wbs, "", "", "", "", "", "", "", "")
+            ' Each percent weighted by its budget (BAC, BACW, BACQ), as the import driver rolls them up.
+            Dim p() As Double = {If(Misc.isZero(t(0)), 0, earned(0) / t(0)), If(Misc.isZero(t(3)), 0, earned(1) / t(3)), If(Misc.isZero(t(6)), 0, earned(2) / t(6))}
+            dataInput.AddProjectLine(project.projectName, wbs, level, True, Name, p(0), p(1), p(2), d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7), t(0), t(1), t(2), t(9), 0, t(3), t(4), t(5), 0, t(6), t(7), t(8), 0, "", "", wbs, "", "", "", "", "", "", "", "")
         End If
         For Each task As PrimaveraTaskInformation In tasks
             task.addData(dataInput)
