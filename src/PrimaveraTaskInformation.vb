@@ -76,15 +76,7 @@ Friend Class PrimaveraTaskInformation
         Dim source As PrimaveraTaskInformation = If(baselineTask, Me)
         BaselineStart = source.StartOf(dateType)
         baselinefinish = source.FinishOf(dateType)
-        If baselineTask Is Nothing Then Return
-        Dim assignmentPool As New List(Of PrimaveraAssignmentInformation)(baselineTask.assignments)
-        For Each assignment As PrimaveraAssignmentInformation In assignments
-            assignment.mergeBaselineAssignment(TakeMatch(assignmentPool, assignment))
-        Next
-        Dim expensePool As New List(Of PrimaveraExpenseInformation)(baselineTask.expenses)
-        For Each expense As PrimaveraExpenseInformation In expenses
-            expense.mergeBaselineAssignment(TakeMatch(expensePool, expense))
-        Next
+        MergeBudgets(baselineTask, False)
     End Sub
 
     ''' <summary>
@@ -94,14 +86,24 @@ Friend Class PrimaveraTaskInformation
         Dim source As PrimaveraTaskInformation = If(baselineTask, Me)
         Baseline2Start = source.StartOf(dateType)
         baseline2finish = source.FinishOf(dateType)
+        MergeBudgets(baselineTask, True)
+    End Sub
+
+    ''' <summary>
+    ''' Each assignment and expense takes its first or second baseline budget from its match in
+    ''' baselineTask; nothing changes without a baseline task.
+    ''' </summary>
+    Private Sub MergeBudgets(ByVal baselineTask As PrimaveraTaskInformation, ByVal second As Boolean)
         If baselineTask Is Nothing Then Return
         Dim assignmentPool As New List(Of PrimaveraAssignmentInformation)(baselineTask.assignments)
         For Each assignment As PrimaveraAssignmentInformation In assignments
-            assignment.mergeBaseline2Assignment(TakeMatch(assignmentPool, assignment))
+            Dim match As PrimaveraAssignmentInformation = TakeMatch(assignmentPool, assignment)
+            If second Then assignment.mergeBaseline2Assignment(match) Else assignment.mergeBaselineAssignment(match)
         Next
         Dim expensePool As New List(Of PrimaveraExpenseInformation)(baselineTask.expenses)
         For Each expense As PrimaveraExpenseInformation In expenses
-            expense.mergeBaseline2Assignment(TakeMatch(expensePool, expense))
+            Dim match As PrimaveraExpenseInformation = TakeMatch(expensePool, expense)
+            If second Then expense.mergeBaseline2Assignment(match) Else expense.mergeBaselineAssignment(match)
         Next
     End Sub
 
