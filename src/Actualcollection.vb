@@ -80,12 +80,13 @@ Friend Class ActualCollection
         Dim TempError As New ErrorList
 
 
-        ' Only one side is replaced. When CA is blank, WBS is not checked, so a row with both
-        ' blank keeps WBS as an empty string.
+        ' Each side is checked on its own, so a row with both blank gets the placeholder for both
+        ' CA and WBS.
         If CA = "" Then
             hasActualsByCA = False
             CA = "~*~"
-        ElseIf WBS = "" Then
+        End If
+        If WBS = "" Then
             hasActualsByWBS = False
             WBS = "~*~"
         End If
