@@ -288,6 +288,9 @@ Friend Class ActualsContainer
                         If RetVal.HasErrors And Not options.continueOnError Then
                             Return RetVal
                         End If
+                        actualObj = Nothing
+                        actualrow = actualrow + 1
+                        Continue Do
                     End If
                     startdatevalue = actualData(actualrow, 2).ToString
                     ' In cash-position mode the date is shifted by the CA's eacterms in days, for
@@ -379,8 +382,9 @@ Friend Class ActualsContainer
                         hasActuals = True
                         On Error Resume Next
                         myCA = calculateddata.filteredCACollection.Item(CAValue)
+                        Dim caLookupErr As Integer = Err.Number
                         On Error GoTo 0
-                        If Err.Number <> 0 And CAValue <> "~*~" Then
+                        If caLookupErr <> 0 And CAValue <> "~*~" Then
                             RetVal.AddError(New EVEError("An CA exists in the actual data that is not in the Project", EVEError.ErrorLevel.FatalError, SourceFile.ActualDataSheet, actualrow, 7))
                             If RetVal.HasErrors And Not options.continueOnError Then
                                 Return RetVal
