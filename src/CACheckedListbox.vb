@@ -150,10 +150,11 @@ Class CACheckedListbox : Inherits CheckedListBox
             Exit Sub
         End If
         ' The drag payload joins value, description and check state with commas and is split back
-        ' by position, so value and description must not contain a comma.
+        ' at the first and last comma, so value must not contain a comma.
         Dim item As Object = CType(CType(sender, CheckedListBox).Items(index), CAtwoItemList).Value & "," & CType(CType(sender, CheckedListBox).Items(index), CAtwoItemList).Description & "," & CType(CType(sender, CheckedListBox).GetItemCheckState(index), CheckState).ToString
-        draggingItem = Split(item, ",")
+        draggingItem = SplitPayload(item)
 
+        draggedFromPos = index
         dde1 = DoDragDrop(item, DragDropEffects.Move)
         If dde1 = DragDropEffects.Move Then
             ' If the entry at index still matches the payload, the drop landed below it. Otherwise
@@ -182,7 +183,7 @@ Class CACheckedListbox : Inherits CheckedListBox
             Dim data As String = CStr(e.Data.GetData(DataFormats.StringFormat))
             Dim _3array(2) As String
             'draggingItem now contains value,description, checked state
-            _3array = Split(data, ",")
+            _3array = SplitPayload(data)
             Dim item As New CAtwoItemList(_3array(1), _3array(0))
             Dim index As Integer = CType(sender, CheckedListBox).IndexFromPoint(CType(sender, CheckedListBox).PointToClient(New System.Drawing.Point(e.X, e.Y)))
             If index > -1 Then
@@ -201,6 +202,12 @@ Class CACheckedListbox : Inherits CheckedListBox
             End If
         End If
     End Sub
+
+    Private Function SplitPayload(ByVal data As String) As String()
+        Dim first As Integer = data.IndexOf(","c)
+        Dim last As Integer = data.LastIndexOf(","c)
+        Return New String() {data.Substring(0, first), data.Substring(first + 1, last - first - 1), data.Substring(last + 1)}
+    End Function
 
     Private Sub CACheckedListbox_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DragLeave
         leftWindow = True
