@@ -66,6 +66,7 @@ Class CACollection
         On Error Resume Next
         Dim lacaInfo As OBSInfo = CType(CAs(CA), CAInfo)
         If Err.Number <> 0 Then
+            On Error GoTo 0
             lacaInfo = createNewCA(CA)
         End If
         On Error GoTo 0
@@ -77,6 +78,7 @@ Class CACollection
         On Error Resume Next
         Dim lacaInfo As CAInfo = CType(CAs(CA), CAInfo)
         If Err.Number <> 0 Then
+            On Error GoTo 0
             lacaInfo = CType(createNewCA(CA), CAInfo)
         End If
         On Error GoTo 0
@@ -100,8 +102,8 @@ Class CACollection
         If (CA = "") Then Throw New ApplicationException("Attempt to create an unspecified CA in CACollection.createNewCA")
         ' This returns the existing entry instead of writing a second row. It does not loop,
         ' because getCADetails finds the key and only calls back here when the lookup fails.
-        If CAs.ContainsKey(CA) Then
-            Return getCADetails(CA)
+        If CAs.ContainsKey(Trim(CA)) Then
+            Return getCADetails(Trim(CA))
         End If
         ' LastCARow is the last filled row of the loaded block, so the entry lands in the first
         ' blank row.

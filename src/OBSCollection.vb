@@ -183,8 +183,9 @@ Friend Class OBSCollection
             CA = "~*~"
         End If
         On Error Resume Next
-        getCADetails = CAs.Item(CA)
+        getCADetails = CAs.Item(Trim(CA))
         If Err.Number Then
+            On Error GoTo 0
             getCADetails = createNewCA(CA)
         End If
         On Error GoTo 0
