@@ -86,7 +86,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 5).ToString) <> "" Then
                 ' The value is converted implicitly to Integer, which rounds to even, so 2.5
                 ' becomes 2 and 3.5 becomes 4.
                 CommitmetLead = inputData(1, 5)
@@ -140,7 +140,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 9).ToString) <> "" Then
                 bacterms = inputData(1, 9)
             End If
         End If
@@ -152,7 +152,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 10).ToString) <> "" Then
                 eacterms = inputData(1, 10)
             End If
         End If
@@ -164,7 +164,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 11).ToString) <> "" Then
                 spterms = inputData(1, 11)
             End If
         End If
@@ -176,7 +176,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 21).ToString) <> "" Then
                 avgCW = inputData(1, 21)
             End If
         End If
@@ -188,7 +188,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 22).ToString) <> "" Then
                 avgCQ = inputData(1, 22)
             End If
         End If
@@ -200,7 +200,7 @@ Friend Class CAInfo
                 If myErrorList.HasErrors And Not options.continueOnError Then
                     Return myErrorList
                 End If
-            Else
+            ElseIf Trim(inputData(1, 23).ToString) <> "" Then
                 avgQW = inputData(1, 23)
             End If
         End If
