@@ -183,7 +183,7 @@ Class CPR1and2Report
             calc.PrintSPSVrp((reportfield = DOD1Type.EVR_E), reportPeriod, reportPeriod, destreport.Cells(currentrow, column))
             bordercells(destreport.Range(destreport.Cells(startrow, column), destreport.Cells(endrow, column)), 2)
             ' SPSV = ESP - PSP.
-            VarianceBoxes(currentrow, column, percentestrp, estrp, {True, True, True, True, False, False, False, False})
+            VarianceBoxes(currentrow, column, percentestrp, estrp, {True, True, True, True, False, True, False, True})
             sppercent = column
             column += 1
             calc.PrintSPSVpercentRP((reportfield = DOD1Type.EVR_E), reportPeriod, reportPeriod, destreport.Cells(currentrow, column))
