@@ -55,6 +55,7 @@ Friend Class CalculationOptions
         CostconversionValue = 1
         Actuals = True
         PVPercent = False
+        IncludeUnaprovedVariances = False
         CashPosition = False
         silenceRollups = False
         EstimateData = False
