@@ -374,7 +374,8 @@ Friend Class Certificate
         While (Not byCA And Not MyPrevCert.Cells(row, EVEContHiddenGuid).Value Is Nothing) Or (byCA And Not MyPrevCert.Cells(row, EVEContCACol).value Is Nothing)
             mycontObj = New ContinuationInfo
             If Not MyPrevCert.Cells(row, EVEContWBSCol).Value Is Nothing Then mycontObj.WBS = Trim(stripApostrophy(MyPrevCert.Cells(row, EVEContWBSCol).Value.ToString))
-            If Not MyPrevCert.Cells(row, EVEContWBSCol).Value Is Nothing Then mycontObj.WBS = Trim(stripApostrophy(MyPrevCert.Cells(row, EVEContWBSCol).Value.ToString))
+            If Not MyPrevCert.Cells(row, EVEContOBSCol).Value Is Nothing Then mycontObj.OBS = Trim(stripApostrophy(MyPrevCert.Cells(row, EVEContOBSCol).Value.ToString))
+            If Not MyPrevCert.Cells(row, EVEContUIDCol).Value Is Nothing Then mycontObj.UID = MyPrevCert.Cells(row, EVEContUIDCol).Value
             If Not MyPrevCert.Cells(row, EVEContCACol).Value Is Nothing Then mycontObj.CA = Trim(stripApostrophy(MyPrevCert.Cells(row, EVEContCACol).Value.ToString))
 
             If Not MyPrevCert.Cells(row, EVEContTaskCol).Value Is Nothing Then mycontObj.task_Renamed = MyPrevCert.Cells(row, EVEContTaskCol).Value.ToString
@@ -851,7 +852,7 @@ Friend Class Certificate
             calc.PrintESPpercent(True, periodend, periodend, destsheet.Cells(continnuationRow, EVEContPercentcompleCol))
         End If
         If datatype = offsetConstantEnum.EVECalculatedRowOffBACEarly Then
-            calc.PrintBAC(valueType.typeCost, PeriodStart, PeriodStart, destsheet.Cells(continnuationRow, EVEContTotalCol))
+            calc.PrintBAC(valueType.typeCost, periodend, periodend, destsheet.Cells(continnuationRow, EVEContTotalCol))
         ElseIf datatype = offsetConstantEnum.EVECalculatedRowOffEACEarly Then
             calc.PrintEAC(valueType.typeCost, periodend, periodend, destsheet.Cells(continnuationRow, EVEContTotalCol))
         ElseIf datatype = offsetConstantEnum.EVECalculatedRowOffSPEarly Then
@@ -1061,7 +1062,7 @@ Friend Class Certificate
                 current.PrintESPpercent(True, periodend, periodend, destsheet.Cells(continnuationRow, EVEContPercentcompleCol))
             End If
             If datatype = offsetConstantEnum.EVECalculatedRowOffBACEarly Then
-                current.PrintBAC(valueType.typeCost, PeriodStart - 1, PeriodStart - 1, destsheet.Cells(continnuationRow, EVEContTotalCol))
+                current.PrintBAC(valueType.typeCost, periodend, periodend, destsheet.Cells(continnuationRow, EVEContTotalCol))
             ElseIf datatype = offsetConstantEnum.EVECalculatedRowOffEACEarly Then
                 current.PrintEAC(valueType.typeCost, periodend, periodend, destsheet.Cells(continnuationRow, EVEContTotalCol))
             ElseIf datatype = offsetConstantEnum.EVECalculatedRowOffSPEarly Then
