@@ -678,6 +678,9 @@ Friend Class Costmanagementreport
         If items.ESP_L Then
             col = col + 1
         End If
+        If items.PSP Then
+            col = col + 1
+        End If
     End Sub
 
     ''' <summary>
@@ -706,6 +709,9 @@ Friend Class Costmanagementreport
             col = col + 1
         End If
         If items.ESP_L Then
+            col = col + 1
+        End If
+        If items.PSP Then
             col = col + 1
         End If
     End Sub
@@ -907,7 +913,7 @@ Friend Class Costmanagementreport
 
     ''' <summary>
     ''' Cumulative columns for an actual row. Only AC_E and AC_L are filled. The skips follow task
-    ''' order up to RMR3_L.
+    ''' order.
     ''' </summary>
     Private Sub AddCumulativeMetricsActual(ByVal currenttask As ActualGrouping, ByVal items As CostManagemetReportItems)
         If items Is Nothing Then Exit Sub
@@ -937,6 +943,15 @@ Friend Class Costmanagementreport
             col = col + 1
         End If
         If items.RMR3_L Then
+            col = col + 1
+        End If
+        If items.PSP Then
+            col = col + 1
+        End If
+        If items.ESP_E Then
+            col = col + 1
+        End If
+        If items.ESP_L Then
             col = col + 1
         End If
     End Sub
@@ -974,6 +989,15 @@ Friend Class Costmanagementreport
         End If
         If items.RMR3_L Then
             currenttask.PrintMR(Calc.statusPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, col))
+            col = col + 1
+        End If
+        If items.PSP Then
+            col = col + 1
+        End If
+        If items.ESP_E Then
+            col = col + 1
+        End If
+        If items.ESP_L Then
             col = col + 1
         End If
     End Sub
@@ -2005,7 +2029,7 @@ Friend Class Costmanagementreport
                     intColour = RGB(185, 185, 185)
                 Case 2
                     intColour = RGB(208, 208, 208)
-                Case 3
+                Case Is >= 3
                     intColour = RGB(232, 232, 232)
             End Select
 

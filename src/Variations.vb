@@ -301,15 +301,14 @@ Friend Class VariationsReport
         t.printVariation(valueType.typeQty, Me.DestSheet.Cells(Me.CurrentRow, col))
         col += 1
 
-        ' Levels 1 to 3 get darker-to-lighter grey; any other level has no case, so
-        ' backgroundcolour keeps the previous row's value (0 on the first pass).
+        ' Levels 1 to 3 get darker-to-lighter grey; deeper levels get the lightest.
         For Each thing As Integer In RowColours.Keys
             Select Case RowColours.Item(thing)
                 Case 1
                     backgroundcolour = RGB(185, 185, 185)
                 Case 2
                     backgroundcolour = RGB(208, 208, 208)
-                Case 3
+                Case Is >= 3
                     backgroundcolour = RGB(232, 232, 232)
             End Select
             ' col is one past the last variation column after the totals row, so col - 1 is the
