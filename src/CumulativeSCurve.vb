@@ -164,7 +164,7 @@ Friend Class CumulativeSCurve
             DestSheet.Cells(CurrentRow + 1, 1).Value = rowlabel & " (Estimated)"
             Calc.PrintESP(False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
             Calc.PrintESP(False, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, statusoffset + 2))
-            thisSeries = AddPreStatusRangeToChart(DataStartCol, CurrentRow, 2, endoffset + 1, rowlabel, LineColours.ESP_E)
+            thisSeries = AddPreStatusRangeToChart(DataStartCol, CurrentRow, 2, endoffset + 1, rowlabel, LineColours.ESP_L)
             AddPostStatusRangeToChart(DataStartCol, CurrentRow + 1, 2, endoffset + 1, rowlabel, thisSeries)
             CurrentRow = CurrentRow + 2
         End If
