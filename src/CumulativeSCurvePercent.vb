@@ -190,6 +190,7 @@ Friend Class CumulativeSCurvePercent
         If (options.ESP_E) Then
             Sname = "ESP%"
             CType(DestSheet.Cells(CurrentRow, 1), Range).Value = Sname
+            CType(DestSheet.Cells(CurrentRow + 1, 1), Range).Value = Sname & " (Estimated)"
             Calc.PrintESPpercent(True, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
             Calc.PrintESPpercent(True, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, statusoffset + 2))
             series = AddPreStatusRangeToChart(2, CurrentRow, 2, endoffset + 1, Sname, LineColours.ESP_E)
@@ -200,6 +201,7 @@ Friend Class CumulativeSCurvePercent
         If (options.ESP_L) Then
             Sname = "ESP%(L)"
             CType(DestSheet.Cells(CurrentRow, 1), Range).Value = Sname
+            CType(DestSheet.Cells(CurrentRow + 1, 1), Range).Value = Sname & " (Estimated)"
             Calc.PrintESPpercent(False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
             Calc.PrintESPpercent(False, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, statusoffset + 2))
             series = AddPreStatusRangeToChart(2, CurrentRow, 2, endoffset + 1, Sname, LineColours.ESP_L)

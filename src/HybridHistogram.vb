@@ -636,11 +636,11 @@ Friend Class HybridHistogram
                 CurrentRow += 1
             End If
 
-            ' Prints into the current row and the row below, then advances by two. Only the first
-            ' row gets a label.
+            ' Prints into the current row and the row below, then advances by two.
             If CumSPercentOptions.ESP_E Then
                 seriesname = "ESP%"
                 DestSheet.Cells(CurrentRow, 1).Value = seriesname
+                DestSheet.Cells(CurrentRow + 1, 1).Value = seriesname & " (Estimated)"
                 Calc.PrintESPpercent(True, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
                 Calc.PrintESPpercent(True, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, (statusoffset + DataStartCol - 1)))
                 series = AddPreStatusRangeToChart(DataStartCol, CurrentRow, DataStartCol, endoffset + 1, seriesname, LineColours.ESP_E)
@@ -651,6 +651,7 @@ Friend Class HybridHistogram
             If CumSPercentOptions.ESP_L Then
                 seriesname = "ESP%(L)"
                 DestSheet.Cells(CurrentRow, 1).Value = seriesname
+                DestSheet.Cells(CurrentRow + 1, 1).Value = seriesname & " (Estimated)"
                 Calc.PrintESPpercent(False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
                 Calc.PrintESPpercent(False, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, (statusoffset + DataStartCol - 1)))
                 series = AddPreStatusRangeToChart(DataStartCol, CurrentRow, DataStartCol, endoffset + 1, seriesname, LineColours.ESP_L)
