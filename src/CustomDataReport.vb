@@ -1508,20 +1508,6 @@ Friend Class CustomDataReport
         End If
 
 
-        If (myItems.SVt_E Or myItems.SVt_L) And myReportOptions.Cumulative Then  'write SV(t)
-            startRow = Me.CurrentRow
-            If myItems.SVt_E Then
-                DestSheet.Cells(CurrentRow, titleCol).Value = "SV(t)"
-                Me.Calc.PrintSVt(Me.dataType, True, Me.startPeriod, Me.lastperiod, Me.DestSheet.Cells(CurrentRow, dataCol))
-                CurrentRow = CurrentRow + 1
-            End If
-            If myItems.SVt_L Then
-                DestSheet.Cells(CurrentRow, titleCol).Value = "SV(t)(L)"
-                Me.Calc.PrintSVt(Me.dataType, False, Me.startPeriod, Me.lastperiod, Me.DestSheet.Cells(CurrentRow, dataCol))
-                CurrentRow = CurrentRow + 1
-            End If
-            Me.Createborders(startRow, CurrentRow - 1)
-        End If
         ' SPI(t) is placed after SV(t), with _E before _L.
         If (myItems.SPIt_E Or myItems.SPIt_L) And myReportOptions.Cumulative Then  'write SPI(t)
             startRow = Me.CurrentRow
