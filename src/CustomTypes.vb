@@ -131,7 +131,7 @@ Friend Class MetaDataList
             .Project = Project : .CA = ca : .OBS = obs : .Resource = resource : .Stage = stage : .area = area : .User1 = user1 : .User2 = user2 : .milestone = milestone : .WBS = wbs
             .EndDate = EndDate : .LateEndDate = LateEndDate
         End With
-        If Not CombinationList.Contains(cmnt) Then CombinationList.Add(cmnt)
+        If Not CombinationList.Exists(Function(c As MetaDataCombination) cmnt.Equals(c, cmnt)) Then CombinationList.Add(cmnt)
     End Sub
 
     Public Function GetList(ByVal myFilter As Filters, ByVal ListField As CAfieldType, ByVal options As CalculationOptions, ByVal GroupingField As CAfieldType) As List(Of String)
@@ -208,7 +208,8 @@ Friend Class MetaDataList
         End Function
 
         Public Overloads Function GetHashCode(ByVal obj As Object) As Integer Implements System.Collections.IEqualityComparer.GetHashCode
-            Return (DirectCast(obj, MetaDataCombination).Project & "~" & DirectCast(obj, MetaDataCombination).CA & "~" & DirectCast(obj, MetaDataCombination).OBS & "~" & DirectCast(obj, MetaDataCombination).Resource & "~" & DirectCast(obj, MetaDataCombination).Stage & "~" & DirectCast(obj, MetaDataCombination).Area & "~" & DirectCast(obj, MetaDataCombination).User1 & "~" & DirectCast(obj, MetaDataCombination).User2 & DirectCast(obj, MetaDataCombination).milestone & WBS & EndDate.ToString & LateEndDate.ToString).GetHashCode
+            Dim o As MetaDataCombination = DirectCast(obj, MetaDataCombination)
+            Return (LCase(Trim(o.Project)) & "~" & LCase(Trim(o.CA)) & "~" & LCase(Trim(o.OBS)) & "~" & LCase(Trim(o.Resource)) & "~" & LCase(Trim(o.Stage)) & "~" & LCase(Trim(o.Area)) & "~" & LCase(Trim(o.User1)) & "~" & LCase(Trim(o.User2)) & LCase(Trim(o.milestone)) & LCase(Trim(o.WBS)) & o.EndDate.ToString & o.LateEndDate.ToString).GetHashCode
         End Function
         Public Function RolledupGrouping(ByVal rollup As CARollUp, ByVal [field] As CAfieldType) As String
             Return rollup.Rollup(SelectedFieldValue([field]))
