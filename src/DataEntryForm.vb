@@ -513,8 +513,8 @@ Friend Class DataEntryForm
         End If
 
         currentrow = row
-        ' Set while the controls are filled, so Data_TextChanged and Resource_SelectedIndexChanged
-        ' ignore the changes readline makes itself.
+        ' Set while the controls are filled, so Data_TextChanged and the Summary, Variation and
+        ' Resource handlers ignore the changes readline makes itself.
         updating = True
 
         ' Work out if we can go backwards or forwards
@@ -924,11 +924,13 @@ Friend Class DataEntryForm
     End Sub
 
     Private Sub Summary_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Summary.CheckedChanged
+        If Me.updating Then Exit Sub
         Me.writeSummary(4, CType(sender, System.Windows.Forms.CheckBox).Checked)
         Me.readline(Me.currentrow)
     End Sub
 
     Private Sub Variation_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Variation.SelectedIndexChanged
+        If Me.updating Then Exit Sub
         Me.writeVariation(32, CType(sender, System.Windows.Forms.ComboBox).SelectedIndex)
         Me.readline(Me.currentrow)
     End Sub
