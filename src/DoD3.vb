@@ -54,8 +54,8 @@ Class DoD3History
             ' status date.
             If w.Range(keyLocation).Value IsNot Nothing AndAlso _
                 w.Range(keyLocation).Value.ToString = Keycode Then
-                ' Two history sheets with the same status date make Add throw.
-                t.Add(CDate(w.Range(DateLocation).Value.ToString), w.Name)
+                ' A later history sheet with the same status date replaces an earlier one.
+                t(CDate(w.Range(DateLocation).Value.ToString)) = w.Name
             End If
         Next
         Return t
