@@ -273,7 +273,10 @@ Friend Class CustomDataReportItems
                     Or IEAC1t_E Or IEAC1t_L _
                     Or IEAC2t_E Or IEAC2t_L _
                     Or IEAC3t_E Or IEAC3t_L _
-                    Or IEAC4t_E Or IEAC4t_L
+                    Or IEAC4t_E Or IEAC4t_L _
+                    Or ESdate_E Or ESdate_L _
+                    Or ManagementReserve _
+                    Or RemainingMgmtRes_E Or RemainingMgmtRes_L
     End Function
 
     ''' <summary>
@@ -283,7 +286,7 @@ Friend Class CustomDataReportItems
     Private Function CostOnlyOptions() As Boolean
         Return PSP _
                     Or ESP_E Or ESP_L _
-                    Or P_E Or P_L _
+                    Or P_E Or P_L Or PP_E Or PP_L _
                     Or NPV_E Or NPV_L Or IRR_E Or IRR_L _
                     Or SPSV_E Or SPSV_L Or Pvar_E Or Pvar_L _
                     Or SPSPI_E Or SPSPI_L Or PPI_E Or PPI_L _
