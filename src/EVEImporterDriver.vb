@@ -121,7 +121,7 @@ Friend Class EVEImporterDriver
         ws = datafile.datasheet
         If lastrow < currentrow Then
             ' No existing rows: the row dimension is empty, so UBound gives -1.
-            ImportDataX = New Object(43, -1) {}
+            ImportDataX = New Object(42, -1) {}
             Return
         End If
 
@@ -521,7 +521,7 @@ Friend Class EVEImporterDriver
         ' The loop variable is the currentrow field itself, so performRollUp treats the matched
         ' row as its own row. The original value is saved above and restored after the loop.
         For Each currentrow In RowsByUID.Item(key)
-            strAns = ImportDataX(3, currentrow).ToString
+            strAns = Convert.ToString(ImportDataX(3, currentrow))
 
             If LCase(Trim(strAns)) = "y" Or LCase(Trim(strAns)) = "yes" Then
                 isSummary = True
@@ -619,7 +619,7 @@ Friend Class EVEImporterDriver
             ' Same SP test as in AddProjectLine. An "sp" resource line carrying no cost, work or
             ' quantity takes its parent's cost percent in Finish.
             If LCase(Trim(Resource)) = "sp" And Misc.isZero(BAC) And Misc.isZero(BAC2) And Misc.isZero(EAC) And Misc.isZero(BACW) And Misc.isZero(BACW2) And Misc.isZero(EACW) And Misc.isZero(BACQ) And Misc.isZero(BACQ2) And Misc.isZero(EACQ) And Not (parentrow = -1) Then
-                SPParents.Add(currentrow, parentrow)
+                SPParents.Item(currentrow) = parentrow
             End If
 
             performRollUp(results, isSummary, PercentCompleteC, PercentCompleteW, PercentCompleteQ, StartDate, EndDate, BaselineStartDate, BaselineEndDate, Baseline2StartDate, Baseline2EndDate, LateStartDate, LateEndDate, BAC, BACW, BACQ, EAC, EACW, EACQ, BAC2, BACW2, BACQ2, SP, Resource)
@@ -1027,7 +1027,7 @@ Friend Class EVEImporterDriver
 
             If thisproject = LCase(Trim(Project)) Then
                 thisoutline = CInt(ImportDataX(2, row))
-                strAns = ImportDataX(3, row).ToString
+                strAns = Convert.ToString(ImportDataX(3, row))
 
                 If LCase(Trim(strAns)) = "y" Or LCase(Trim(strAns)) = "yes" Then
                     isSummary = True
@@ -1113,6 +1113,7 @@ Friend Class EVEImporterDriver
             ' Moves a kept row down into the first free slot and empties its old slot.
             If PurgedRow Then
                 If row <> newrow Then
+                    RemapMovedRow(row, newrow)
                     For col = 0 To UBound(ImportDataX, 1)
                         ImportDataX(col, newrow) = ImportDataX(col, row)
                         ImportDataX(col, row) = Nothing
@@ -1122,6 +1123,33 @@ Friend Class EVEImporterDriver
             End If
         Next
 
+    End Sub
+
+    ''' <summary>
+    ''' Points saved row indices (parent stack, SP parents and rows with dates) at a row's new slot.
+    ''' </summary>
+    Private Sub RemapMovedRow(ByVal oldRow As Integer, ByVal newRow As Integer)
+        If parentRowsStack IsNot Nothing Then
+            Dim items() As Integer = parentRowsStack.ToArray()
+            parentRowsStack.Clear()
+            For i As Integer = items.Length - 1 To 0 Step -1
+                If items(i) = oldRow Then items(i) = newRow
+                parentRowsStack.Push(items(i))
+            Next
+        End If
+        If parentrow = oldRow Then parentrow = newRow
+
+        Dim remapped As Dictionary(Of Integer, Integer) = New Dictionary(Of Integer, Integer)
+        For Each pair As KeyValuePair(Of Integer, Integer) In SPParents
+            remapped.Add(If(pair.Key = oldRow, newRow, pair.Key), If(pair.Value = oldRow, newRow, pair.Value))
+        Next
+        SPParents = remapped
+
+        Dim node As LinkedListNode(Of Integer) = RowHasValidDate.First
+        While node IsNot Nothing
+            If node.Value = oldRow Then node.Value = newRow
+            node = node.Next
+        End While
     End Sub
 
 End Class
