@@ -26,6 +26,7 @@ Public Class EVETextFieldParser
                     Return line
                 End If
                 line += vbCr
+                If f = -1 Then Return line
             End If
             line += ChrW(f)
             f = inputStream.ReadByte()
