@@ -128,7 +128,7 @@ Public Class ExcelEstiamteImport
                 End If
 
 
-                If Not (Trim(LCase(dbfline(0))) = "~!~statusdate~!~") And Not IsNumeric(dbfline(3)) Then
+                If Not (Trim(LCase(dbfline(0))) = "~!~statusdate~!~") And Not IsNumeric(dbfline(3)) And Trim(dbfline(3)) <> "" Then
                     dbfline = readfields()
                     If dbfline.GetLength(0) < 9 Then
                         Throw New EVEImporterInvalidDataException("Line " & currentrow & " does not have enough fields...")
