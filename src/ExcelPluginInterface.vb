@@ -136,7 +136,7 @@ Public Class ExcelPluginInterface
     Public Function ImporterGuids() As Guid() Implements IEvePlugIn.ImporterGuids
         Dim tempguidarray As Guid()
         Dim newguid As Guid
-        ReDim tempguidarray(4)
+        ReDim tempguidarray(3)
 
         newguid = New Guid(ExcelXLSguid)
         tempguidarray(0) = newguid
