@@ -176,8 +176,8 @@ Friend Class Filters
     ' Given a field we assume there is an exact match. Given CA1 is selected, if the filter is on OBS and CA1 we'll return the CA1 qty
     Public Function GetStringForField(ByVal filterField As CAfieldType) As String
         If haveFilterForField(filterField) = False Then Throw New Exception("Unable to extract filter string")
-        If _primaryFilterText <> "" And _primaryFilterField = filterField Then Return _primaryFilterText
-        If _SecondaryFilterText <> "" And _SecondaryFilterField = filterField Then Return _SecondaryFilterText
+        If _primaryFilterText <> "" And _primaryFilterField = filterField And _primaryFilterType = CAFilter.Equal Then Return _primaryFilterText
+        If _SecondaryFilterText <> "" And _SecondaryFilterField = filterField And _SecondaryFilterType = CAFilter.Equal Then Return _SecondaryFilterText
         Throw New Exception("Unable to extract filter string")
 
     End Function
@@ -269,7 +269,7 @@ Friend Class Filters
                     ns = ns + Left(FilterText, startPos - 1) + "[-]"
                 End If
                 FilterText = Right(FilterText, Len(FilterText) - startPos)
-                startPos = InStr(startPos, FilterText, "-")
+                startPos = InStr(1, FilterText, "-")
             End While
             FilterText = ns + FilterText
         End If
