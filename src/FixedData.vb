@@ -38,7 +38,7 @@ Friend Class FixedData
                 myReadlength = nextdata.readInteger - offset
             Else
                 'there is no other record
-                myReadlength = mystream.DataLength - offset - 1
+                myReadlength = mystream.DataLength - offset
 
             End If
 
