@@ -55,8 +55,8 @@ Friend Class FinishAnalysis
 
         CurrentRow = DataStartRow
         For Each currentCA In options.CAList
-            ' Every CA in CAList must be a key. A CA with no grouped tasks throws
-            ' KeyNotFoundException.
+            ' A CA missing from the grouping is skipped.
+            If Not taskDict.ContainsKey(currentCA) Then Continue For
             currentTask = taskDict(currentCA)
             ' Needs both the option and historic data. It is printed only up to statusPeriod0, not
             ' lastperiod.

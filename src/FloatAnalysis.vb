@@ -55,9 +55,8 @@ Friend Class FloatAnalysis
 
         CurrentRow = DataStartRow
         For Each currentCA In options.CAList
-            ' A CA missing from the grouping shows a message, then the lookup below throws
-            ' KeyNotFoundException.
-            If Not taskDict.ContainsKey(currentCA) Then MsgBox("Fail on " + currentCA)
+            ' A CA missing from the grouping shows a message and is skipped.
+            If Not taskDict.ContainsKey(currentCA) Then MsgBox("Fail on " + currentCA) : Continue For
             currentTask = taskDict(currentCA)
             Call AddTaskToGraph(currentTask)
 
