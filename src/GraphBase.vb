@@ -369,12 +369,20 @@ Friend MustInherit Class GraphBase
             End If
 
             Dim currentseries As Microsoft.Office.Interop.Excel.Series = AddPostStatusRangeToChart(XRow, Yrow, startCol, colCount, SeriesLabel, colourType, PreStatusSeries)
+            ' Only scatter tails start at the status column; line and column tails span from
+            ' startCol, so their labels start there and the pre-status points are skipped.
+            Dim labelStart As Integer = startCol + statusoffset
+            Dim labelSkip As Integer = 0
+            If myGraphType <> GraphType.XYScatter Then
+                labelStart = startCol
+                labelSkip = statusoffset
+            End If
             ' With a pre-status series, the status point is already labelled by that series, so
-            ' the first point is skipped to avoid a duplicate label.
+            ' the status point is skipped to avoid a duplicate label.
             If PreStatusSeries IsNot Nothing Then
-                AddLabelsToSeries(LabelsRow, startCol + statusoffset, 1, currentseries)
+                AddLabelsToSeries(LabelsRow, labelStart, labelSkip + 1, currentseries)
             Else
-                AddLabelsToSeries(LabelsRow, startCol + statusoffset, 0, currentseries)
+                AddLabelsToSeries(LabelsRow, labelStart, labelSkip, currentseries)
 
             End If
         End If
