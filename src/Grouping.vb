@@ -26,6 +26,7 @@ Friend Class Grouping
     ''' </summary>
     Protected ManagementReserveFinal As Boolean = False
     Protected EVj_cache As New Dictionary(Of valueType, Dictionary(Of Date, Double))
+    Private EVj_keyedCache As New Dictionary(Of String, Double)
     Protected finished As Boolean = False
     Public groupingLevel As Integer
     Public myCode As String
@@ -193,7 +194,7 @@ Friend Class Grouping
         If groupingLevel = 0 Then 'project level
             HistoricalCA = ""
             historicalProject = ""
-        ElseIf groupingLevel = 1 Then 'level below project
+        Else 'levels below project
             HistoricaType = HistoryType()
             If HistoricaType = HistoricalType.None Then Exit Sub
             If HistoricaType = HistoricalType.CA Then
@@ -626,8 +627,8 @@ Friend Class Grouping
     End Sub
 
     ''' <summary>
-    ''' Results are cached per datatype and ESDate only. Period and early are not part of the key,
-    ''' so the first result for a date is returned for every later call with that date.
+    ''' Results are cached per datatype, period, early and ESDate, so the first result is returned
+    ''' only for a later call with the same arguments.
     ''' </summary>
     Public Overloads Overrides Function EVj(ByVal period As Integer, ByVal datatype As valueType, ByVal early As Boolean, ByVal ESDate As Date) As Double
         Dim mytotal As Double
@@ -635,6 +636,7 @@ Friend Class Grouping
         Dim currentgroup As Grouping
 
         Dim cache As Dictionary(Of Date, Double)
+        Dim cacheKey As String = datatype.ToString & "|" & period.ToString & "|" & early.ToString & "|" & ESDate.Ticks.ToString
 
         If EVj_cache.ContainsKey(datatype) Then
             cache = EVj_cache(datatype)
@@ -642,7 +644,7 @@ Friend Class Grouping
             cache = New Dictionary(Of Date, Double)
             EVj_cache.Add(datatype, cache)
         End If
-        If cache.ContainsKey(ESDate) Then Return cache(ESDate)
+        If EVj_keyedCache.ContainsKey(cacheKey) Then Return EVj_keyedCache(cacheKey)
 
         For Each currentgroup In children.Values
             mytotal += currentgroup.EVj(period, datatype, early, ESDate)
@@ -654,7 +656,8 @@ Friend Class Grouping
         For Each currenttask In lostTasks
             mytotal += currenttask.EVj(period, datatype, early, ESDate)
         Next
-        cache.Add(ESDate, mytotal)
+        cache(ESDate) = mytotal
+        EVj_keyedCache.Add(cacheKey, mytotal)
         Return mytotal
 
 
@@ -2489,7 +2492,7 @@ ByVal StartPeriod As Integer, ByVal endPeriod As Integer, ByVal Startcell As Mic
         updateBaseline2EndDate(currenttask.baselineEndDate, valueType.typeAll)
 
         updateLateStartDate(currenttask.lateStartDate, valueType.typeAll)
-        updateLateEndDate(currenttask.EndDate, valueType.typeAll)
+        updateLateEndDate(currenttask.lateEndDate, valueType.typeAll)
         addVariation(currenttask)
         CostVariation += currenttask.CostVariation
         SPVariation += currenttask.SPVariation
