@@ -825,6 +825,7 @@ Friend Class DodForm
         Else
             options.calculationtype = DoDReportPeriodSelector.Calc
         End If
+        DoDReportPeriodSelector.Dispose()
 
     End Sub
 End Class

@@ -34,7 +34,7 @@ Class HisotricalOptions
         ' OkButton has no DialogResult in the designer, so leaving early keeps the dialog open for
         ' correction.
         If DaysFloat.Enabled = True Then
-            If Not IsNumeric(DaysFloat.Text) Then
+            If Not IsNumeric(DaysFloat.Text) OrElse CDbl(DaysFloat.Text) > Integer.MaxValue OrElse CDbl(DaysFloat.Text) < Integer.MinValue Then
                 MsgBox("The float needs to be a numeric value")
                 Exit Sub
             End If
@@ -80,6 +80,7 @@ Class HisotricalOptions
             Me.reportPeriod = PeriodSelect.Calc()
             ReportPeriodDescr.Text = "Current Period: " & reportPeriod.printCalculationType
         End If
+        PeriodSelect.Dispose()
 
     End Sub
 End Class

@@ -298,6 +298,7 @@ Partial Class ProjectManagementReports
 
         dlg.Calc = options.calculationtype
         DR = dlg.ShowDialog
+        dlg.Dispose()
         ' On Cancel the current calculation type is kept.
         If DR = Windows.Forms.DialogResult.Cancel Then Exit Sub
         options.calculationtype = dlg.Calc

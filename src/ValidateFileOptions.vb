@@ -105,9 +105,11 @@ Friend Class ValidateFileOptions
         Dim f As New PeriodSelector
         f.Calc = options.calculationtype
         If f.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            f.Dispose()
             Exit Sub
         End If
         options.calculationtype = f.Calc
+        f.Dispose()
         ReportPeriod.Text = "Status date " & options.calculationtype.printCalculationType
     End Sub
 End Class

@@ -831,9 +831,11 @@ Friend Class frmCertificate
         Dim dialogBox As New PeriodSelector
         dialogBox.Calc = options.calculationtype
         If dialogBox.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+            dialogBox.Dispose()
             Exit Sub
         End If
         Me.Period = dialogBox.Calc
+        dialogBox.Dispose()
         ' The sender is Nothing so the period just chosen is not overwritten by the workbook's own
         ' report period.
         CboFiles_SelectedIndexChanged(Nothing, e)

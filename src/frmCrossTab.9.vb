@@ -112,8 +112,12 @@ Partial Friend Class frmCrossTab
     Private Sub CmdPeriod_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdPeriod.Click
         Dim dlg As New PeriodSelector
         dlg.Calc = Options.calculationtype
-        If dlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If dlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            dlg.Dispose()
+            Exit Sub
+        End If
         Options.calculationtype = dlg.Calc
+        dlg.Dispose()
     End Sub
 
     ''' <summary>
