@@ -137,7 +137,7 @@ Class Histogram
                 ReportItemName = SubstituteAC_L(Constants_Renamed.strAC_L(options.dataType))
                 CType(DestSheet.Cells(CurrentRow, 1), Excel.Range).Value = ReportItemName
                 Calc.PrintACrp(options.dataType, False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
-                AddRangeToChart(2, CurrentRow, 2, endoffset, ReportItemName, LineColours.AC_E)
+                AddRangeToChart(2, CurrentRow, 2, endoffset, ReportItemName, LineColours.AC_L)
                 CurrentRow = CurrentRow + 1
             End If
             If Calc.statusPeriod < EndPeriod Then
