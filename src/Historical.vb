@@ -180,7 +180,7 @@ Friend Class historical
         destsheet = getCalc.datafile.HistoricalDataSheet
 
         colindex = 4
-        If HistoricalData(1, colindex) Is Nothing Then
+        If colindex > UBound(HistoricalData, 2) OrElse HistoricalData(1, colindex) Is Nothing Then
             currentdate = ""
         Else
             currentdate = HistoricalData(1, colindex).ToString
@@ -237,7 +237,7 @@ Friend Class historical
                         Case HistoricalOffsets.BAC, HistoricalOffsets.EAC, HistoricalOffsets.SP, HistoricalOffsets.BACW, HistoricalOffsets.EACW,
                          HistoricalOffsets.BACQ, HistoricalOffsets.EACQ, HistoricalOffsets.PercentEVC, HistoricalOffsets.PercentEVW,
                          HistoricalOffsets.PercentEVQ, HistoricalOffsets.PercentACC, HistoricalOffsets.PercentACW,
-                         HistoricalOffsets.PercentACQ, HistoricalOffsets.Critical,
+                         HistoricalOffsets.PercentACQ, HistoricalOffsets.PercentESP, HistoricalOffsets.Critical,
                         HistoricalOffsets.NearCritical, HistoricalOffsets.nonCritical
                             If HistoricalData(Row + historicalcolumn, colindex) Is Nothing Then
                                 validatedValue = "0"
