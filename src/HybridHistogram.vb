@@ -249,7 +249,7 @@ Friend Class HybridHistogram
                 seriesname = SubstituteAC_L(strAC_L(HistOptions.dataType))
                 DestSheet.Cells(CurrentRow, 1).Value = seriesname
                 Calc.PrintACrp(HistOptions.dataType, False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
-                AddRangeToChart(DataStartCol, CurrentRow, DataStartCol, endoffset, seriesname, LineColours.AC_E)
+                AddRangeToChart(DataStartCol, CurrentRow, DataStartCol, endoffset, seriesname, LineColours.AC_L)
                 CurrentRow += 1
             End If
 
@@ -450,7 +450,7 @@ Friend Class HybridHistogram
                 DestSheet.Cells(CurrentRow + 1, 1).Value = seriesname & " (Estimated)"
                 Calc.PrintESP(False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, 2))
                 Calc.PrintESP(False, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, (statusoffset + DataStartCol - 1)))
-                series = AddPreStatusRangeToChart(DataStartCol, CurrentRow, DataStartCol, statusoffset + 1, seriesname, LineColours.ESP_E)
+                series = AddPreStatusRangeToChart(DataStartCol, CurrentRow, DataStartCol, statusoffset + 1, seriesname, LineColours.ESP_L)
                 AddPostStatusRangeToChart(DataStartCol, CurrentRow + 1, DataStartCol, endoffset + 1, seriesname, series)
                 CurrentRow += 2
             End If
