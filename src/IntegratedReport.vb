@@ -390,9 +390,12 @@ Friend Class IntegratedReport
     End Function
 
     Public Sub finish(ByRef calculateddata As Calculation)
-        ' errorStop set by the caller skips the whole report, including closing the progress
+        ' errorStop set by the caller skips the whole report and only closes the progress
         ' window.
-        If errorStop Then Exit Sub
+        If errorStop Then
+            progressWindowLocation.GetSharedInstance.CloseForm(ProgressForm)
+            Exit Sub
+        End If
         Dim count As Integer
         Dim col As Integer
         Dim tempcount As Integer = 1
@@ -449,8 +452,8 @@ Friend Class IntegratedReport
             destreport.Cells(currentrow, 9).BorderAround(Excel.XlLineStyle.xlContinuous, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
         End If
         If inputForm.chkIRGSPT2.Checked Then
-            destreport.Range(destreport.Cells(8, 10), destreport.Cells(currentrow, 10)).BorderAround(Excel.XlLineStyle.xlContinuous, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
-            destreport.Cells(currentrow, 10).BorderAround(Excel.XlLineStyle.xlContinuous, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
+            destreport.Range(destreport.Cells(8, 9 + IIf(inputForm.chkIRGSPT1.Checked, 1, 0)), destreport.Cells(currentrow, 9 + IIf(inputForm.chkIRGSPT1.Checked, 1, 0))).BorderAround(Excel.XlLineStyle.xlContinuous, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
+            destreport.Cells(currentrow, 9 + IIf(inputForm.chkIRGSPT1.Checked, 1, 0)).BorderAround(Excel.XlLineStyle.xlContinuous, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
         End If
 
         'add graph on first page
@@ -721,9 +724,8 @@ Friend Class IntegratedReport
             reportwidth = CDbl(((destreport.Cells(currentrow, 13 + lastperiod).Left + destreport.Cells(currentrow, 13 + lastperiod).Width + 5) - destreport.Cells(currentrow, 13).Left))
             lineChart.Chart.PlotArea.Width = reportwidth
 
-            ' Steps past the graph block: 6 rows for cost and quantity or 8 for work, plus 2 per
-            ' spent option, plus 1 if any spent option is chosen.
-            currentrow = currentrow + IIf(myDataType = valueType.typeWork, 8, 6) + (percentSpentRows * 2) + IIf(percentSpentRows > 0, 1, 0)
+            ' Steps to the last row of the graph table, plus 1 if any spent option is chosen.
+            currentrow = cornerstext + IIf(percentSpentRows > 0, 1, 0)
         End If
         'add status line
         If calc.statusInProject Then

@@ -396,7 +396,10 @@ Friend Class IntegratedScheduleVariance
     End Function
 
     Public Sub finish(ByRef calculateddata As Calculation)
-        If errorStop = True Then Exit Sub
+        If errorStop = True Then
+            progressWindowLocation.GetSharedInstance.CloseForm(ProgressForm)
+            Exit Sub
+        End If
         ' adds the totaling row then autofits
         Dim col As Integer
         Dim counter As Integer
