@@ -489,8 +489,8 @@ Friend Class IntegratedScheduleVariance
             writestring.PrintEVpercent(myDataType, True, 0, calc.lastperiod, destreport.Cells(currentrow + 3, dateStartColumn))
             destreport.Cells(currentrow + 4, 15).Value = "SPI"
             writestring.PrintSPI(myDataType, True, 0, calc.lastperiod, destreport.Cells(currentrow + 4, dateStartColumn))
-            destreport.Cells(currentrow + 4, 15).Value = "SPI(t)"
-            writestring.PrintSPIt(myDataType, True, 0, calc.lastperiod, destreport.Cells(currentrow + 4, dateStartColumn))
+            destreport.Cells(currentrow + 5, 15).Value = "SPI(t)"
+            writestring.PrintSPIt(myDataType, True, 0, calc.lastperiod, destreport.Cells(currentrow + 5, dateStartColumn))
 
             destreport.Cells(currentrow + 5, 15).EntireColumn.AutoFit()
 
@@ -511,7 +511,7 @@ Friend Class IntegratedScheduleVariance
 
             For counter = 0 To reportgraph
                 ' draw a box around all graph rows in the column
-                For row = row1 + 3 To row1 + 7
+                For row = row1 + 3 To row1 + 8
                     destreport.Cells(row, dateStartColumn + counter).BorderAround(Excel.XlLineStyle.xlContinuous,
                                    Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                 Next
