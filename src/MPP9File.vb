@@ -625,7 +625,7 @@ Class MPP9File
                             entryValueString = entryValueData.ReadUnicodeString()
 
                             ' Entries are numbered from 0 in the order they are stored.
-                            addCustomValue(textFieldNumber, innerIndex, entryDescString, entryValueString)
+                            addCustomValue(textFieldNumber, innerIndex, entryValueString, entryDescString)
 
                             innerIndex += 1
                         Loop
