@@ -190,6 +190,29 @@ Friend MustInherit Class MPPFileBase
                 Next
             End If
         Next
+
+        ' Tasks still open at the end of the list close here in the same way.
+        While rollupstack.Count > 0
+            task = rollupstack.Pop
+
+            If task.isZeroTask = False Then
+                For Each ptask In rollupstack
+                    ptask.BAC -= task.BAC
+                    ptask.BAC2 -= task.BAC2
+                    ptask.EAC -= task.EAC
+                    ptask.SP -= task.SP
+                    ptask.BACW -= task.BACW
+                    ptask.BACW2 -= task.BACW2
+                    ptask.EACW -= task.EACW
+
+                    If resources = False Then
+                        ptask.BACQ -= task.BACQ
+                        ptask.BACQ2 -= task.BACQ2
+                        ptask.EACQ -= task.EACQ
+                    End If
+                Next
+            End If
+        End While
     End Sub
 
     Sub New()
