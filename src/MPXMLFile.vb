@@ -722,8 +722,9 @@ Friend Class MPXMLFile
         Dim value As Double = 0.0
         Dim clone As XPathNavigator = NodeIter.Current.Clone
         If clone.MoveToChild(field, "http://schemas.microsoft.com/project") Then
-            If IsNumeric(clone.Value) Then
-                value = CDbl(clone.Value)
+            Dim parsed As Double
+            If Double.TryParse(clone.Value, System.Globalization.NumberStyles.Float Or System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture, parsed) Then
+                value = parsed
             Else
                 Return 0
             End If
@@ -890,6 +891,26 @@ Friend Class MPXMLFile
                 Next
             End If
         Next
+
+        While stack.Count > 0
+            zerotask = stack.Pop
+            If (zerotask.isZeroTask = False) Then
+                For Each CurrentSummary In stack
+                    CurrentSummary.BAC -= zerotask.BAC
+                    CurrentSummary.BAC2 -= zerotask.BAC2
+                    CurrentSummary.EAC -= zerotask.EAC
+                    CurrentSummary.SP -= zerotask.SP
+                    CurrentSummary.BACW -= zerotask.BACW
+                    CurrentSummary.BACW2 -= zerotask.BACW2
+                    CurrentSummary.EACW -= zerotask.EACW
+                    If resources = False Then
+                        CurrentSummary.BACQ -= zerotask.BACQ
+                        CurrentSummary.BACQ2 -= zerotask.BACQ2
+                        CurrentSummary.EACQ -= zerotask.EACQ
+                    End If
+                Next
+            End If
+        End While
 
 
         ' Removes zero summaries that have no assignments. Every other task becomes a level-1

@@ -51,15 +51,15 @@ Public Class PrimaveraXMLimporter
         table = NewTable("RSRC", "rsrc_id", "rsrc_short_name", "rsrc_name", "rsrc_type", "unit_id", "ot_flag", "ot_factor")
         For Each node As XmlNode In doc.GetElementsByTagName("Resource")
             AddRow(table, Value(node, "ObjectId"), Value(node, "Id"), Value(node, "Name"), XerCode(Value(node, "ResourceType")), "", _
-                   XerCode(Value(node, "IsOvertimeAllowed")), Value(node, "OvertimeFactor"))
+                   XerCode(Value(node, "IsOvertimeAllowed")), Number(node, "OvertimeFactor"))
         Next
 
         table = NewTable("TASKRSRC", "task_id", "rsrc_id", "ot_factor", "cost_qty_link_flag", "cost_per_qty_source_type", "cost_per_qty", _
                          "target_qty", "act_reg_qty", "act_ot_qty", "remain_qty", "target_cost", "act_reg_cost", "act_ot_cost", "remain_cost", "acct_id", "role_id")
         For Each node As XmlNode In doc.GetElementsByTagName("ResourceAssignment")
-            AddRow(table, Value(node, "ActivityObjectId"), Value(node, "ResourceObjectId"), Value(node, "OvertimeFactor"), "", "", "", _
-                   Value(node, "PlannedUnits"), Value(node, "ActualRegularUnits"), Value(node, "ActualOvertimeUnits"), Value(node, "RemainingUnits"), _
-                   Value(node, "PlannedCost"), Value(node, "ActualRegularCost"), Value(node, "ActualOvertimeCost"), Value(node, "RemainingCost"), "", "")
+            AddRow(table, Value(node, "ActivityObjectId"), Value(node, "ResourceObjectId"), Number(node, "OvertimeFactor"), "", "", "", _
+                   Number(node, "PlannedUnits"), Number(node, "ActualRegularUnits"), Number(node, "ActualOvertimeUnits"), Number(node, "RemainingUnits"), _
+                   Number(node, "PlannedCost"), Number(node, "ActualRegularCost"), Number(node, "ActualOvertimeCost"), Number(node, "RemainingCost"), "", "")
         Next
     End Sub
 
@@ -69,6 +69,14 @@ Public Class PrimaveraXMLimporter
     Private Function Value(ByVal node As XmlNode, ByVal name As String) As String
         If node(name) Is Nothing Then Return ""
         Return node(name).InnerText
+    End Function
+
+    ''' <summary>
+    ''' A number of the file (dot decimals) as the tables' readers take it, in the user's locale.
+    ''' </summary>
+    Private Function Number(ByVal node As XmlNode, ByVal name As String) As String
+        If Value(node, name) = "" Then Return ""
+        Return CStr(Val(Value(node, name)))
     End Function
 
     ''' <summary>
