@@ -40,6 +40,7 @@ Public Class CSVImport
         ' it gets whatever importType the form holds at that moment.
         f.ShowDialog()
         DataInput.SetImportStrategy(f.importType)
+        f.Dispose()
         Return True
     End Function
 

@@ -300,6 +300,7 @@ Friend Class EVEImporterDriver
             SPx = Values.SP
             pctcomp = Values.pctComp
             matchResource = Values.MatchByResource
+            Values.Dispose()
 
             ' The file's status date changes only when a forecast or progress field is updated.
             ' Otherwise SetStatusDate just marks the date as handled.

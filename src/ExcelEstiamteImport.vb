@@ -51,6 +51,7 @@ Public Class ExcelEstiamteImport
         ' The sheet is taken from whatever the dialog returns, so the dialog's result is used as
         ' is.
         inputfile = workbook.Worksheets(selectSheetForm.getsheet)
+        selectSheetForm.Dispose()
 
         DataInput.SetImportStrategy(ImportStrategy.ImportEstimates)
 

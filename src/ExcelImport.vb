@@ -43,6 +43,7 @@ Public Class ExcelImport
         exceloptionsform.ShowDialog()
         inputfile = mywb.Worksheets.Item(exceloptionsform.getsheet())
         DataInput.SetImportStrategy(exceloptionsform.importType)
+        exceloptionsform.Dispose()
         Return True
 
     End Function

@@ -131,6 +131,7 @@ Public Class MPPImportClass
 
     Public Sub CloseFile() Implements IEveFileBasedImporter.CloseFile
         If projectFile IsNot Nothing Then projectFile.Dispose()
+        If options IsNot Nothing Then options.Dispose()
         System.GC.Collect()
     End Sub
 

@@ -32,6 +32,7 @@ Public Class MPXMLImportClass
         myform.ShowDialog()
         myutils.PostForm()
         options = myform.options
+        myform.Dispose()
         InputObject.SetImportStrategy(options.importtype)
 
         ' The two calls differ only in the eighth to tenth flags, which are True only when

@@ -198,7 +198,7 @@ Public Class PrimaveraXerImporter
         ' Of all the manual roll-up flags, only the last one is switched on.
         dataInput.SetManualRollup(False, False, False, False, False, False, False, False, False, False, False, False, False, False, True)
 
-        options.Close()
+        options.Dispose()
         Return True
     End Function
 
