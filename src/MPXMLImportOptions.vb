@@ -54,12 +54,12 @@ Partial Friend Class MPXMLImportOptions
             PctCompleteQType.SelectedIndex = 0
             PreNumberFieldRows = PreNumberFieldRows + 1
         Else
-            PctCompleteCType.SelectedIndex = oldPercentCindex
-            PctCompleteWType.SelectedIndex = oldPercentWindex
-            PctCompleteQType.SelectedIndex = oldPercentQindex
             PctCompleteCType.Items.RemoveAt(0)
             PctCompleteWType.Items.RemoveAt(0)
             PctCompleteQType.Items.RemoveAt(0)
+            PctCompleteCType.SelectedIndex = oldPercentCindex
+            PctCompleteWType.SelectedIndex = oldPercentWindex
+            PctCompleteQType.SelectedIndex = oldPercentQindex
             PreNumberFieldRows = PreNumberFieldRows - 1
         End If
 
