@@ -47,6 +47,10 @@ Class ManagementReserve
                 errors.AddError(New EVEError("The Management Reserve amount is invalid", EVEError.ErrorLevel.FatalError, ws, i, 2))
                 If errors.HasErrors() And Not options.continueOnError Then Return errors
             End If
+            If Not IsDate(ws.Cells(i, 1).value) Or Not IsNumeric(ws.Cells(i, 2).value) Then
+                i = i + 1
+                Continue Do
+            End If
 
             '                      process item into structure
             item = New ManagementReserveItem
