@@ -25,7 +25,7 @@ Friend Class MilestoneCollection
         errors.AddErrorList(ByProjectCA.LoadData(CASheet, 2, options))
         If errors.HasErrors And Not options.continueOnError Then Return errors
 
-        ' Because this entry sits in CAs, GetTwoItemList has to skip "All Projects" by name.
+        ' Because this entry sits in CAs, GetTwoItemList has to skip ByProjectCA.
         CAs.Add(ByProjectCA.CA, ByProjectCA)
 
         If CASheet.Cells(3, 1).Value Is Nothing Then
@@ -74,7 +74,10 @@ Friend Class MilestoneCollection
         CASheet.Cells(LastCARow, 1).Value = addApostrophe(Trim$(CA))
 
         Dim ki As New OBSInfo
-        ki.LoadData(CASheet, LastCARow, myOptions)
+        Dim loadErrors As ErrorList = ki.LoadData(CASheet, LastCARow, myOptions)
+        If loadErrors.HasErrors And Not myOptions.continueOnError Then
+            Throw New ApplicationException("The new Project row could not be loaded in MilestoneCollection.createNewCA")
+        End If
         CAs.Add(ki.CA, ki)
 
         Return ki
@@ -95,9 +98,9 @@ Friend Class MilestoneCollection
         vals(i) = siU
         i = i + 1
         For Each caAi In CAs.Values
-            ' Blank, "~*~" and "All Projects" are left out. "~*~" is already first in the list,
+            ' Blank, "~*~" and the row 2 all-projects entry are left out. "~*~" is already first in the list,
             ' with a blank value.
-            If caAi.CA = "" Or caAi.CA = "~*~" Or caAi.CA = "All Projects" Then
+            If caAi.CA = "" Or caAi.CA = "~*~" Or caAi Is ByProjectCA Then
 
             Else
                 siU = New CAtwoItemList(caAi.description, caAi.CA)
