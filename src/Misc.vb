@@ -909,6 +909,7 @@ Module Misc
         Next
         ' Display alerts are off so that each Delete runs without an Excel confirmation prompt.
         setDisplayAlerts(False)
+        Try
         If rcs.Count > 0 Then
             For Each sht In rcs.Values
                 Try
@@ -917,7 +918,9 @@ Module Misc
                 End Try
             Next
         End If
-        restoreDisplayAlerts()
+        Finally
+            restoreDisplayAlerts()
+        End Try
     End Sub
     ''' <summary>
     ''' Rows 1 to 4 are each merged across columns A to J, and their text is bold. Row 2 is written
