@@ -65,7 +65,7 @@ Friend Class OBSInfo
     Public Overridable Sub UpdateData()
         ' The name cell is only written when blank, so an existing name is never overwritten by a
         ' change in case or spacing.
-        If Trim$(CASheet.Cells(Myrow, 1).Value.ToString) = "" Then
+        If CASheet.Cells(Myrow, 1).Value Is Nothing OrElse Trim$(CASheet.Cells(Myrow, 1).Value.ToString) = "" Then
 
             CASheet.Cells(Myrow, 1).Value = addApostrophe(Trim$(CA))
         End If
