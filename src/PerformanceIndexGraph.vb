@@ -128,8 +128,8 @@ Class PerformanceIndexGraph
       DestSheet.Cells(CurrentRow + 1, HeadingCol).Value = indexname & " (Estimated)"
       Calc.PrintCPI(items.dataType, False, StartPeriod, Calc.statusPeriod, DestSheet.Cells(CurrentRow, DataStartCol))
       Calc.PrintCPI(items.dataType, False, Calc.statusPeriod, EndPeriod, DestSheet.Cells(CurrentRow + 1, statusoffset + DataStartCol))
-      ls = AddPreStatusRangeToChart(DataStartCol, CurrentRow, DataStartCol, endoffset + 1, indexname, LineColours.SPI_L)
-      AddPostStatusRangeToChart(DataStartCol, CurrentRow + 1, DataStartCol, endoffset + 1, indexname, LineColours.SPI_L, ls)
+      ls = AddPreStatusRangeToChart(DataStartCol, CurrentRow, DataStartCol, endoffset + 1, indexname, LineColours.CPI_L)
+      AddPostStatusRangeToChart(DataStartCol, CurrentRow + 1, DataStartCol, endoffset + 1, indexname, LineColours.CPI_L, ls)
       CurrentRow += 2
     End If
 
