@@ -154,6 +154,8 @@ Partial Friend Class PeriodDataBase
     End Property
     Public Overridable ReadOnly Property HaveACOMdate() As Boolean
         Get
+            If additionalinfo Is Nothing Then Return False
+            If Not TypeOf additionalinfo Is CAInfo Then Return False
             Return CType(additionalinfo, CAInfo)(getCalc().CalculationType.getLastDateForPeriod(getCalc().StartDate(), getCalc().statusPeriod()))
         End Get
     End Property
@@ -610,8 +612,10 @@ Partial Friend Class PeriodDataBase
     ''' </summary>
     Protected ReadOnly Property BACWeight(ByVal period As Integer, ByVal datatype As valueType, ByVal total As PeriodDataBase) As Double
         Get
-
-            Return BAC(period, datatype) / total.BAC(period, datatype)
+            Dim val As Double
+            val = total.BAC(period, datatype)
+            If Misc.isZero(val) Then Return 0
+            Return BAC(period, datatype) / val
         End Get
     End Property
     ''' <summary>
@@ -619,6 +623,7 @@ Partial Friend Class PeriodDataBase
     ''' </summary>
     Protected ReadOnly Property EACWeight(ByVal period As Integer, ByVal datatype As valueType, ByVal total As PeriodDataBase) As Double
         Get
+            If Misc.isZero(total.EAC(period, datatype)) Then Return 0
             Return EAC(period, datatype) / total.EAC(period, datatype)
         End Get
     End Property
