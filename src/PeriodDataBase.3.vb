@@ -187,7 +187,7 @@ Partial Class PeriodDataBase
     End Function
     Private Function IEACtDate(ByVal period As Integer, ByVal datatype As valueType, ByVal early As Boolean) As Date
         ' IEACt is an inclusive day count, so one is subtracted when converting it to a date.
-        IEACtDate = DateAdd(DateInterval.Day, IEACt(period, datatype, early) - 1, SS(early, datatype))
+        IEACtDate = DateAdd(DateInterval.Day, IEACt(period, datatype, early) - 1, BS(datatype))
     End Function
     ''' <summary>
     ''' Forecast duration in days from SS. A finish before the calculation start keeps the plan. A
