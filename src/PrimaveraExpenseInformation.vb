@@ -172,8 +172,9 @@ End Sub
     End Property
     Public Property CostAccountCode() As String
         Get
-            ' An explicitly set code wins. Otherwise CostAccount must not be Nothing.
+            ' An explicitly set code wins. Otherwise the cost account code, or "" without one.
             If haveCACode Then Return CACode
+            If CostAccount Is Nothing Then Return ""
             Return CostAccount.code
 
         End Get
