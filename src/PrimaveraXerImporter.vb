@@ -73,6 +73,7 @@ Public Class PrimaveraXerImporter
         '%F Field names
         '%R data record
         '%E end of table name
+        Try
         fields = parser.ReadFields()
 
         ' The first line of the file was already read and discarded before this loop, so the loop
@@ -98,8 +99,9 @@ Public Class PrimaveraXerImporter
                     'this is just the normal data in the column.
             End Select
         Loop
-
-        parser.close()
+        Finally
+            parser.close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -252,6 +254,7 @@ Public Class PrimaveraXerImporter
             End If
             ' A duplicate proj_id makes Add throw ArgumentException.
             projectDict.Add(pinfo.projectID, pinfo)
+            TaskCodeDict.Add(pinfo.projectID, New Dictionary(Of String, PrimaveraTaskInformation))
         Next
 
         For Each row In PrimaveraData.getTable("PROJWBS").rows
@@ -338,7 +341,7 @@ Public Class PrimaveraXerImporter
                     ElseIf Trim(row.Getvalue("late_start_date")) <> "" Then
                         taskInfo.latestart = CDate(row.Getvalue("late_start_date")).Date
                     Else
-                        taskInfo.latestart = taskInfo.EarlyFinish
+                        taskInfo.latestart = taskInfo.EarlyStart
                     End If
                     If Trim(row.Getvalue("rem_late_end_date")) <> "" Then
                         taskInfo.latefinish = CDate(row.Getvalue("rem_late_end_date")).Date
@@ -639,14 +642,14 @@ Public Class PrimaveraXerImporter
                     End If
                 End If
                 If expenseInfo.isActive And (PercentWType = PrimeveraPercent.PercentTypes.Cost Or PercentWType = PrimeveraPercent.PercentTypes.Task And expenseInfo.PercentCalcType = PrimeveraPercent.PercentTypes.Cost) Then
-                    If expenseInfo.EACW = 0 Then
+                    If expenseInfo.EAC = 0 Then
                         expenseInfo.percentW = 1
                     Else
                         expenseInfo.percentW = MyCDbl(row.Getvalue("act_cost")) / expenseInfo.EAC
                     End If
                 End If
                 If expenseInfo.isActive And (PercentQType = PrimeveraPercent.PercentTypes.Cost Or PercentQType = PrimeveraPercent.PercentTypes.Task And expenseInfo.PercentCalcType = PrimeveraPercent.PercentTypes.Cost) Then
-                    If expenseInfo.EACQ = 0 Then
+                    If expenseInfo.EAC = 0 Then
                         expenseInfo.percentQ = 1
                     Else
                         expenseInfo.percentQ = MyCDbl(row.Getvalue("act_cost")) / expenseInfo.EAC
@@ -667,7 +670,7 @@ Public Class PrimaveraXerImporter
                     If expenseInfo.EACQ = 0 Then
                         expenseInfo.percentQ = 1
                     Else
-                        expenseInfo.percentQ = (MyCDbl(row.Getvalue("act_cost")) + MyCDbl(row.Getvalue("remain_cost"))) / MyCDbl(row.getvalue("cost_per_qty")) / expenseInfo.EACQ
+                        expenseInfo.percentQ = MyCDbl(row.Getvalue("act_cost")) / MyCDbl(row.getvalue("cost_per_qty")) / expenseInfo.EACQ
                     End If
                 End If
 
@@ -916,7 +919,7 @@ Public Class PrimaveraXerImporter
                 End If
 
                 If assignmentinfo.isActive And (PercentWType = PrimeveraPercent.PercentTypes.Cost Or PercentWType = PrimeveraPercent.PercentTypes.Task And assignmentinfo.PercentCalcType = PrimeveraPercent.PercentTypes.Cost) Then
-                    If assignmentinfo.EACW = 0 Then
+                    If assignmentinfo.EAC = 0 Then
                         assignmentinfo.percentW = 1
                     Else
                         assignmentinfo.percentW = (assignmentinfo.ActualOvertimeCost + assignmentinfo.ActualRegularCost) / assignmentinfo.EAC
@@ -924,7 +927,7 @@ Public Class PrimaveraXerImporter
                 End If
 
                 If assignmentinfo.isActive And (PercentQType = PrimeveraPercent.PercentTypes.Cost Or PercentQType = PrimeveraPercent.PercentTypes.Task And assignmentinfo.PercentCalcType = PrimeveraPercent.PercentTypes.Cost) Then
-                    If assignmentinfo.EACQ = 0 Then
+                    If assignmentinfo.EAC = 0 Then
                         assignmentinfo.percentQ = 1
                     Else
                         assignmentinfo.percentQ = (assignmentinfo.ActualOvertimeCost + assignmentinfo.ActualRegularCost) / assignmentinfo.EAC
@@ -1001,9 +1004,8 @@ Public Class PrimaveraXerImporter
         ' other project is still parsed but never output.
         For Each pinfo In projectDict.Values
             If BaselineProjectList.ContainsKey(pinfo.projectID) Then
-                ' This throws KeyNotFoundException when a selected project has no TASK rows,
-                ' because TaskCodeDict only gets an entry for a project once one of its tasks is
-                ' read.
+                ' TaskCodeDict has an entry for every project read from PROJECT, so a project
+                ' with no TASK rows simply has no tasks to merge.
                 For Each taskInfo In TaskCodeDict(pinfo.projectID).Values
                     ' -1 means no baseline project was chosen. MergeBaseline still runs with
                     ' Nothing so that every task of the project goes through the merge.
