@@ -285,7 +285,7 @@ Friend Class ProductivityGraph
             calc.printEVbyEVrp(valueType.typeWork, valueType.typeQty, True, i, i, destgraphsheet.Cells(9 + i, 3))
             calc.printACbyACrp(valueType.typeWork, valueType.typeQty, True, i, i, destgraphsheet.Cells(9 + i, 4))
             calc.printACbyEVrp(valueType.typeWork, valueType.typeQty, True, i, i, destgraphsheet.Cells(9 + i, 5))
-            If CAInf IsNot Nothing Then
+            If CAInf IsNot Nothing AndAlso CAInf.avgQW <> 0 Then
                 ' Work per quantity is taken as the inverse of the quantity-per-work average. For
                 ' example, avgQW = 4 gives 0.25.
                 destgraphsheet.Cells(9 + i, 6).Value = 1 / CAInf.avgQW
