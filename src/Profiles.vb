@@ -128,7 +128,7 @@ Friend Class Profiles
         Dim profileNames As System.Collections.Specialized.StringCollection
         profileNames = loadProfileNames()
         ' Removal is by exact text, and names in the stored list are lower case.
-        profileNames.Remove(myprofileid.shortName)
+        profileNames.Remove(LCase(Trim(myprofileid.shortName)))
         ' The whole list is rewritten, not just the removed entry.
         saveprofilenames(profileNames)
 
@@ -160,6 +160,10 @@ Friend Class Profiles
             Throw New System.ApplicationException("Attempt to save a builtin profile")
         End If
 
+        If newprofile.Name = "" Or newprofile.shortName = "" Then
+            Throw New System.ApplicationException("Attempt to save a profile with no name")
+        End If
+
         ' A name not yet listed is appended to the stored list so loadProfileNames will find it.
         If Not profileExists(newprofile.shortName) Then
             'This is a new profile - add it to the list 
@@ -167,10 +171,6 @@ Friend Class Profiles
             profileNames = loadProfileNames()
             profileNames.Add(newprofile.shortName)
             saveprofilenames(profileNames)
-        End If
-
-        If newprofile.Name = "" Or newprofile.shortName = "" Then
-            Throw New System.ApplicationException("Attempt to save a profile with no name")
         End If
 
         Dim profileid As String
@@ -292,17 +292,17 @@ Friend Class Profiles
 
             ' A missing value key reads as -1 and a missing long name as an empty string.
             result = New profile(profileid, _
-                GetSetting("EVEngine", "Profiles", profileName & "_name", ""), _
-                GetSetting("EVEngine", "Profiles", profileName & "_0", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_1", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_2", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_3", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_4", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_5", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_6", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_7", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_8", -1), _
-                GetSetting("EVEngine", "Profiles", profileName & "_9", -1), profile.ProfileType.ProfileUser)
+                GetSetting("EVEngine", "Profiles", profileid & "_name", ""), _
+                GetSetting("EVEngine", "Profiles", profileid & "_0", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_1", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_2", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_3", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_4", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_5", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_6", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_7", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_8", -1), _
+                GetSetting("EVEngine", "Profiles", profileid & "_9", -1), profile.ProfileType.ProfileUser)
 
             Return result
         End If
@@ -311,8 +311,7 @@ Friend Class Profiles
 
     ''' <summary>
     ''' Joins the names with "!" and drops the trailing delimiter, e.g. "a","b" gives "a!b!" and
-    ''' then "a!b". With an empty collection the length passed to Left is -1, which Left rejects
-    ''' with an error.
+    ''' then "a!b". With an empty collection the list is saved as an empty string.
     ''' </summary>
     Private Sub saveprofilenames(ByVal profileCollection As System.Collections.Specialized.StringCollection)
         Dim name As String
@@ -320,7 +319,7 @@ Friend Class Profiles
         For Each name In profileCollection
             profilelist = profilelist & name & "!"
         Next
-        profilelist = Left(profilelist, Len(profilelist) - 1)
+        If profilelist <> "" Then profilelist = Left(profilelist, Len(profilelist) - 1)
         SaveSetting("EVEngine", "Profiles", "ProfileList", profilelist)
     End Sub
 
