@@ -130,7 +130,7 @@ Friend Class ProjectCollection
 
         For Each currentCA In CAs.Values
             ' Entries with these codes are left out; the unspecified one has already been added.
-            If currentCA.CA = "" Or currentCA.CA = "~*~" Or currentCA.CA = "All Projects" Then
+            If currentCA.CA = "" Or currentCA.CA = "~*~" Or currentCA.CA = "All Projects" Or currentCA Is ByProjectCA Then
             Else
                 Dim ThisCAItemList As New CAtwoItemList(currentCA.description, currentCA.CA)
                 ThisCAItemList.UnspecifiedAsBlank = True
