@@ -296,7 +296,7 @@ Class ProjectControlSheet : Inherits PeriodReportBase
         Misc.FormatWorkRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.ETCWnew), DestSheet.Cells.Item(CurrentRow, Control1Cols.ETCWnew)))
         Misc.FormatWorkRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.EACWnew), DestSheet.Cells.Item(CurrentRow, Control1Cols.EACWnew)))
         Misc.FormatQtyRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.EVQ), DestSheet.Cells.Item(CurrentRow, Control1Cols.EVQ)))
-        Misc.FormatWorkRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.BACQ2), DestSheet.Cells.Item(CurrentRow, Control1Cols.BACQ2)))
+        Misc.FormatQtyRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.BACQ2), DestSheet.Cells.Item(CurrentRow, Control1Cols.BACQ2)))
         Misc.formatPercentRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.ACQPercentComp), DestSheet.Cells.Item(CurrentRow, Control1Cols.ACQPercentComp)))
         Misc.FormatQtyRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.EACQ), DestSheet.Cells.Item(CurrentRow, Control1Cols.EACQ)))
         Misc.FormatQtyRange(DestSheet.Range(DestSheet.Cells(1, Control1Cols.CPIQ), DestSheet.Cells.Item(CurrentRow, Control1Cols.CPIQ)))
