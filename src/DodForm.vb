@@ -304,10 +304,12 @@ Friend Class DodForm
         DoDReportPeriodSelector.ShowDialog()
 
         If DoDReportPeriodSelector.DialogResult = System.Windows.Forms.DialogResult.Cancel Then
+            DoDReportPeriodSelector.Dispose()
             Exit Sub
         Else
             options = DoDReportPeriodSelector.Options
         End If
+        DoDReportPeriodSelector.Dispose()
         DoDReportPeriodSelector = Nothing
         ' Reloads the project so the new options take effect.
         recalculate()

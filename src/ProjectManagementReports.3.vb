@@ -121,9 +121,13 @@ Partial Class ProjectManagementReports
         dlg.Options = options
         dlg.ShowDialog()
         ' A cancelled dialog leaves options unchanged and skips the recalculation.
-        If dlg.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If dlg.DialogResult = System.Windows.Forms.DialogResult.Cancel Then
+            dlg.Dispose()
+            Exit Sub
+        End If
 
         options = dlg.Options
+        dlg.Dispose()
         dlg = Nothing
         recalculate()
     End Sub

@@ -104,8 +104,12 @@ Partial Friend Class frmCrossTab
     Private Sub CmdReportOptions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdReportOptions.Click
         Dim dlg As New ReportOptions(tmpCalc)
         dlg.Options = Options
-        If dlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If dlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            dlg.Dispose()
+            Exit Sub
+        End If
         Options = dlg.Options
+        dlg.Dispose()
         recalculate()
     End Sub
 
