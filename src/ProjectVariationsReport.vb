@@ -240,6 +240,9 @@ Friend Class ProjectVariationsReport
 
 			End If
 			start = start + 1
+			If myReportOptions.UID Then
+				start = start + 1
+			End If
 			If myReportOptions.level Then
 				start = start + 1
 			End If
@@ -664,6 +667,10 @@ Friend Class ProjectVariationsReport
 
 			DestSheet.Cells(CurrentRow, start).Value = ("Deleted Tasks")
 			start = start + 1
+
+			If myReportOptions.UID Then
+				start = start + 1
+			End If
 
 			If myReportOptions.level Then
 				start = start + 1
