@@ -6,7 +6,7 @@ Friend Class ReadControlsSheet
     End Function
     Public Function IsUpToDate(ByVal currentsheet As Excel.Worksheet) As Boolean
         ' Both header texts must match exactly, or the sheet is treated as out of date.
-        Return (currentsheet.Cells(1, common.Control1Cols.ETCnew).Value.ToString = "ETC'") And (currentsheet.Cells(1, common.Control1Cols.User2).Value.ToString = "Userdefined 2")
+        Return (CStr(currentsheet.Cells(1, common.Control1Cols.ETCnew).Value) = "ETC'") And (CStr(currentsheet.Cells(1, common.Control1Cols.User2).Value) = "Userdefined 2")
     End Function
     Public Function hasScheduleOfRates(ByVal currentsheet As Excel.Worksheet) As Boolean
         Return Not ((currentsheet.Cells(1, common.Control2Cols.BACRate).Value) Is Nothing)
