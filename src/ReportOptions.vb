@@ -257,7 +257,7 @@ Friend Class ReportOptions
     ''' </summary>
     Private Property FilterCriticalPath() As Integer
         Get
-            If UseCriticalPath.Checked Then
+            If UseCriticalPath.Checked AndAlso IsNumeric(CriticalFloat.Text) Then
                 Return CInt(CriticalFloat.Text)
 
             Else
@@ -802,7 +802,7 @@ Friend Class ReportOptions
             MidrollupStart.Enabled = False
             MidrollupEnd.Enabled = False
             If IsNumeric(StartRollupEnd.Text) Then
-                rollupstart = Integer.Parse(StartRollupEnd.Text)
+                rollupstart = CInt(StartRollupEnd.Text)
                 If rollupstart <= 0 Then
                     StartRollupEnd.Text = ""
                     worked = False
@@ -825,7 +825,7 @@ Friend Class ReportOptions
             MidrollupEnd.Enabled = False
 
             If IsNumeric(EndRollupStart.Text) Then
-                rollupstart = Integer.Parse(EndRollupStart.Text)
+                rollupstart = CInt(EndRollupStart.Text)
                 If rollupstart <= 0 Then
                     EndRollupStart.Text = ""
                     worked = False
@@ -846,7 +846,7 @@ Friend Class ReportOptions
             MidrollupEnd.Enabled = True
 
             If IsNumeric(MidrollupStart.Text) Then
-                rollupstart = Integer.Parse(MidrollupStart.Text)
+                rollupstart = CInt(MidrollupStart.Text)
                 If rollupstart <= 0 Then
                     MidrollupStart.Text = ""
                     worked = False
@@ -860,7 +860,7 @@ Friend Class ReportOptions
                 End If
             End If
             If IsNumeric(MidrollupEnd.Text) Then
-                rollupEnd = Integer.Parse(MidrollupEnd.Text)
+                rollupEnd = CInt(MidrollupEnd.Text)
                 If rollupEnd <= 0 Then
                     MidrollupEnd.Text = ""
                     worked = False
