@@ -710,8 +710,8 @@ Module ReportsModule
     End Sub
 
     ''' <summary>
-    ''' Unlike the IRG and SVIRG feeders, there is no presence check here, so every checked control
-    ''' account must be a key in CACollection.
+    ''' Like the IRG and SVIRG feeders, checked control accounts missing from CACollection are
+    ''' skipped.
     ''' </summary>
     Sub performCHGCAReports(ByRef reportForm As frmCrossTab, _
                             ByRef report As CombinedHistogram, _
@@ -721,7 +721,9 @@ Module ReportsModule
         If report.errorStop Then Exit Sub
 
         For Each listItem In reportForm.CHGCAListbox.CheckedItems
-            report.addTask(CACollection(CStr(listItem.Value)))
+            If CACollection.ContainsKey(CStr(listItem.Value)) Then
+                report.addTask(CACollection(CStr(listItem.Value)))
+            End If
         Next
 
     End Sub
