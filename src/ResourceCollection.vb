@@ -106,6 +106,7 @@ Friend Class ResourceCollection
         On Error Resume Next
         getCADetails = CType(CAs(CA), ResourceInfo)
         If Err.Number <> 0 Then
+            On Error GoTo 0
             getCADetails = createNewCA(CA)
         End If
         On Error GoTo 0
@@ -122,6 +123,7 @@ Friend Class ResourceCollection
         ' Same lookup as getCADetails, but returns the ResourceInfo type.
         getRealResourceDetails = CAs(CA)
         If Err.Number <> 0 Then
+            On Error GoTo 0
             getRealResourceDetails = createNewCA(CA)
         End If
         On Error GoTo 0
@@ -133,6 +135,9 @@ Friend Class ResourceCollection
             ' Blank names are mapped to "~*~" by the callers, so they never reach here.
             Throw New System.ApplicationException("Attempt to create an unspecified CA in CACollection.createNewCA")
         Else
+            If CAs.ContainsKey(Trim(CA)) Then
+                Return CAs(Trim(CA))
+            End If
             LastCARow = LastCARow + 1
             CASheet.Cells(LastCARow, 1).Value() = Utils.addApostrophe(Trim(CA))
             ' ResourceInfo rather than OBSInfo, so that the lookups above can cast the entry back.
