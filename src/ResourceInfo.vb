@@ -86,7 +86,7 @@ Friend Class ResourceInfo
         ElseIf Trim(tempStr) = "" Then
             Rate = 0
         Else
-            myErrors.AddError(New EVEError("Resource Rate must be either blank, or a number.", EVEError.ErrorLevel.FatalError, mySheet, row, 4))
+            myErrors.AddError(New EVEError("Resource Rate must be either blank, or a number.", EVEError.ErrorLevel.FatalError, mySheet, row, 6))
             If myErrors.HasErrors And (Not options.continueOnError) Then
                 Return myErrors
             End If
@@ -111,7 +111,7 @@ Friend Class ResourceInfo
         ElseIf Trim(tempStr) = "" Then
             SPRate = 0
         Else
-            myErrors.AddError(New EVEError("Resource SP Rate must be either blank, or a number.", EVEError.ErrorLevel.FatalError, mySheet, row, 4))
+            myErrors.AddError(New EVEError("Resource SP Rate must be either blank, or a number.", EVEError.ErrorLevel.FatalError, mySheet, row, 7))
             If myErrors.HasErrors And (Not options.continueOnError) Then
                 Return myErrors
             End If
