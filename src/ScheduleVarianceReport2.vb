@@ -174,11 +174,11 @@ ByVal destWB As Microsoft.Office.Interop.Excel.Workbook, ByVal myType As SVrepor
             actualDuration = destreport.Cells(currentrow, reportColumns.Duration).Value
         End If
         destreport.Cells(currentrow, reportColumns.AcutalDuration).Value = actualDuration
-        ' Nothing remains once the status date is on or after the end date. If it is on or before
+        ' Nothing remains once the status date is on or after the end date. If it is before
         ' the start date, the whole duration remains.
         If DateDiff(DateInterval.Day, calc.statusdate(), myTask.EndDate()) <= 0 Then
             destreport.Cells(currentrow, reportColumns.RemainingDuration).Value = 0
-        ElseIf DateDiff(DateInterval.Day, myTask.StartDate(), calc.statusdate()) <= 0 Then
+        ElseIf DateDiff(DateInterval.Day, myTask.StartDate(), calc.statusdate()) < 0 Then
             destreport.Cells(currentrow, reportColumns.RemainingDuration).Value = destreport.Cells(currentrow, reportColumns.Duration).Value
         Else
             destreport.Cells(currentrow, reportColumns.RemainingDuration).Value = destreport.Cells(currentrow, reportColumns.Duration).Value - destreport.Cells(currentrow, reportColumns.AcutalDuration).Value
