@@ -617,8 +617,8 @@ Friend Class SummaryReport
         End If
         If myReportItems.ProfitIndicies_L And Not myReportItems.Indicies_L Then
             toplevel.PrintAC(mydatatype, False, startPeriod, Calc.statusPeriod, DestSheet.Cells(row, DateStartCol))
-            DestSheet.Cells(row, 3).Value = strAC_L(valueType.typeCost)
-            DestSheet.Cells(row, 2).Value = strlAC_L(valueType.typeCost)
+            DestSheet.Cells(row, 3).Value = strAC_L(mydatatype)
+            DestSheet.Cells(row, 2).Value = strlAC_L(mydatatype)
             row = row + 1
             If Calc.statusPeriod < Calc.lastperiod Then
                 Dim tempRange As Microsoft.Office.Interop.Excel.Range
