@@ -42,6 +42,9 @@ Class TabPageInfoCollection
             addIfMissingPagesOfType(OutputValidWhenEnum.ValidWhenNoFilters)
             removePagesOfType(OutputValidWhenEnum.ValidWhenFilterEqualsCA)
         End If
+
+        'Return to the previously selected tabpage if it is still present
+        multipageAccessor.SetToActiveIfInPages(tabpageToGoTo)
     End Sub
     ''' --------------------------------------
     ''' <summary>Return a String literal based on the Enumeration </summary>
