@@ -52,6 +52,7 @@ Friend Class TaskDensityGraph
         For Each CAtext As String In options.CAList
             If Not taskdictionary.ContainsKey(CAtext) Then
                 MsgBox("Fail on " + CAtext)
+                Continue For
             End If
             currenttask = taskdictionary(CAtext)
             AddTaskToGraph(currenttask)
