@@ -273,7 +273,7 @@ Friend Class TimeDisplacementGraph
         ' One row per neighbouring pair, so n curves give n - 1 rows. With curves in rows 10, 11
         ' and 12, the rows hold =B10-B11 and =B11-B12, across every period column.
         For cs = rightCol To bottomrow - 1
-            destgraphsheet.Cells(currentrow, 1) = destgraphsheet.Cells(cs, 1).Value.ToString & " - " & destgraphsheet.Cells(cs + 1, 1).Value.ToString
+            destgraphsheet.Cells(currentrow, 1) = CStr(destgraphsheet.Cells(cs, 1).Value) & " - " & CStr(destgraphsheet.Cells(cs + 1, 1).Value)
             For theColumn = 0 To calc.lastperiod + 1
                 ' The cell gets a formula rather than a value, so the differences follow any later
                 ' edit to the curve rows.
