@@ -351,9 +351,9 @@ Module Utils
       Dim sh As Microsoft.Office.Interop.Excel.Worksheet
       Dim greatestNum, num As Integer
       greatestNum = 0
-      For Each sh In wb.Sheets
+      For Each sh In wb.Worksheets
          If Left(sh.Name, 5) = "Sheet" Then
-            num = Right(sh.Name, Len(sh.Name) - 5)
+            Integer.TryParse(Right(sh.Name, Len(sh.Name) - 5), System.Globalization.NumberStyles.None, System.Globalization.CultureInfo.InvariantCulture, num)
          End If
          If num > greatestNum Then
             greatestNum = num
@@ -371,7 +371,7 @@ Module Utils
       greatestNum = 0
       For Each tchart In wb.Charts
          If Left(tchart.Name, 5) = "Chart" Then
-            num = Right(tchart.Name, Len(tchart.Name) - 5)
+            Integer.TryParse(Right(tchart.Name, Len(tchart.Name) - 5), System.Globalization.NumberStyles.None, System.Globalization.CultureInfo.InvariantCulture, num)
          End If
          If num > greatestNum Then
             greatestNum = num
@@ -427,6 +427,7 @@ errtxt:
          End If
          Return Nothing
       End If
+      Err.Raise(Err.Number, Err.Source, Err.Description)
    End Function
 
    ''' <summary>
@@ -440,8 +441,11 @@ errtxt:
       For i = 1 To 9
          If WorksheetExists("Sheet" & i, wb) Then
             setDisplayAlerts(False)
-            CType(wb.Sheets("Sheet" & i), Microsoft.Office.Interop.Excel.Worksheet).Delete()
-            restoreDisplayAlerts()
+            Try
+               CType(wb.Sheets("Sheet" & i), Microsoft.Office.Interop.Excel.Worksheet).Delete()
+            Finally
+               restoreDisplayAlerts()
+            End Try
          End If
       Next
    End Sub
