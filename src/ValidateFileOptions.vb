@@ -78,8 +78,12 @@ Friend Class ValidateFileOptions
         rop = New ReportOptionsLite(r)
         rop.Options = options
         rop.ShowDialog()
-        If rop.DialogResult = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If rop.DialogResult = Windows.Forms.DialogResult.Cancel Then
+            rop.Dispose()
+            Exit Sub
+        End If
         options = rop.Options
+        rop.Dispose()
         rop = Nothing
     End Sub
 
