@@ -251,6 +251,7 @@ Friend Class evefile
 
         If WorksheetExists("EVE Historical Data", EVEBook) = True Then
             CType(EVEBook.Worksheets("EVE Historical Data"), Excel.Worksheet).Name = getBestName(EVEBook, "Old EVE Historical Data")
+            EVEHistoricalData = Nothing
         End If
 
     End Sub
@@ -450,7 +451,9 @@ Friend Class evefile
                         MsgBox("The server closed the connection. Please try again later")
 
                     Case WebExceptionStatus.ProtocolError
-                        If CType(ex.Response, HttpWebResponse).StatusCode = HttpStatusCode.NotFound Then
+                        If Not TypeOf ex.Response Is HttpWebResponse Then
+                            MsgBox("The server has returned the following error message:" & vbNewLine & ex.Message)
+                        ElseIf CType(ex.Response, HttpWebResponse).StatusCode = HttpStatusCode.NotFound Then
                             MsgBox("The address supplied does not point at a valid file. Please double check the address and try again")
                         Else
                             MsgBox("The web server has returned the following error message:" & vbNewLine & _
@@ -545,7 +548,9 @@ Friend Class evefile
                         MsgBox("The server closed the connection. Please try again later")
 
                     Case WebExceptionStatus.ProtocolError
-                        If CType(ex.Response, HttpWebResponse).StatusCode = HttpStatusCode.NotFound Then
+                        If Not TypeOf ex.Response Is HttpWebResponse Then
+                            MsgBox("The server has returned the following error message:" & vbNewLine & ex.Message)
+                        ElseIf CType(ex.Response, HttpWebResponse).StatusCode = HttpStatusCode.NotFound Then
                             MsgBox("The address supplied does not point at a valid file. Please double check the address and try again")
                         Else
                             MsgBox("The web server has returned the following error message:" & vbNewLine & _
@@ -571,7 +576,10 @@ Friend Class evefile
 
         myPluginDriver = PluginDriver.getSharePluginDriver
         myPluginImporter = myPluginDriver.getEstimateImporterForExtension(Path.GetExtension(filename))
-        myPluginImporter.OpenFile(filename, myImporterDriver, New EVEImporterUtils)
+        If Not myPluginImporter.OpenFile(filename, myImporterDriver, New EVEImporterUtils) Then
+            myPluginImporter.CloseFile()
+            Return False
+        End If
         myPluginImporter.ReadData()
         myPluginImporter.CloseFile()
 
@@ -589,7 +597,7 @@ Friend Class evefile
     ''' <remarks></remarks>
     Public Function openServerConnection(ByVal plugin As IEveServerBasedImporter) As Boolean
         ' Returns False without reading when the connection or the project open fails;
-        ' CloseConnection is called only after a read.
+        ' CloseConnection is called whenever the connection was made.
         Dim myImporterDriver As EVEImporterDriver
 
         myImporterDriver = New EVEImporterDriver(Me)
@@ -599,6 +607,7 @@ Friend Class evefile
         End If
 
         If Not plugin.openProject Then
+            plugin.CloseConnection()
             Return False
         End If
 
@@ -791,13 +800,13 @@ Friend Class evefile
         EVEActualDataSheet.Name = "EVE Raw Actuals Data"
         formatCells(EVEActualDataSheet.Columns(1), 32)
         formatCells(EVEActualDataSheet.Columns(2), 16)
-        formatdaterange(EVEActualDataSheet.Columns(3))
+        formatdaterange(EVEActualDataSheet.Columns(2))
         formatCells(EVEActualDataSheet.Columns(3), 64)
         formatcostrange(EVEActualDataSheet.Columns(3))
         formatCells(EVEActualDataSheet.Columns(4), 64)
-        FormatWorkRange(EVEActualDataSheet.Columns(3))
+        FormatWorkRange(EVEActualDataSheet.Columns(4))
         formatCells(EVEActualDataSheet.Columns(5), 64)
-        FormatQtyRange(EVEActualDataSheet.Columns(3))
+        FormatQtyRange(EVEActualDataSheet.Columns(5))
         formatCells(EVEActualDataSheet.Columns(6), 32)
         formatCells(EVEActualDataSheet.Columns(7), 32)
         formatCells(EVEActualDataSheet.Columns(8), 32)
@@ -1313,7 +1322,8 @@ Friend Class evefile
         ' An empty B1 marks a book from before version numbering; it is treated as version 1 after
         ' its CA columns are trimmed.
         If ControlSheet.Range("B1").Value Is Nothing Then
-            If Not EVECASheet Is Nothing Then
+            If WorksheetExists("CA Data", EVEBook) Then
+                EVECASheet = EVEBook.Worksheets("CA Data")
                 'remove the code and other columns of teh CA data sheet
                 dispalert = False
                 setDisplayAlerts(dispalert)
@@ -1335,11 +1345,15 @@ Friend Class evefile
         ' match so new books skip the chain.
         If CInt(ControlSheet.Range("B1").Value) = 1 Then
 
-            ' Each delete shifts the next column into position 4, so these three lines remove the
-            ' columns that stood at 4, 5 and 6.
-            EVECASheet.Columns(4).Delete()
-            EVECASheet.Columns(4).Delete()
-            EVECASheet.Columns(4).Delete()
+            If WorksheetExists("CA Data", EVEBook) Then
+                EVECASheet = EVEBook.Worksheets("CA Data")
+                ' Each delete shifts the next column into position 4, so these three lines remove the
+                ' columns that stood at 4, 5 and 6.
+                EVECASheet.Columns(4).Delete()
+                EVECASheet.Columns(4).Delete()
+                EVECASheet.Columns(4).Delete()
+                EVECASheet = Nothing
+            End If
 
             EVEData.Columns(19).Insert()
             EVEData.Cells(1, 19).Value = "Qty. Unit"
@@ -2208,9 +2222,9 @@ Friend Class evefile
             EVEEscalationSheet = Nothing
         End If
         If WorksheetExists("Management Reserve", EVEBook) Then
-            ' Unlike the other lookups, a missing Management Reserve sheet leaves this field as it
-            ' was.
             EVEManagementReserveSheet = EVEBook.Worksheets("Management Reserve")
+        Else
+            EVEManagementReserveSheet = Nothing
         End If
     End Sub
 
