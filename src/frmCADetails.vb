@@ -196,6 +196,9 @@ Friend Class frmCADetails
             postForm()
             If answer = vbYes Then
                 cmdSave_Click(cmdSave, New System.EventArgs)
+                If changed Then
+                    Exit Sub
+                End If
             End If
         End If
 
@@ -483,6 +486,7 @@ Friend Class frmCADetails
                 preForm()
                 MsgBox("The project in """ & CboFiles.SelectedItem & """ has errors.  Run ""Validate Project Data"" to identify the problem." & vbCrLf & "There are no valid project files open")
                 postForm()
+                restoreCursor()
                 Cancel = True
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Exit Sub
@@ -490,6 +494,7 @@ Friend Class frmCADetails
                 preForm()
                 MsgBox("The project in """ & CboFiles.SelectedItem & """ has errors.  Run ""Validate Project Data"" to identify the problem." & vbCrLf & "Removing this project form the list of active projects")
                 postForm()
+                restoreCursor()
                 ' After removing a bad workbook, a neighbour is selected. That raises this handler
                 ' again for the new book. If the removed item was last, the one before it is
                 ' picked.
