@@ -336,11 +336,14 @@ Friend Class frmCertificate
                 End If
             Else
                 chkUseActual.Enabled = ProjectHasActuals
+                If Not ProjectHasActuals Then chkUseActual.Checked = False
                 If chkContSheet.Checked And Not chkImport.Checked Then
                     chkByCA.Enabled = True
                 Else
                     chkByCA.Enabled = False
-                    chkByCA.Checked = False
+                    If Not chkImport.Checked Then
+                        chkByCA.Checked = False
+                    End If
                 End If
             End If
         Else
@@ -829,7 +832,7 @@ Friend Class frmCertificate
 
     Private Sub ChangePeriod_Click(sender As System.Object, e As System.EventArgs) Handles ChangePeriod.Click
         Dim dialogBox As New PeriodSelector
-        dialogBox.Calc = options.calculationtype
+        dialogBox.Calc = Period
         If dialogBox.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             dialogBox.Dispose()
             Exit Sub
