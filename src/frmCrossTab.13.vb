@@ -493,7 +493,7 @@ Partial Friend Class frmCrossTab
 
             ' Recurse into frames, group boxes and tab pages so nested controls are covered too.
             If c.HasChildren Then
-                disableControls(hasCost, hasWork, hasQuantity, hasSP, Me.Visible, c.Controls)
+                disableControls(hasCost, hasWork, hasQuantity, hasSP, visible, c.Controls)
             End If
         Next
 
