@@ -547,7 +547,7 @@ Partial Class frmCrossTab
         'chkWrkCVE
         '
         Me.chkWrkCVE.AutoSize = True
-        Me.chkWrkCVE.Cursor = System.Windows.Forms.Cursors.No
+        Me.chkWrkCVE.Cursor = System.Windows.Forms.Cursors.Default
         Me.chkWrkCVE.ForeColor = System.Drawing.SystemColors.ControlText
         Me.chkWrkCVE.Location = New System.Drawing.Point(16, 216)
         Me.chkWrkCVE.Name = "chkWrkCVE"
