@@ -288,6 +288,14 @@ Friend Class frmProfiles
         Exit Sub
       End If
 
+      If (InStr(txtShortName.Text, Chr(33)) <> 0) Or (InStr(txtShortName.Text, Chr(126)) <> 0) Or
+         (InStr(txtDescription.Text, Chr(33)) <> 0) Or (InStr(txtDescription.Text, Chr(126)) <> 0) Then
+        preForm()
+        MsgBox("Profiles cannot contain ! or ~.")
+        postForm()
+        Exit Sub
+      End If
+
       ' save the profile
       profilex.saveProfile(currentProfile)
 
@@ -339,7 +347,10 @@ Friend Class frmProfiles
       End If
 
       ' This reuses the save handler, which does not read its arguments.
-      If result = MsgBoxResult.Yes Then cmdSave_Click(Nothing, Nothing)
+      If result = MsgBoxResult.Yes Then
+        cmdSave_Click(Nothing, Nothing)
+        If changed Then e.Cancel = True
+      End If
 
     End If
 
