@@ -18,6 +18,7 @@ Friend Class frmSharepointURL
                     cboURL.Items.Add(regitem.ToString)
                 End If
             Next
+            rkey.Close()
         End If
         cboURL.AutoCompleteSource = AutoCompleteSource.CustomSource
         cboURL.AutoCompleteCustomSource = URLHistory
@@ -47,6 +48,7 @@ Friend Class frmSharepointURL
         End If
         ' Checked before ".xlsx" is appended, so a trailing slash is rejected rather than turned
         ' into "/.xlsx".
+        cboURL.Text = Trim$(cboURL.Text)
         If Strings.Right(cboURL.Text, 1) = "/" Then
             MsgBox("You have not supplied a valid URL. A URL can not end with a slash (/).")
             Me.DialogResult = System.Windows.Forms.DialogResult.None
@@ -81,6 +83,7 @@ Friend Class frmSharepointURL
         For j As Integer = i To 24
             RKey.SetValue("SharepointHistory" & j, "")
         Next
+        RKey.Close()
     End Sub
 
     Public Function URL() As String
