@@ -121,7 +121,9 @@ Friend Class DetailReportItems
                     Or P_E Or P_L _
                     Or PP_E Or PP_L _
                     Or EV_Indicies_E Or EV_Indicies_L _
-                    Or P_Indicies_E Or P_Indicies_L
+                    Or P_Indicies_E Or P_Indicies_L _
+                    Or ES_Indicies_E Or ES_Indicies_L _
+                    Or Averages
     End Function
     Public Overrides Sub FinaliseOptions()
 
