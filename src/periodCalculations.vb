@@ -201,9 +201,9 @@ Friend Class periodCalculations
                End If
             Case CalculationType.Quarterly
                If SpecialDay = -1 Then
-                  Return "Quarterly (End of " & MonthName(SpecialMonth, True) & ", " & MonthName(SpecialMonth + 3, True) & ", " & MonthName(SpecialMonth + 6, True) & ", " & MonthName(SpecialMonth + 9, True) & ")"
+                  Return "Quarterly (End of " & MonthName(SpecialMonth, True) & ", " & MonthName((SpecialMonth + 2) Mod 12 + 1, True) & ", " & MonthName((SpecialMonth + 5) Mod 12 + 1, True) & ", " & MonthName((SpecialMonth + 8) Mod 12 + 1, True) & ")"
                Else
-                  Return "Quarterly (" & SpecialDay & getSuffix(SpecialDay) & " of " & MonthName(SpecialMonth, True) & ", " & MonthName(SpecialMonth + 3, True) & ", " & MonthName(SpecialMonth + 6, True) & ", " & MonthName(SpecialMonth + 9, True) & ")"
+                  Return "Quarterly (" & SpecialDay & getSuffix(SpecialDay) & " of " & MonthName(SpecialMonth, True) & ", " & MonthName((SpecialMonth + 2) Mod 12 + 1, True) & ", " & MonthName((SpecialMonth + 5) Mod 12 + 1, True) & ", " & MonthName((SpecialMonth + 8) Mod 12 + 1, True) & ")"
                End If
             Case CalculationType.Monthly
                Return "Monthly (on the " & SpecialDay & getSuffix(SpecialDay) & ")"
