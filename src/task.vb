@@ -1181,7 +1181,7 @@ parentyesnextline2:
                 ErrorList.AddError(New EVEError("Level is not a numeric value", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 3))
                 If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList
             End If
-            temp = "1"
+            Level = 1
         Else
             Level = CInt(temp)
         End If
@@ -1254,11 +1254,11 @@ parentyesnextline2:
         End If
 
         If RealPercentCompleteW < 0 Then
-            ErrorList.AddError(New EVEError("Percent Complete Work value is less than zero", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 14))
+            ErrorList.AddError(New EVEError("Percent Complete Work value is less than zero", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 21))
             If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
             RealPercentCompleteW = 0
         ElseIf RealPercentCompleteW > 1.0001 Then
-            ErrorList.AddError(New EVEError("Percent Complete Work value is greater than 100", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 14))
+            ErrorList.AddError(New EVEError("Percent Complete Work value is greater than 100", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 21))
             If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
             RealPercentCompleteW = 1.0
         End If
@@ -1277,11 +1277,11 @@ parentyesnextline2:
         End If
 
         If RealPercentCompleteQ < 0 Then
-            ErrorList.AddError(New EVEError("Percent Complete Quantity value is less than zero", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 14))
+            ErrorList.AddError(New EVEError("Percent Complete Quantity value is less than zero", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 26))
             If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
             RealPercentCompleteQ = 0
         ElseIf RealPercentCompleteQ > 1.0001 Then
-            ErrorList.AddError(New EVEError("Percent Complete Quantity value is greater than 100", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 14))
+            ErrorList.AddError(New EVEError("Percent Complete Quantity value is greater than 100", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 26))
             If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
             RealPercentCompleteQ = 1.0
         End If
@@ -1546,8 +1546,6 @@ parentyesnextline2:
 
             updateBaselineStartDate(TempBaseStart, valueType.typeAll)
             updateBaselineEndDate(TempBaseEnd, valueType.typeAll)
-            updateBaseline2EndDate(TempBase2End, valueType.typeAll)
-            updateBaseline2StartDate(TempBase2Start, valueType.typeAll)
 
             'checks that the start date is not after the end date
             If TempBase2Start > TempBase2End Then
@@ -1562,6 +1560,8 @@ parentyesnextline2:
                 If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
                 TempBase2End = TempBase2Start
             End If
+            updateBaseline2EndDate(TempBase2End, valueType.typeAll)
+            updateBaseline2StartDate(TempBase2Start, valueType.typeAll)
 
             'now read in the late start date
             If InputData(currentrow, 12) Is Nothing Then
@@ -1643,7 +1643,7 @@ parentyesnextline2:
                 If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
                 CostVariation = 0
             Else
-                CostVariation = CalculateUnitsByType(CDbl(temp), options, valueType.typeCost)
+                CostVariation = CDbl(temp)
             End If
         End If
         CostVariation = CalculateUnitsByType(CostVariation, options, valueType.typeCost)
@@ -1658,7 +1658,7 @@ parentyesnextline2:
                 If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
                 SPVariation = 0
             Else
-                SPVariation = CalculateUnitsByType(CDbl(temp), options, valueType.typeCost)
+                SPVariation = CDbl(temp)
             End If
         End If
         SPVariation = CalculateUnitsByType(SPVariation, options, valueType.typeCost)
@@ -1673,7 +1673,7 @@ parentyesnextline2:
                 If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
                 WorkVariation = 0
             Else
-                WorkVariation = CalculateUnitsByType(CDbl(temp), options, valueType.typeWork)
+                WorkVariation = CDbl(temp)
             End If
         End If
         WorkVariation = CalculateUnitsByType(WorkVariation, options, valueType.typeWork)
@@ -1756,7 +1756,6 @@ parentyesnextline2:
         If options.IncludeUnaprovedVariances And Variation = VariationType.notApproved Then
             bacValue = bacValue + CostVariation
             BAC2Value = BAC2Value + CostVariation
-            spValue = spValue + SPVariation
         End If
 
         'now read in the eac value and insist that it is a number
@@ -1775,6 +1774,7 @@ parentyesnextline2:
             End If
         End If
         eacValue = CalculateUnitsByType(eacValue, options, valueType.typeCost)
+        eacOrig = eacValue
 
         'now read in the sp value and insist that it is a number
         If InputData(currentrow, 18) Is Nothing Then
@@ -1793,12 +1793,16 @@ parentyesnextline2:
                     spValue = CDec(temp)
                 Else
                     'We do the SP as BAC processing here rather than in code elsewhere
-                    bacValue = CDec(temp)
+                    bacValue = CalculateUnitsByType(CDbl(temp), options, valueType.typeCost)
+                    If options.IncludeUnaprovedVariances And Variation = VariationType.notApproved Then bacValue = bacValue + CostVariation
                     spValue = 0
                 End If
             End If
         End If
         spValue = CalculateUnitsByType(spValue, options, valueType.typeCost)
+        If options.IncludeUnaprovedVariances And Variation = VariationType.notApproved And Not options.SPasBAC Then
+            spValue = spValue + SPVariation
+        End If
 
         'now read in the Bacw value and insist that it is a number
         If InputData(currentrow, 22) Is Nothing Then
@@ -1910,6 +1914,7 @@ parentyesnextline2:
             End If
         End If
         eacqValue = CalculateUnitsByType(eacqValue, options, valueType.typeQty)
+        eacqOrig = eacqValue
 
         If InputData(currentrow, 31) Is Nothing Then
             QtyUnit = ""
@@ -2478,7 +2483,7 @@ parentyesnextline2:
 
     ''' <summary>
     ''' Accumulating form of PopulateCalculatedValues, used where several profile segments land in
-    ''' the same period. Its AllBaseline branch also writes BAC2 into the baseline 2 row.
+    ''' the same period. Its AllBaseline2 branch writes BAC2 into the baseline 2 row.
     ''' </summary>
     Private Sub addCalculatedValues(ByVal period As Integer, ByVal value As Double, ByVal dayFraction As Double, ByVal dataType As valueType, ByVal datafield As offsetConstantEnum, ByVal projTotals As ProjectTotals, ByVal CATasks As List(Of CATask))
         If datafield = offsetConstantEnum.AllEarly Then
@@ -2518,15 +2523,22 @@ parentyesnextline2:
         ElseIf datafield = offsetConstantEnum.AllBaseline Then
             If ((dataType And valueType.typeCost) > 0) Then
                 AddPeriodValue(period, (bacValue * dayFraction), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBACBaseline, projTotals, CATasks)
-                AddPeriodValue(period, (BAC2Value * dayFraction), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
                 AddPeriodValue(period, (spValue * dayFraction), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffSPBaseline, projTotals, CATasks)
             End If
             If ((dataType And valueType.typeWork) > 0) Then
                 AddPeriodValue(period, (bacwValue * dayFraction), valueType.typeWork, offsetConstantEnum.EVECalculatedRowOffBACBaseline, projTotals, CATasks)
-                AddPeriodValue(period, (BACW2value * dayFraction), valueType.typeWork, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
             End If
             If ((dataType And valueType.typeQty) > 0) Then
                 AddPeriodValue(period, (bacqValue * dayFraction), valueType.typeQty, offsetConstantEnum.EVECalculatedRowOffBACBaseline, projTotals, CATasks)
+            End If
+        ElseIf datafield = offsetConstantEnum.AllBaseline2 Then
+            If ((dataType And valueType.typeCost) > 0) Then
+                AddPeriodValue(period, (BAC2Value * dayFraction), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
+            End If
+            If ((dataType And valueType.typeWork) > 0) Then
+                AddPeriodValue(period, (BACW2value * dayFraction), valueType.typeWork, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
+            End If
+            If ((dataType And valueType.typeQty) > 0) Then
                 AddPeriodValue(period, (BACQ2value * dayFraction), valueType.typeQty, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
             End If
         Else
@@ -2575,17 +2587,18 @@ parentyesnextline2:
         ElseIf datafield = offsetConstantEnum.AllBaseline Then
             If ((dataType And valueType.typeCost) > 0) Then
                 AddPeriodValue(period, (bacValue * dayFraction * percent), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBACBaseline, projTotals, CATasks)
-                AddPeriodValue(period, (BAC2Value * dayFraction * percent), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
                 AddPeriodValue(period, (spValue * dayFraction * percent), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffSPBaseline, projTotals, CATasks)
             End If
             If ((dataType And valueType.typeWork) > 0) Then
                 AddPeriodValue(period, (bacwValue * dayFraction * percent), valueType.typeWork, offsetConstantEnum.EVECalculatedRowOffBACBaseline, projTotals, CATasks)
-                AddPeriodValue(period, (BACW2value * dayFraction * percent), valueType.typeWork, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
             End If
             If ((dataType And valueType.typeQty) > 0) Then
                 AddPeriodValue(period, (bacqValue * dayFraction * percent), valueType.typeQty, offsetConstantEnum.EVECalculatedRowOffBACBaseline, projTotals, CATasks)
-                AddPeriodValue(period, (BACQ2value * dayFraction * percent), valueType.typeQty, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
             End If
+        ElseIf datafield = offsetConstantEnum.AllBaseline2 Then
+            If ((dataType And valueType.typeCost) > 0) Then AddPeriodValue(period, (BAC2Value * dayFraction * percent), valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
+            If ((dataType And valueType.typeWork) > 0) Then AddPeriodValue(period, (BACW2value * dayFraction * percent), valueType.typeWork, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
+            If ((dataType And valueType.typeQty) > 0) Then AddPeriodValue(period, (BACQ2value * dayFraction * percent), valueType.typeQty, offsetConstantEnum.EVECalculatedRowOffBAC2Baseline2, projTotals, CATasks)
         End If
     End Sub
 
@@ -2975,7 +2988,7 @@ parentyesnextline2:
             If taskLastDays > childLastDays Then childLastDays = taskLastDays
 
             If progressBar IsNot Nothing Then
-                Dim tskProgress = (taskCount / progressTotalRows) * 100 / (100 - progressLoadDataPercent)
+                Dim tskProgress = (taskCount / progressTotalRows) * (100 - progressLoadDataPercent)
                 Dim percentage = CInt(tskProgress + progressLoadDataPercent)
                 progressBar.Value = percentage
             End If
@@ -3110,7 +3123,7 @@ parentyesnextline2:
         If hasQty = False And (dataType = valueType.typeQty) And Not isZero(value) Then myHasQty = True
         If hasSP = False And (DataField = offsetConstantEnum.EVECalculatedRowOffSPBaseline Or DataField = offsetConstantEnum.EVECalculatedRowOffSPEarly Or DataField = offsetConstantEnum.EVECalculatedRowOffSPLate) And Not isZero(value) Then myHasSP = True
 
-        PeriodTotals.adjustvalue(dataType, DataField, period, value)
+        If PeriodTotals IsNot ChildTotals Then PeriodTotals.adjustvalue(dataType, DataField, period, value)
         AddSummaryPeriodValue(period, value, dataType, DataField)
 
         If ProjTotals IsNot Nothing Then
