@@ -30,6 +30,9 @@ Public Class ProjectJobsTests
                         Assert.Null(ws.Cells(4, Inputcolumns.ColDescription + 1).Value)
                         Dim calc = Harness.Calculate(file)
                         Assert.Equal(#3/15/2024#, calc.ActualStatusDate)
+                        ' A CA's terms cell holding only a space counts as blank.
+                        file.CADataSheet.Cells(4, 9).Value = " "
+                        Harness.Calculate(file)
                     End Sub)
     End Sub
 End Class
