@@ -158,6 +158,11 @@ Public Class ManagementReportsTests
                         mr.Cells(2, 1).Value = #5/1/2024#
                         Dim errors = New Calculation().LoadData(file, New CalculationOptions With {.SupressCalculation = True}, Nothing, False)
                         Assert.Equal("The Management Reserve date is after the project end", errors.errors.Single().ErrorString)
+
+                        ' With continue-on-error a text date is reported, and the load goes on.
+                        mr.Cells(2, 1).Value = "mid-February"
+                        errors = New Calculation().LoadData(file, New CalculationOptions With {.SupressCalculation = True, .continueOnError = True}, Nothing, False)
+                        Assert.Equal("The Management Reserve Date is invalid", errors.errors.Single().ErrorString)
                     End Sub)
     End Sub
 
