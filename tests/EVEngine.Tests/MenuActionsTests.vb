@@ -518,6 +518,13 @@ Public Class MenuActionsTests
                         Dim file = SampleBook()
                         CreateControlsSheet(Harness.Calculate(file), False)
                         Dim ws As Excel.Worksheet = file.Workbook.Worksheets("Project Controls")
+                        ' A sheet without the newer heading is refused as out of date.
+                        ws.Cells(1, Control1Cols.User2).Value = Nothing
+                        Dim shown As New List(Of String)
+                        AnswerMessage(shown)
+                        Click("Update from Controls Sheet")
+                        Assert.Equal("This Project Controls Sheet was created by a previous version of EVE. Please delete the sheet and re-create it.", shown.Single())
+                        ws.Cells(1, Control1Cols.User2).Value = "Userdefined 2"
                         ws.Cells(3, Control1Cols.F).Value = 1.2
                         Dim ac = 0.25 * 3300, etc = 3300 - 0.25 * 3300
                         Click("Update from Controls Sheet")
