@@ -35,4 +35,22 @@ Public Class ProjectJobsTests
                         Harness.Calculate(file)
                     End Sub)
     End Sub
+
+    <Fact>
+    Public Sub UnapprovedVariationCountsOnceInThousands()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim ws = file.datasheet
+                        ws.Cells(2, 19).Value = 100 ' cost variation
+                        ws.Cells(2, 20).Value = 200 ' SP variation
+                        ws.Cells(2, 32).Value = "Not Approved"
+                        Dim options As New CalculationOptions
+                        options.CostUnits = UnitScale.Thousands
+                        options.IncludeUnaprovedVariances = True
+                        Dim calc = Harness.Calculate(file, options)
+                        Assert.Equal(4.1, calc.BAC(0, valueType.typeCost), 6)
+                        Assert.Equal(5.0, calc.SP(0), 6)
+                    End Sub)
+    End Sub
 End Class
