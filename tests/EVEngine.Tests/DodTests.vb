@@ -177,6 +177,18 @@ Public Class DodTests
                         Assert.Equal({"Design", "Build", "Total"}, Items(ws, 9))
                         AssertCostRow(ws, 9, FindTask(calc.head, "Design"))
                         AssertCostRow(ws, 11, calc)
+
+                        ' Format 1 with sell prices: the period SPSV (column 13) is ESP (8) - PSP (7)
+                        ' on the SUBTOTAL (19) and TOTAL (21) rows too.
+                        frm = DodRun(1)
+                        frm.GlobalReportOpts.DoD1Opts(valueType.typeCost).reportType = DOD1Type.EVR_E
+                        MenuActions.RunDod(frm, calc)
+                        ws = ExcelApp.ActiveWorkbook.Worksheets("CPR1")
+                        Assert.Equal("SPSV", ws.Cells(9, 13).Value)
+                        For Each r In {19, 21}
+                            Assert.NotEqual(0.0, Num(ws, r, 8) - Num(ws, r, 7))
+                            Assert.Equal(Num(ws, r, 8) - Num(ws, r, 7), Num(ws, r, 13), 6)
+                        Next
                     End Sub)
     End Sub
 
