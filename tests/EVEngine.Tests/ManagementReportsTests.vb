@@ -145,6 +145,10 @@ Public Class ManagementReportsTests
                         Dim frm = NewPMRForm()
                         frm.EnableManagementReserveGraph.Checked = True
                         frm.cstmrMGR.Checked = True
+                        ' And the cost management report with this period's PSP and the MR.
+                        frm.EnableCMR.Checked = True
+                        frm.chkSPcdrPSP.Checked = True
+                        frm.chkCSTcdrMres.Checked = True
                         PressOKUnshown(frm)
                         MenuActions.RunPMR(frm, Harness.Calculate(file))
                         Dim ws As Excel.Worksheet = ExcelApp.ActiveWorkbook.Worksheets("grMgmtRes")
@@ -153,6 +157,14 @@ Public Class ManagementReportsTests
                         For p = -1 To 3
                             Assert.Equal(If(p < 1, 0, 500), CDbl(ws.Cells(r, p + 3).Value), 6)
                         Next
+                        ' The reserve row's cumulative MR (the last MR column) sits under its heading.
+                        Dim cmr As Excel.Worksheet = ExcelApp.ActiveWorkbook.Worksheets("CMR")
+                        Dim mrCol = 0
+                        For c = 1 To 60
+                            If CStr(cmr.Cells(8, c).Value) = "MR" Then mrCol = c
+                        Next
+                        Dim reserveRow = Enumerable.Range(9, 30).First(Function(x) Enumerable.Range(1, 5).Any(Function(c) Trim(CStr(cmr.Cells(x, c).Value)) = "Management Reserve"))
+                        Assert.Equal(500.0, CDbl(cmr.Cells(reserveRow, mrCol).Value), 6)
 
                         ' A row after the project's last date (30-Apr-2024) is refused.
                         mr.Cells(2, 1).Value = #5/1/2024#
