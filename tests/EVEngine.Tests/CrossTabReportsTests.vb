@@ -387,6 +387,10 @@ Public Class CrossTabReportsTests
                         CType(combos(1), ComboBox).SelectedIndex = 1
                         CType(combos(2), ComboBox).SelectedIndex = 2
                         curve(2).SelectedIndex = 1
+                        ' A project total curve whose description is left at "Description" has no label.
+                        CType(combos(3), ComboBox).Items.Add(New CAtwoItemList("Project Total", "~*~"))
+                        CType(combos(3), ComboBox).SelectedIndex = 3
+                        frm.txtCADescription3.Text = "Description"
                         frm.chkEnableTDR.Checked = True
                         Dim book = ExcelApp.Workbooks.Add()
                         ReportsModule.RunCrossTabReports(frm, calc, file, book)
@@ -398,6 +402,30 @@ Public Class CrossTabReportsTests
                         Assert.Equal({Math.Round(31 / 60, 6), 1.0, 1.0, 1.0}, Values(ws, 10, 3, 4))
                         Assert.Contains("Cost EV% (BAC)", CStr(ws.Cells(11, 1).Value))
                         Assert.Equal({0.0, 0.25}, Values(ws, 11, 3, 2))
+                        ' The curve separation rows: CA1 - CA2, then CA2 - the unlabelled total.
+                        Dim sep = RowOf(ws, 1, "Curve Separation")
+                        Assert.StartsWith("CA2", CStr(ws.Cells(sep + 2, 1).Value))
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The Task Density graph tells of a selected CA that has no tasks and goes on with the next.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskDensityGraphSkipsACAWithoutTasks()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim calc = Harness.Calculate(SampleBook())
+                        Dim opts As New GlobalReportOptions
+                        opts.TaskDensityOpts = New FloatAnalysisOptions With {.CATotal = True}
+                        opts.TaskDensityOpts.addCA("CA9")
+                        opts.TaskDensityOpts.addCA("CA1")
+                        Answer("MessageBoxForm")
+                        Dim book = ExcelApp.Workbooks.Add()
+                        ReportDriver.RunReports(opts, calc, book)
+                        Assert.Empty(Unanswered)
+                        Dim ws As Excel.Worksheet = book.Worksheets("grTaskDesnity")
+                        Assert.StartsWith("CA1", CStr(ws.Cells(3, 1).Value))
                     End Sub)
     End Sub
 End Class
