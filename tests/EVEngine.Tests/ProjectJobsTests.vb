@@ -14,6 +14,12 @@ Public Class ProjectJobsTests
                         Dim control As Excel.Worksheet = wb.Worksheets("Control4")
                         Assert.Equal(Excel.XlSheetVisibility.xlSheetVeryHidden, control.Visible)
                         Assert.Equal(36.0, CDbl(control.Range("B1").Value))
+                        ' A version 1 book, whose CA lookup is still "OBS Data", is brought up to date when opened.
+                        control.Range("B1").Value = 1
+                        CType(wb.Worksheets("CA Data"), Excel.Worksheet).Delete()
+                        Dim file As New evefile
+                        file.SetupBook(wb)
+                        Assert.Equal(36.0, CDbl(control.Range("B1").Value))
                     End Sub)
     End Sub
 
