@@ -428,4 +428,22 @@ Public Class CrossTabReportsTests
                         Assert.StartsWith("CA1", CStr(ws.Cells(3, 1).Value))
                     End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Report Options (the form's Report Options button): a rollup position typed as "2.5" is taken
+    ''' as 2 when the typing pause ends.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportOptionsTakesADecimalRollupPosition()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Using dlg As New ReportOptions(Harness.Calculate(SampleBook()))
+                            dlg.Options = New CalculationOptions
+                            dlg.StartRollUp.Checked = True
+                            dlg.StartRollupEnd.Text = "2.5"
+                            dlg.applyrollups()
+                            Assert.Equal(2, dlg.Options.rollup.position1)
+                        End Using
+                    End Sub)
+    End Sub
 End Class
