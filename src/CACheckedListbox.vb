@@ -2,11 +2,11 @@ Imports System.Windows.Forms
 
 Class CACheckedListbox : Inherits CheckedListBox
 
-    Private dde1 As DragDropEffects
+    Private dropEffect As DragDropEffects
     Private OrigItemCount As Integer
     Private draggingItem(2) As String
     Private draggedFromPos As Integer
-    Private _2ItemArray(0) As CAtwoItemList
+    Private listItems(0) As CAtwoItemList
     Private leftWindow As Boolean
     Private CAColl As OBSCollection
     
@@ -94,11 +94,11 @@ Class CACheckedListbox : Inherits CheckedListBox
             End If
             'so now everything is in the correct order
             'create a 2 dimensional object and add it to the DragList -
-            ReDim _2ItemArray(UBound(Obj))
+            ReDim listItems(UBound(Obj))
             For i = 0 To UBound(Obj)
-                _2ItemArray(i) = New CAtwoItemList(Obj(i).description, Obj(i).CA, True, True)
+                listItems(i) = New CAtwoItemList(Obj(i).description, Obj(i).CA, True, True)
             Next
-            Items.AddRange(_2ItemArray)
+            Items.AddRange(listItems)
             OrigItemCount = Items.Count
             AllowDrop = True
             For i = 0 To Items.Count - 1
@@ -155,8 +155,8 @@ Class CACheckedListbox : Inherits CheckedListBox
         draggingItem = SplitPayload(item)
 
         draggedFromPos = index
-        dde1 = DoDragDrop(item, DragDropEffects.Move)
-        If dde1 = DragDropEffects.Move Then
+        dropEffect = DoDragDrop(item, DragDropEffects.Move)
+        If dropEffect = DragDropEffects.Move Then
             ' If the entry at index still matches the payload, the drop landed below it. Otherwise
             ' an insert above pushed the original down one, to index + 1.
             If item = CType(CType(sender, CheckedListBox).Items(index), CAtwoItemList).Value & "," & CType(CType(sender, CheckedListBox).Items(index), CAtwoItemList).Description & "," & CType(CType(sender, CheckedListBox).GetItemCheckState(index), CheckState).ToString Then
@@ -181,24 +181,24 @@ Class CACheckedListbox : Inherits CheckedListBox
     Private Sub CACheckedListbox_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         If e.Data.GetDataPresent(DataFormats.StringFormat) = True Then
             Dim data As String = CStr(e.Data.GetData(DataFormats.StringFormat))
-            Dim _3array(2) As String
-            'draggingItem now contains value,description, checked state
-            _3array = SplitPayload(data)
-            Dim item As New CAtwoItemList(_3array(1), _3array(0))
+            Dim droppedFields(2) As String
+            'droppedFields now contains value, description, checked state
+            droppedFields = SplitPayload(data)
+            Dim item As New CAtwoItemList(droppedFields(1), droppedFields(0))
             Dim index As Integer = CType(sender, CheckedListBox).IndexFromPoint(CType(sender, CheckedListBox).PointToClient(New System.Drawing.Point(e.X, e.Y)))
             If index > -1 Then
                 ' The dragged entry is still in the list until the drop returns. Below the source,
                 ' the entry goes after the target; above it, at the target.
                 If index > draggedFromPos Then
                     CType(sender, CheckedListBox).Items.Insert(index + 1, item)
-                    If _3array(2) = "Checked" Then CType(sender, CheckedListBox).SetItemChecked(index + 1, True)
+                    If droppedFields(2) = "Checked" Then CType(sender, CheckedListBox).SetItemChecked(index + 1, True)
                 Else
                     CType(sender, CheckedListBox).Items.Insert(index, item)
-                    If _3array(2) = "Checked" Then CType(sender, CheckedListBox).SetItemChecked(index, True)
+                    If droppedFields(2) = "Checked" Then CType(sender, CheckedListBox).SetItemChecked(index, True)
                 End If
             Else
                 ' A drop below the last entry gives index -1, so the entry is appended.
-                CType(sender, CheckedListBox).Items.Add(item, IIf(_3array(2) = "Checked", True, False))
+                CType(sender, CheckedListBox).Items.Add(item, droppedFields(2) = "Checked")
             End If
         End If
     End Sub
