@@ -121,36 +121,14 @@ Friend MustInherit Class MPPFileBase
     ''' from all of them. A summary with BAC 100 over children of 60 and 40 ends at 0.
     ''' </summary>
     Protected Sub RemoveRollups(ByVal resources As Boolean)
-        Dim task As MPPTaskInformation
         Dim rollupstack As New Stack(Of MPPTaskInformation)
         Dim ptask As MPPTaskInformation
         Dim ctask As MPPTaskInformation
         Dim res As MPPAssignmentInformation
 
         For Each ctask In Tasks
-            ' A stacked task closes once the stack is deeper than the current Outline. Its
-            ' residual is then taken off the ancestors still open, unless it is a zero task.
-            While rollupstack.Count > ctask.Outline
-                task = rollupstack.Pop
-
-                If task.isZeroTask = False Then
-                    For Each ptask In rollupstack
-                        ptask.BAC -= task.BAC
-                        ptask.BAC2 -= task.BAC2
-                        ptask.EAC -= task.EAC
-                        ptask.SP -= task.SP
-                        ptask.BACW -= task.BACW
-                        ptask.BACW2 -= task.BACW2
-                        ptask.EACW -= task.EACW
-
-                        If resources = False Then
-                            ptask.BACQ -= task.BACQ
-                            ptask.BACQ2 -= task.BACQ2
-                            ptask.EACQ -= task.EACQ
-                        End If
-                    Next
-                End If
-            End While
+            ' A stacked task closes once the stack is deeper than the current Outline.
+            CloseStackedTasks(rollupstack, ctask.Outline, resources)
 
             ' A task with assignments is stacked too, so its own assignments below are subtracted
             ' from it as well.
@@ -191,12 +169,21 @@ Friend MustInherit Class MPPFileBase
             End If
         Next
 
-        ' Tasks still open at the end of the list close here in the same way.
-        While rollupstack.Count > 0
+        ' Tasks still open at the end of the list close in the same way.
+        CloseStackedTasks(rollupstack, 0, resources)
+    End Sub
+
+    ''' <summary>
+    ''' Pops the stacked tasks until depth are left. Each popped task's residual is taken off the
+    ''' ancestors still open, unless it is a zero task.
+    ''' </summary>
+    Private Sub CloseStackedTasks(ByVal rollupstack As Stack(Of MPPTaskInformation), ByVal depth As Integer, ByVal resources As Boolean)
+        Dim task As MPPTaskInformation
+        While rollupstack.Count > depth
             task = rollupstack.Pop
 
             If task.isZeroTask = False Then
-                For Each ptask In rollupstack
+                For Each ptask As MPPTaskInformation In rollupstack
                     ptask.BAC -= task.BAC
                     ptask.BAC2 -= task.BAC2
                     ptask.EAC -= task.EAC

@@ -826,33 +826,12 @@ Friend Class MPXMLFile
         Dim CurrentSummary As MPXMLTaskInformation
         Dim stack As New Stack(Of MPXMLTaskInformation)
         Dim currenttask As MPXMLTaskInformation
-        Dim zerotask As MPXMLTaskInformation
         Dim currentAssignment As MPXMLAssignmentInformation
         For Each currenttask In myTasks
             ' Pops until at most Outline entries remain, one for each level from 0 to
             ' Outline-1. These are the task's ancestors only if the outline-0 task comes first
             ' and tasks arrive parent before child.
-            While stack.Count > currenttask.Outline
-                zerotask = stack.Pop
-                ' A popped entry that is not a zero task still holds a residual amount, so
-                ' that amount is also taken off every ancestor left on the stack.
-                If (zerotask.isZeroTask = False) Then
-                    For Each CurrentSummary In stack
-                        CurrentSummary.BAC -= zerotask.BAC
-                        CurrentSummary.BAC2 -= zerotask.BAC2
-                        CurrentSummary.EAC -= zerotask.EAC
-                        CurrentSummary.SP -= zerotask.SP
-                        CurrentSummary.BACW -= zerotask.BACW
-                        CurrentSummary.BACW2 -= zerotask.BACW2
-                        CurrentSummary.EACW -= zerotask.EACW
-                        If resources = False Then
-                            CurrentSummary.BACQ -= zerotask.BACQ
-                            CurrentSummary.BACQ2 -= zerotask.BACQ2
-                            CurrentSummary.EACQ -= zerotask.EACQ
-                        End If
-                    Next
-                End If
-            End While
+            CloseStackedTasks(stack, currenttask.Outline, resources)
 
             ' Tasks with assignments are pushed as well. Their own assignment amounts are
             ' subtracted from them below, because the stack already contains them by then.
@@ -892,25 +871,8 @@ Friend Class MPXMLFile
             End If
         Next
 
-        While stack.Count > 0
-            zerotask = stack.Pop
-            If (zerotask.isZeroTask = False) Then
-                For Each CurrentSummary In stack
-                    CurrentSummary.BAC -= zerotask.BAC
-                    CurrentSummary.BAC2 -= zerotask.BAC2
-                    CurrentSummary.EAC -= zerotask.EAC
-                    CurrentSummary.SP -= zerotask.SP
-                    CurrentSummary.BACW -= zerotask.BACW
-                    CurrentSummary.BACW2 -= zerotask.BACW2
-                    CurrentSummary.EACW -= zerotask.EACW
-                    If resources = False Then
-                        CurrentSummary.BACQ -= zerotask.BACQ
-                        CurrentSummary.BACQ2 -= zerotask.BACQ2
-                        CurrentSummary.EACQ -= zerotask.EACQ
-                    End If
-                Next
-            End If
-        End While
+        ' Entries still open at the end of the list close in the same way.
+        CloseStackedTasks(stack, 0, resources)
 
 
         ' Removes zero summaries that have no assignments. Every other task becomes a level-1
@@ -929,6 +891,34 @@ Friend Class MPXMLFile
             i += 1
         End While
 
+    End Sub
+
+    ''' <summary>
+    ''' Pops the stack until depth entries are left; see RemoveRollups.
+    ''' </summary>
+    Private Sub CloseStackedTasks(ByVal stack As Stack(Of MPXMLTaskInformation), ByVal depth As Integer, ByVal resources As Boolean)
+        Dim zerotask As MPXMLTaskInformation
+        While stack.Count > depth
+            zerotask = stack.Pop
+            ' A popped entry that is not a zero task still holds a residual amount, so
+            ' that amount is also taken off every ancestor left on the stack.
+            If (zerotask.isZeroTask = False) Then
+                For Each CurrentSummary As MPXMLTaskInformation In stack
+                    CurrentSummary.BAC -= zerotask.BAC
+                    CurrentSummary.BAC2 -= zerotask.BAC2
+                    CurrentSummary.EAC -= zerotask.EAC
+                    CurrentSummary.SP -= zerotask.SP
+                    CurrentSummary.BACW -= zerotask.BACW
+                    CurrentSummary.BACW2 -= zerotask.BACW2
+                    CurrentSummary.EACW -= zerotask.EACW
+                    If resources = False Then
+                        CurrentSummary.BACQ -= zerotask.BACQ
+                        CurrentSummary.BACQ2 -= zerotask.BACQ2
+                        CurrentSummary.EACQ -= zerotask.EACQ
+                    End If
+                Next
+            End If
+        End While
     End Sub
 
 End Class
