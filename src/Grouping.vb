@@ -25,8 +25,7 @@ Friend Class Grouping
     ''' True on the level where reserve stopped descending.
     ''' </summary>
     Protected ManagementReserveFinal As Boolean = False
-    Protected EVj_cache As New Dictionary(Of valueType, Dictionary(Of Date, Double))
-    Private EVj_keyedCache As New Dictionary(Of String, Double)
+    Protected EVj_cache As New Dictionary(Of String, Double)
     Protected finished As Boolean = False
     Public groupingLevel As Integer
     Public myCode As String
@@ -635,16 +634,8 @@ Friend Class Grouping
         Dim currenttask As PeriodDataBase
         Dim currentgroup As Grouping
 
-        Dim cache As Dictionary(Of Date, Double)
         Dim cacheKey As String = datatype.ToString & "|" & period.ToString & "|" & early.ToString & "|" & ESDate.Ticks.ToString
-
-        If EVj_cache.ContainsKey(datatype) Then
-            cache = EVj_cache(datatype)
-        Else
-            cache = New Dictionary(Of Date, Double)
-            EVj_cache.Add(datatype, cache)
-        End If
-        If EVj_keyedCache.ContainsKey(cacheKey) Then Return EVj_keyedCache(cacheKey)
+        If EVj_cache.ContainsKey(cacheKey) Then Return EVj_cache(cacheKey)
 
         For Each currentgroup In children.Values
             mytotal += currentgroup.EVj(period, datatype, early, ESDate)
@@ -656,8 +647,7 @@ Friend Class Grouping
         For Each currenttask In lostTasks
             mytotal += currenttask.EVj(period, datatype, early, ESDate)
         Next
-        cache(ESDate) = mytotal
-        EVj_keyedCache.Add(cacheKey, mytotal)
+        EVj_cache.Add(cacheKey, mytotal)
         Return mytotal
 
 
