@@ -1767,10 +1767,8 @@ parentyesnextline2:
                 ErrorList.AddError(New EVEError("EAC value is not a valid number", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, line, 17))
                 If ErrorList.HasErrors And Not options.continueOnError Then Return ErrorList '
                 eacValue = 0
-                eacOrig = 0
             Else
                 eacValue = CDec(temp)
-                eacOrig = eacValue
             End If
         End If
         eacValue = CalculateUnitsByType(eacValue, options, valueType.typeCost)
@@ -1910,7 +1908,6 @@ parentyesnextline2:
                 eacqValue = 0
             Else
                 eacqValue = CDbl(temp)
-                eacqOrig = eacqValue
             End If
         End If
         eacqValue = CalculateUnitsByType(eacqValue, options, valueType.typeQty)
