@@ -57,7 +57,7 @@ Friend Class CPR3Report
         If previoustask.statusdate <> currenttask.statusdate Then
             ' Only when history is from an earlier status date does this show the period as
             ' starting the day after the previous status date.
-            destsheet.Cells(3, StartRow).Value = FormatDate(DateAdd(DateInterval.Day, 1, previoustask.statusdate)) & " to"
+            destsheet.Cells(3, 17).Value = FormatDate(DateAdd(DateInterval.Day, 1, previoustask.statusdate)) & " to"
         End If
         ' LastCol is the last period covered by the four grouped columns, minus one. With
         ' startperiod 0 and GroupingCount 3 it is 16, and the to-complete value is read at period

@@ -213,6 +213,9 @@ Public Class DodTests
                         ' The start row comes from February's history: the PV to the end of February,
                         ' March's and April's PV as planned then; the end row from today's plan.
                         Dim ws As Excel.Worksheet = ExcelApp.ActiveWorkbook.Worksheets("CPR3")
+                        ' The report period box (Q3) starts the day after February's status date.
+                        Assert.Equal(FormatDate(#3/1/2024#) & " to", ws.Cells(3, 17).Value)
+                        Assert.Null(ws.Cells(3, 13).Value)
                         Assert.Equal("PMB AT START OF REPORT PERIOD", ws.Cells(12, 1).Value)
                         Assert.Equal(first.PVval(1, valueType.typeCost), Num(ws, 12, 4), 6)
                         Assert.Equal(first.PVrpVal(2, valueType.typeCost), Num(ws, 12, 5), 6)
