@@ -242,9 +242,9 @@ Friend Class CPR3Report
         ' B6 takes the negotiated change of the total budget column, replacing the xxxx
         ' placeholder set in Initialise.
         destsheet.Cells(6, 2).formula = "=" & col2Str(TotalBudget) & CStr(currentrow + 1)
-        ' N6, the total allocated budget, replaces its xxxx placeholder. It adds the options'
-        ' undistributed budget to the footer total.
-        destsheet.Cells(6, 14).formula = "=" & col2Str(TotalBudget) & CStr(currentrow + 6) & "+" & CStr(Options.UndistributedBudget)
+        ' N6, the total allocated budget, replaces its xxxx placeholder. It is the footer total,
+        ' which already holds the undistributed budget.
+        destsheet.Cells(6, 14).formula = "=" & col2Str(TotalBudget) & CStr(currentrow + 6)
         ' These replace the xxxx placeholders from Initialise. If addTask never ran, they hold
         ' Date's default value.
         destsheet.Cells(8, 1).value = baselineStart

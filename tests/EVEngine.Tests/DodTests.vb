@@ -232,6 +232,35 @@ Public Class DodTests
     End Sub
 
     <Fact>
+    Public Sub Format3PlannedValueAddsUpToBudget()
+        Harness.Run(Sub()
+                        CloseAll()
+                        ' Run lasts to December 2025 (period 23): after the report period (1) come
+                        ' six single months (2-7), four groups of three (8-19) and the rest to
+                        ' complete (20-23).
+                        Dim calc = Harness.Calculate(DodBook(#3/15/2024#,
+                            "Plan|2024-01-01|2024-03-31|0.8|300|330|360|1|CA1|30|33",
+                            "Run|2024-01-01|2025-12-31|0.1|2400|2640|2880|2|CA2|240|264"))
+                        Dim frm = DodRun(3)
+                        frm.GlobalReportOpts.DoD3Opts.UndistributedBudget = 100
+                        MenuActions.RunDod(frm, calc)
+                        Dim ws As Excel.Worksheet = ExcelApp.ActiveWorkbook.Worksheets("CPR3")
+                        ' The end PMB row (15): cumulative PV, the periods and the rest to complete
+                        ' add up to the BAC.
+                        Dim total = Num(ws, 15, 4)
+                        For col = 6 To 16
+                            total += Num(ws, 15, col)
+                        Next
+                        Assert.Equal(2700.0, total, 6)
+                        ' The footer total (R21) already holds the undistributed budget: it is the
+                        ' total allocated budget (N6), and with no change the difference (Q6) is 0.
+                        Assert.Equal(2800.0, Num(ws, 21, 18), 6)
+                        Assert.Equal(2800.0, Num(ws, 6, 14), 6)
+                        Assert.Equal(0.0, Num(ws, 6, 17), 6)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Format5ByCAListsControlAccountsOutsideThresholds()
         Harness.Run(Sub()
                         CloseAll()
