@@ -382,7 +382,7 @@ Class ReportCrosstab
                 currenttask.PrintPV2(reportitems.dataType, firstperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColDataStart))
             End If
             currenttask.PrintPV2(reportitems.dataType, Calc.statusPeriod(), Calc.statusPeriod(), DestSheet.Cells(CurrentRow, EVECalculatedColToStatus))
-            currenttask.PrintPVtc(reportitems.dataType, Calc.statusPeriod(), Calc.statusPeriod(), DestSheet.Cells(CurrentRow, EVECalculatedColToComplete))
+            currenttask.PrintPV2tc(reportitems.dataType, Calc.statusPeriod(), Calc.statusPeriod(), DestSheet.Cells(CurrentRow, EVECalculatedColToComplete))
             currenttask.PrintBAC2(reportitems.dataType, Calc.statusPeriod(), Calc.statusPeriod(), DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
             DestSheet.Cells(CurrentRow, EVECalculatedColType).value = "PV2"
             CurrentRow += 1

@@ -261,6 +261,27 @@ Public Class CrossTabReportsTests
     End Sub
 
     ''' <summary>
+    ''' Performance Report - Detailed by task: with Build's BAC2 at 6000, its PV2 row's To Complete
+    ''' (column 12) is PV2's, 6000 * 61/90, as on the PV2 total row (Design's is 0).
+    ''' </summary>
+    <Fact>
+    Public Sub DetailReportPV2RowTakesPV2ToComplete()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        file.datasheet.Cells(RowOf(file.datasheet, EVEDataColTask, "Build"), EVEDataColBAC2).Value = 6000
+                        Dim opts As New GlobalReportOptions With {.DetailReportOps = New DetailReportOptions With {.Period = True, .WBS = True}}
+                        opts.DetailReportOps(valueType.typeCost).PV2 = True
+                        opts.DetailReportOps.FinaliseOptions()
+                        Dim book = ExcelApp.Workbooks.Add()
+                        ReportDriver.RunReports(opts, Harness.Calculate(file), book)
+                        Dim ws As Excel.Worksheet = book.Worksheets("PDR - Cst")
+                        Assert.Equal("PV2", ws.Cells(10, 10).Value)
+                        Assert.Equal(6000 * 61 / 90, CDbl(ws.Cells(10, 12).Value), 6)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' OK keeps the form open, saying why, when no report is ticked, and when the Integrated Report
     ''' is ticked with no CA chosen for it.
     ''' </summary>
