@@ -728,14 +728,20 @@ Class ReportCrosstab
                             DestSheet.Cells(CurrentRow, EVECalculatedColTotal).value = atot.actualTotalQty
                         End If
                         FormatRange(DestSheet.Cells(CurrentRow, EVECalculatedColTotal), reportitems.dataType)
-                        ' TotalVal restarts at zero for the running sum used by cumulative
-                        ' reports. For example, actual values of 100, 50 and 25 give cells of 100,
-                        ' 150 and 175.
+                        ' TotalVal restarts at zero for the running sum of the report's data type
+                        ' used by cumulative reports. For example, actual values of 100, 50 and 25
+                        ' give cells of 100, 150 and 175.
                         TotalVal = 0
                         ' Period i goes to column EVECalculatedColDataStart + i, from period 0 up
                         ' to Calc.LastActualsPeriod.
                         For i = 0 To Calc.LastActualsPeriod
-                            TotalVal += atot.ActualCost(i)
+                            If reportitems.dataType = valueType.typeCost Then
+                                TotalVal += atot.ActualCost(i)
+                            ElseIf reportitems.dataType = valueType.typeWork Then
+                                TotalVal += atot.ActualWork(i)
+                            ElseIf reportitems.dataType = valueType.typeQty Then
+                                TotalVal += atot.ActualQty(i)
+                            End If
                             ' Period reports write each period's own value for the data type;
                             ' cumulative reports write the running TotalVal.
                             If Not CumulativeReport Then

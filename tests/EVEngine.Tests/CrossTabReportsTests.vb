@@ -282,6 +282,37 @@ Public Class CrossTabReportsTests
     End Sub
 
     ''' <summary>
+    ''' Performance Report - Detailed by task with actuals posted to CA1 with no WBS (January 400 and
+    ''' 10 h, February 600 and 20 h): the AC/Accrued row below the tasks gives them in the report's
+    ''' data type, under the period columns (from column 14).
+    ''' </summary>
+    <Fact>
+    Public Sub DetailReportShowsActualsWithoutWBS()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        file.CreateActualsSheet()
+                        For r = 2 To 3
+                            file.ActualDataSheet.Cells(r, 1).Value = "Demo"
+                            file.ActualDataSheet.Cells(r, 2).Value = If(r = 2, #1/31/2024#, #2/29/2024#)
+                            file.ActualDataSheet.Cells(r, 3).Value = 200 * r
+                            file.ActualDataSheet.Cells(r, 4).Value = 10 * (r - 1)
+                            file.ActualDataSheet.Cells(r, 7).Value = "CA1"
+                        Next
+                        Dim calc = Harness.Calculate(file)
+                        Dim acRow = Function(ops As DetailReportOptions, t As valueType, sheet As String) As Double()
+                                        ops(t).AC_E = True
+                                        ops.FinaliseOptions()
+                                        Dim book = ExcelApp.Workbooks.Add()
+                                        ReportDriver.RunReports(New GlobalReportOptions With {.DetailReportOps = ops}, calc, book)
+                                        Dim ws As Excel.Worksheet = book.Worksheets(sheet)
+                                        Return Values(ws, RowOf(ws, 10, "AC/Accrued"), 14, 2)
+                                    End Function
+                        Assert.Equal({10.0, 30.0}, acRow(New DetailReportOptions With {.Cumulative = True, .WBS = True}, valueType.typeWork, "PDR - Wrk"))
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' OK keeps the form open, saying why, when no report is ticked, and when the Integrated Report
     ''' is ticked with no CA chosen for it.
     ''' </summary>
