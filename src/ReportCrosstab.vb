@@ -732,8 +732,9 @@ Class ReportCrosstab
                         ' used by cumulative reports. For example, actual values of 100, 50 and 25
                         ' give cells of 100, 150 and 175.
                         TotalVal = 0
-                        ' Period i goes to column EVECalculatedColDataStart + i, from period 0 up
-                        ' to Calc.LastActualsPeriod.
+                        ' Period i goes to column EVECalculatedColDataStart + i - firstperiod, from
+                        ' firstperiod up to Calc.LastActualsPeriod. Periods before firstperiod are
+                        ' only added to TotalVal.
                         For i = 0 To Calc.LastActualsPeriod
                             If reportitems.dataType = valueType.typeCost Then
                                 TotalVal += atot.ActualCost(i)
@@ -742,22 +743,23 @@ Class ReportCrosstab
                             ElseIf reportitems.dataType = valueType.typeQty Then
                                 TotalVal += atot.ActualQty(i)
                             End If
+                            If i < firstperiod Then Continue For
                             ' Period reports write each period's own value for the data type;
                             ' cumulative reports write the running TotalVal.
                             If Not CumulativeReport Then
                                 If reportitems.dataType = valueType.typeCost Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = atot.ActualCost(i)
+                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = atot.ActualCost(i)
                                 ElseIf reportitems.dataType = valueType.typeWork Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = atot.ActualWork(i)
+                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = atot.ActualWork(i)
                                 ElseIf reportitems.dataType = valueType.typeQty Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = atot.ActualQty(i)
+                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = atot.ActualQty(i)
                                 End If
                             Else
-                                DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i).value = TotalVal
+                                DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = TotalVal
                             End If
                             ' Every period cell is formatted for the data type, whichever branch
                             ' wrote it.
-                            FormatRange(DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i), reportitems.dataType)
+                            FormatRange(DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod), reportitems.dataType)
                         Next
                         CurrentRow += 1
                     End If

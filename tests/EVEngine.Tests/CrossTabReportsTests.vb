@@ -309,6 +309,8 @@ Public Class CrossTabReportsTests
                                         Return Values(ws, RowOf(ws, 10, "AC/Accrued"), 14, 2)
                                     End Function
                         Assert.Equal({10.0, 30.0}, acRow(New DetailReportOptions With {.Cumulative = True, .WBS = True}, valueType.typeWork, "PDR - Wrk"))
+                        ' From the status period on, February heads column 14 and January is not shown.
+                        Assert.Equal({600.0, 0.0}, acRow(New DetailReportOptions With {.Period = True, .WBS = True, .ReportDuration = DetailReportOptions.ReportDurations.FromStatus}, valueType.typeCost, "PDR - Cst"))
                     End Sub)
     End Sub
 
