@@ -261,6 +261,60 @@ Public Class CrossTabReportsTests
     End Sub
 
     ''' <summary>
+    ''' Performance Report - Detailed by task: with Build's BAC2 at 6000, its PV2 row's To Complete
+    ''' (column 12) is PV2's, 6000 * 61/90, as on the PV2 total row (Design's is 0).
+    ''' </summary>
+    <Fact>
+    Public Sub DetailReportPV2RowTakesPV2ToComplete()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        file.datasheet.Cells(RowOf(file.datasheet, EVEDataColTask, "Build"), EVEDataColBAC2).Value = 6000
+                        Dim opts As New GlobalReportOptions With {.DetailReportOps = New DetailReportOptions With {.Period = True, .WBS = True}}
+                        opts.DetailReportOps(valueType.typeCost).PV2 = True
+                        opts.DetailReportOps.FinaliseOptions()
+                        Dim book = ExcelApp.Workbooks.Add()
+                        ReportDriver.RunReports(opts, Harness.Calculate(file), book)
+                        Dim ws As Excel.Worksheet = book.Worksheets("PDR - Cst")
+                        Assert.Equal("PV2", ws.Cells(10, 10).Value)
+                        Assert.Equal(6000 * 61 / 90, CDbl(ws.Cells(10, 12).Value), 6)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Performance Report - Detailed by task with actuals posted to CA1 with no WBS (January 400 and
+    ''' 10 h, February 600 and 20 h): the AC/Accrued row below the tasks gives them in the report's
+    ''' data type, under the period columns (from column 14).
+    ''' </summary>
+    <Fact>
+    Public Sub DetailReportShowsActualsWithoutWBS()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        file.CreateActualsSheet()
+                        For r = 2 To 3
+                            file.ActualDataSheet.Cells(r, 1).Value = "Demo"
+                            file.ActualDataSheet.Cells(r, 2).Value = If(r = 2, #1/31/2024#, #2/29/2024#)
+                            file.ActualDataSheet.Cells(r, 3).Value = 200 * r
+                            file.ActualDataSheet.Cells(r, 4).Value = 10 * (r - 1)
+                            file.ActualDataSheet.Cells(r, 7).Value = "CA1"
+                        Next
+                        Dim calc = Harness.Calculate(file)
+                        Dim acRow = Function(ops As DetailReportOptions, t As valueType, sheet As String) As Double()
+                                        ops(t).AC_E = True
+                                        ops.FinaliseOptions()
+                                        Dim book = ExcelApp.Workbooks.Add()
+                                        ReportDriver.RunReports(New GlobalReportOptions With {.DetailReportOps = ops}, calc, book)
+                                        Dim ws As Excel.Worksheet = book.Worksheets(sheet)
+                                        Return Values(ws, RowOf(ws, 10, "AC/Accrued"), 14, 2)
+                                    End Function
+                        Assert.Equal({10.0, 30.0}, acRow(New DetailReportOptions With {.Cumulative = True, .WBS = True}, valueType.typeWork, "PDR - Wrk"))
+                        ' From the status period on, February heads column 14 and January is not shown.
+                        Assert.Equal({600.0, 0.0}, acRow(New DetailReportOptions With {.Period = True, .WBS = True, .ReportDuration = DetailReportOptions.ReportDurations.FromStatus}, valueType.typeCost, "PDR - Cst"))
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' OK keeps the form open, saying why, when no report is ticked, and when the Integrated Report
     ''' is ticked with no CA chosen for it.
     ''' </summary>
