@@ -542,7 +542,7 @@ Class ReportCrosstab
             Else
                 currenttask.PrintSPV(reportitems.dataType, True, firstperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColDataStart))
             End If
-            currenttask.PrintSV(reportitems.dataType, True, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
+            currenttask.PrintSPV(reportitems.dataType, True, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
             DestSheet.Cells(CurrentRow, EVECalculatedColType).value = "SPV"
             CurrentRow += 1
         End If
@@ -555,7 +555,7 @@ Class ReportCrosstab
             Else
                 currenttask.PrintSPV(reportitems.dataType, False, firstperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColDataStart))
             End If
-            currenttask.PrintSV(reportitems.dataType, False, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
+            currenttask.PrintSPV(reportitems.dataType, False, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
             DestSheet.Cells(CurrentRow, EVECalculatedColType).value = "SPV(L)"
             CurrentRow += 1
         End If
@@ -1243,7 +1243,7 @@ Class ReportCrosstab
             Else
                 Calc.PrintSPV(reportitems.dataType, True, firstperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColDataStart))
             End If
-            Calc.PrintSV(reportitems.dataType, True, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
+            Calc.PrintSPV(reportitems.dataType, True, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
             DestSheet.Cells(CurrentRow, EVECalculatedColType).value = "SPV"
             CurrentRow += 1
         End If
@@ -1255,7 +1255,7 @@ Class ReportCrosstab
             Else
                 Calc.PrintSPV(reportitems.dataType, False, firstperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColDataStart))
             End If
-            Calc.PrintSV(reportitems.dataType, False, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
+            Calc.PrintSPV(reportitems.dataType, False, lastperiod, lastperiod, DestSheet.Cells(CurrentRow, EVECalculatedColTotal))
             DestSheet.Cells(CurrentRow, EVECalculatedColType).value = "SPV(L)"
             CurrentRow += 1
         End If

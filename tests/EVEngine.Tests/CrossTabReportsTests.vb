@@ -262,7 +262,8 @@ Public Class CrossTabReportsTests
 
     ''' <summary>
     ''' Performance Report - Detailed by task: with Build's BAC2 at 6000, its PV2 row's To Complete
-    ''' (column 12) is PV2's, 6000 * 61/90, as on the PV2 total row (Design's is 0).
+    ''' (column 12) is PV2's, 6000 * 61/90, as on the PV2 total row (Design's is 0); an SPV row's
+    ''' Total is SPV.
     ''' </summary>
     <Fact>
     Public Sub DetailReportPV2RowTakesPV2ToComplete()
@@ -272,12 +273,14 @@ Public Class CrossTabReportsTests
                         file.datasheet.Cells(RowOf(file.datasheet, EVEDataColTask, "Build"), EVEDataColBAC2).Value = 6000
                         Dim opts As New GlobalReportOptions With {.DetailReportOps = New DetailReportOptions With {.Period = True, .WBS = True}}
                         opts.DetailReportOps(valueType.typeCost).PV2 = True
+                        opts.DetailReportOps(valueType.typeCost).SPV_E = True
                         opts.DetailReportOps.FinaliseOptions()
                         Dim book = ExcelApp.Workbooks.Add()
                         ReportDriver.RunReports(opts, Harness.Calculate(file), book)
                         Dim ws As Excel.Worksheet = book.Worksheets("PDR - Cst")
-                        Assert.Equal("PV2", ws.Cells(10, 10).Value)
-                        Assert.Equal(6000 * 61 / 90, CDbl(ws.Cells(10, 12).Value), 6)
+                        Assert.Equal(6000 * 61 / 90, CDbl(ws.Cells(RowOf(ws, 4, "Build"), 12).Value), 6)
+                        ' Design's SPV row totals its SPV (column 13), EAC - SP = 1100 - 1200, not its SV.
+                        Assert.Equal(-100.0, CDbl(ws.Cells(RowOf(ws, 10, "SPV"), 13).Value), 6)
                     End Sub)
     End Sub
 
