@@ -646,8 +646,9 @@ Friend Class DodForm
         End If
 
         ' If the active workbook is not an open project, the first project is selected. That
-        ' selection also triggers a load.
+        ' selection also triggers a load, which may cancel the form as in the loop above.
         If CBOFiles.SelectedIndex = -1 Then CBOFiles.SelectedIndex = 0
+        If DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         ' LoadOptions must run after a project is selected. GetFile reads CBOFiles.SelectedItem,
         ' and the defaults use tmpCalc.firstdate.

@@ -309,6 +309,28 @@ Public Class DodTests
     End Sub
 
     ''' <summary>
+    ''' With a book that is no project active, Load selects the only project; when it fails to
+    ''' load, the user is told and the form closes cancelled without reading options.
+    ''' </summary>
+    <Fact>
+    Public Sub OnlyProjectFailingToLoadCancelsTheForm()
+        Harness.Run(Sub()
+                        CloseAll()
+                        DodBook(#3/15/2024#, Tasks).datasheet.Cells(2, Inputcolumns.ColSummary + 1).Value = "Maybe"
+                        ExcelApp.Workbooks.Add()
+                        ' What Load throws goes to the handler the host program has.
+                        Dim thrown As Exception = Nothing
+                        Dim onThrow As System.Threading.ThreadExceptionEventHandler = Sub(o, e) thrown = e.Exception
+                        AddHandler Application.ThreadException, onThrow
+                        Answer("MessageBoxForm")
+                        Dim result = New DodForm().ShowDialog()
+                        RemoveHandler Application.ThreadException, onThrow
+                        Assert.Null(thrown)
+                        Assert.Equal(DialogResult.Cancel, result)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The button opens DodForm, whose preload of the chosen file already reaches the licence
     ''' check: with no key the licence form shows while DodForm loads, and no report is written.
     ''' </summary>
