@@ -348,14 +348,15 @@ Friend Class DodForm
         newoptions.CostOfUnpricedWork = CDbl(UnpricedWork.Text.ToString)
         newoptions.budgetQuantity = CInt(BudgetQuantity.Text.ToString)
         newoptions.UsePercentForTargetProfit = TargetProfitUsePercent.Checked()
-        ' CInt rounds to the nearest even number on a tie, so "12.5" becomes 12. Integer fields
-        ' throw OverflowException above 2,147,483,647, even though CheckNumericField accepts such
-        ' values.
-        newoptions.targetProfit = CInt(TargetProfitPercent.Text.ToString)
+        ' The target profit and the contract ceilings are kept as entered, cents included. The
+        ' budget quantity above is a whole number: CInt rounds it to the nearest even number on a
+        ' tie and throws OverflowException above 2,147,483,647, though CheckNumericField accepts
+        ' such values.
+        newoptions.targetProfit = CDbl(TargetProfitPercent.Text.ToString)
         ' Entered as a percent. For example, "80" becomes 0.8.
         newoptions.ShareRatioPercent = CDbl(ShareRatio.Text.ToString) / 100
-        newoptions.ContractCeiling = CInt(ContractCeiling.Text.ToString)
-        newoptions.EstimatedContractCeiling = CInt(EstContractCeiling.Text.ToString)
+        newoptions.ContractCeiling = CDbl(ContractCeiling.Text.ToString)
+        newoptions.EstimatedContractCeiling = CDbl(EstContractCeiling.Text.ToString)
 
         If DOD1EV_E.Checked Then
             newoptions(valueType.typeCost).reportType = DOD1Type.EV_E
@@ -398,10 +399,10 @@ Friend Class DodForm
         newOptions.CostOfUnpricedWork = CDbl(UnpricedWork.Text.ToString)
         newOptions.budgetQuantity = CInt(BudgetQuantity.Text.ToString)
         newOptions.UsePercentForTargetProfit = TargetProfitUsePercent.Checked()
-        newOptions.targetProfit = CInt(TargetProfitPercent.Text.ToString)
+        newOptions.targetProfit = CDbl(TargetProfitPercent.Text.ToString)
         newOptions.ShareRatioPercent = CDbl(ShareRatio.Text.ToString) / 100
-        newOptions.ContractCeiling = CInt(ContractCeiling.Text.ToString)
-        newOptions.EstimatedContractCeiling = CInt(EstContractCeiling.Text.ToString)
+        newOptions.ContractCeiling = CDbl(ContractCeiling.Text.ToString)
+        newOptions.EstimatedContractCeiling = CDbl(EstContractCeiling.Text.ToString)
 
         If DOD2EV_E.Checked Then
             newOptions(valueType.typeCost).reportType = DOD1Type.EV_E

@@ -331,6 +331,32 @@ Public Class DodTests
     End Sub
 
     ''' <summary>
+    ''' The contract ceilings are money: above the Integer range and with cents they reach the
+    ''' options as entered, as does a target profit percent with a fraction.
+    ''' </summary>
+    <Fact>
+    Public Sub ContractCeilingKeepsLargeAmountsAndCents()
+        Harness.Run(Sub()
+                        CloseAll()
+                        DodBook(#3/15/2024#, Tasks)
+                        Dim frm As New DodForm
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Answer("DodForm", Sub(f)
+                                              frm.DOD1Enable.Checked = True
+                                              frm.TargetProfitUsePercent.Checked = True
+                                              frm.TargetProfitPercent.Text = "12.5"
+                                              frm.ContractCeiling.Text = "3000000000.25"
+                                              frm.EstContractCeiling.Text = "1234.56"
+                                              frm.cmdOK.PerformClick()
+                                          End Sub)
+                        Assert.Equal(DialogResult.OK, frm.ShowDialog())
+                        Assert.Equal(3000000000.25, frm.GlobalReportOpts.DoD1Opts.ContractCeiling)
+                        Assert.Equal(1234.56, frm.GlobalReportOpts.DoD1Opts.EstimatedContractCeiling)
+                        Assert.Equal(12.5, frm.GlobalReportOpts.DoD1Opts.targetProfit)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The button opens DodForm, whose preload of the chosen file already reaches the licence
     ''' check: with no key the licence form shows while DodForm loads, and no report is written.
     ''' </summary>
