@@ -341,6 +341,54 @@ Public Class DodTests
     End Sub
 
     ''' <summary>
+    ''' With a book that is no project active, Load selects the only project; when it fails to
+    ''' load, the user is told and the form closes cancelled without reading options.
+    ''' </summary>
+    <Fact>
+    Public Sub OnlyProjectFailingToLoadCancelsTheForm()
+        Harness.Run(Sub()
+                        CloseAll()
+                        DodBook(#3/15/2024#, Tasks).datasheet.Cells(2, Inputcolumns.ColSummary + 1).Value = "Maybe"
+                        ExcelApp.Workbooks.Add()
+                        ' What Load throws goes to the handler the host program has.
+                        Dim thrown As Exception = Nothing
+                        Dim onThrow As System.Threading.ThreadExceptionEventHandler = Sub(o, e) thrown = e.Exception
+                        AddHandler Application.ThreadException, onThrow
+                        Answer("MessageBoxForm")
+                        Dim result = New DodForm().ShowDialog()
+                        RemoveHandler Application.ThreadException, onThrow
+                        Assert.Null(thrown)
+                        Assert.Equal(DialogResult.Cancel, result)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The contract ceilings are money: above the Integer range and with cents they reach the
+    ''' options as entered, as does a target profit percent with a fraction.
+    ''' </summary>
+    <Fact>
+    Public Sub ContractCeilingKeepsLargeAmountsAndCents()
+        Harness.Run(Sub()
+                        CloseAll()
+                        DodBook(#3/15/2024#, Tasks)
+                        Dim frm As New DodForm
+                        Answer("frmValidationCode", AddressOf PressCancel)
+                        Answer("DodForm", Sub(f)
+                                              frm.DOD1Enable.Checked = True
+                                              frm.TargetProfitUsePercent.Checked = True
+                                              frm.TargetProfitPercent.Text = "12.5"
+                                              frm.ContractCeiling.Text = "3000000000.25"
+                                              frm.EstContractCeiling.Text = "1234.56"
+                                              frm.cmdOK.PerformClick()
+                                          End Sub)
+                        Assert.Equal(DialogResult.OK, frm.ShowDialog())
+                        Assert.Equal(3000000000.25, frm.GlobalReportOpts.DoD1Opts.ContractCeiling)
+                        Assert.Equal(1234.56, frm.GlobalReportOpts.DoD1Opts.EstimatedContractCeiling)
+                        Assert.Equal(12.5, frm.GlobalReportOpts.DoD1Opts.targetProfit)
+                    End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The button opens DodForm, whose preload of the chosen file already reaches the licence
     ''' check: with no key the licence form shows while DodForm loads, and no report is written.
     ''' </summary>
