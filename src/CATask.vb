@@ -81,7 +81,7 @@ Friend Class CATask : Inherits EVEngine.task
                 Me.bacqValue += value
                 Me.myHasQty = True
             ElseIf dataType = valueType.typeQty And DataField = offsetConstantEnum.EVECalculatedRowOffBAC2Early Then
-                Me.bacqValue += value
+                Me.BACQ2value += value
                 Me.myHasQty = True
             ElseIf dataType = valueType.typeQty And DataField = offsetConstantEnum.EVECalculatedRowOffEACEarly Then
                 Me.eacqValue += value

@@ -59,4 +59,20 @@ Public Class ProjectJobsTests
                         Assert.Equal(5.0, calc.SP(0), 6)
                     End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CATotalsKeepBAC2QuantityApart()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim ws = file.datasheet
+                        ws.Cells(2, 27).Value = 10 ' BACQ
+                        ws.Cells(2, 28).Value = 12 ' BACQ2
+                        ws.Cells(2, 29).Value = 10 ' EACQ
+                        Dim ca = Harness.Calculate(file).filteredCACollection("CA1")
+                        Assert.Equal(10.0, ca.bacqValue, 6)
+                        Assert.Equal(12.0, ca.BACQ2value, 6)
+                    End Sub)
+    End Sub
+
 End Class
