@@ -986,7 +986,7 @@ Class Calculation
                 Me.ApplyHistoricalEVperiodData(valueType.typeQty, offsetConstantEnum.EVECalculatedRowOffBACLate)
             End If
             Me.ApplyHistoricalEspperiodData(offsetConstantEnum.EVECalculatedRowOffSPEarly)
-            Me.ApplyHistoricalEspperiodData(offsetConstantEnum.EVECalculatedRowOffSPEarly)
+            Me.ApplyHistoricalEspperiodData(offsetConstantEnum.EVECalculatedRowOffSPLate)
             ' Loaded actuals take precedence over historical figures for these rows.
             If Not HaveActuals Then
                 Me.ApplyHistoricalACperiodData(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffEACEarly)

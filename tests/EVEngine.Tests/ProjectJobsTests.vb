@@ -75,4 +75,22 @@ Public Class ProjectJobsTests
                     End Sub)
     End Sub
 
+    <Fact>
+    Public Sub HistoricalDataRewritesEarlyAndLateSPAlike()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim calc = Harness.Calculate(file)
+                        Call New historical(calc).populateHistoricalData(calc)
+                        Dim options As New CalculationOptions
+                        options.historical = True
+                        calc = Harness.Calculate(file, options)
+                        Assert.True(calc.useHistorical)
+                        ' Early and late dates are the same, so both SP rows must stay equal.
+                        For p = 0 To calc.lastperiod
+                            Assert.Equal(calc.PeriodTotals(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffSPEarly, p),
+                                         calc.PeriodTotals(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffSPLate, p), 6)
+                        Next
+                    End Sub)
+    End Sub
 End Class
