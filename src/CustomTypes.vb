@@ -255,6 +255,8 @@ Friend Class NonZeroArray(Of t)
 
     Public ReadOnly Property UBound() As Integer
         Get
+            ' Before any assignment the range is empty, so UBound sits one below LBound.
+            If ArrayValue Is Nothing Then Return MinimumIndex - 1
             Return Information.UBound(ArrayValue) + MinimumIndex
 
         End Get

@@ -93,4 +93,10 @@ Public Class ProjectJobsTests
                         Next
                     End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EmptyNonZeroArrayHasAnEmptyRange()
+        Dim periods As New NonZeroArray(Of Double)
+        Assert.Equal(periods.LBound - 1, periods.UBound)
+    End Sub
 End Class
