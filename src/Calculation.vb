@@ -1418,7 +1418,7 @@ ByVal CA As String, ByVal project As String)
     ByRef bac2terms As Integer, ByRef eacterms As Integer, ByRef spterms As Integer) As Boolean
 
         ' A CA can be transposed only when the reporting collection is a CACollection and the CA
-        ' has a positive BAC, EAC or SP term count. The counts are returned through the ByRef
+        ' has a positive BAC, BAC2, EAC or SP term count. The counts are returned through the ByRef
         ' arguments.
         Dim temp As CAInfo
         Dim canbetransposed As Boolean = False
@@ -1431,10 +1431,11 @@ ByVal CA As String, ByVal project As String)
         If TypeOf myCAes Is CACollection Then
 
             temp = CType(myCAes, CACollection).getRealCADetails(CA)
-            If temp.bacterms > 0 Or temp.eacterms > 0 _
+            If temp.bacterms > 0 Or temp.bac2terms > 0 Or temp.eacterms > 0 _
             Or temp.spterms > 0 Then
                 'ok, the CA is defined
                 bacterms = temp.bacterms
+                bac2terms = temp.bac2terms
                 eacterms = temp.eacterms
                 spterms = temp.spterms
 

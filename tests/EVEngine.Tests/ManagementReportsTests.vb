@@ -337,4 +337,24 @@ Public Class ManagementReportsTests
                         Next
                     End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CashPositionShiftsBAC2ByItsTerms()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim options As New CalculationOptions With {.CashPosition = True, .SupressCalculation = True}
+                        Dim calc As New Calculation
+                        Assert.False(calc.LoadData(file, options, Nothing, False).HasErrors)
+                        ' The sample book's BAC2 equals its BAC, so equal terms must give equal rows.
+                        Dim ca1 = CType(OBSCollection.CAContainerFactory(CAfieldType.CA), CACollection).getRealCADetails("CA1")
+                        ca1.bacterms = 31
+                        ca1.bac2terms = 31
+                        Assert.False(calc.CalculateLicensed(options, Nothing, False, 0).HasErrors)
+                        For p = 0 To calc.lastperiod
+                            Assert.Equal(calc.PeriodTotals(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBACEarly, p),
+                                         calc.PeriodTotals(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffBAC2Early, p), 6)
+                        Next
+                    End Sub)
+    End Sub
 End Class
