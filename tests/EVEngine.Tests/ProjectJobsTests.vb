@@ -59,4 +59,44 @@ Public Class ProjectJobsTests
                         Assert.Equal(5.0, calc.SP(0), 6)
                     End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CATotalsKeepBAC2QuantityApart()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim ws = file.datasheet
+                        ws.Cells(2, 27).Value = 10 ' BACQ
+                        ws.Cells(2, 28).Value = 12 ' BACQ2
+                        ws.Cells(2, 29).Value = 10 ' EACQ
+                        Dim ca = Harness.Calculate(file).filteredCACollection("CA1")
+                        Assert.Equal(10.0, ca.bacqValue, 6)
+                        Assert.Equal(12.0, ca.BACQ2value, 6)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HistoricalDataRewritesEarlyAndLateSPAlike()
+        Harness.Run(Sub()
+                        CloseAll()
+                        Dim file = SampleBook()
+                        Dim calc = Harness.Calculate(file)
+                        Call New historical(calc).populateHistoricalData(calc)
+                        Dim options As New CalculationOptions
+                        options.historical = True
+                        calc = Harness.Calculate(file, options)
+                        Assert.True(calc.useHistorical)
+                        ' Early and late dates are the same, so both SP rows must stay equal.
+                        For p = 0 To calc.lastperiod
+                            Assert.Equal(calc.PeriodTotals(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffSPEarly, p),
+                                         calc.PeriodTotals(valueType.typeCost, offsetConstantEnum.EVECalculatedRowOffSPLate, p), 6)
+                        Next
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyNonZeroArrayHasAnEmptyRange()
+        Dim periods As New NonZeroArray(Of Double)
+        Assert.Equal(periods.LBound - 1, periods.UBound)
+    End Sub
 End Class
