@@ -19,7 +19,7 @@ Public Class CSVImport
     ''' </summary>
     ''' <param name="path">The path to the data file</param>
     ''' <param name="DataInputObject">An object to receive calls manipulation the calculation engine for input</param>
-    ''' <returns>True if the file was opened, false if it was unable to open</returns>
+    ''' <returns>True if the file was opened, false if it was unable to open or the dialog was dismissed</returns>
     ''' <remarks></remarks>
     Public Function OpenFile(ByVal path As String, _
                              ByVal DataInputObject As IEveDataInput, _
@@ -29,16 +29,20 @@ Public Class CSVImport
         DataInput = DataInputObject
         Utils = Utilities
         ' The parser stays open for ReadData to use, and CloseFile or Dispose closes it. A path
-        ' that cannot be opened raises an exception from the parser constructor, so this method
-        ' never returns False.
+        ' that cannot be opened raises an exception from the parser constructor; this method
+        ' returns False only when the dialog is dismissed.
         inputfile = New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
         inputfile.SetDelimiters(",")
         ' The file name without its extension becomes the resource code for rows whose first
         ' column is empty.
         filename = IO.Path.GetFileNameWithoutExtension(path)
-        ' ShowDialog is modal, so SetImportStrategy runs only after the user closes the form, and
-        ' it gets whatever importType the form holds at that moment.
-        f.ShowDialog()
+        ' ShowDialog is modal, so SetImportStrategy runs only after the user presses OK, and it
+        ' gets whatever importType the form holds at that moment. Cancel or the close box ends
+        ' the import.
+        If f.ShowDialog() <> DialogResult.OK Then
+            f.Dispose()
+            Return False
+        End If
         DataInput.SetImportStrategy(f.importType)
         f.Dispose()
         Return True

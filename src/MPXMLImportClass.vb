@@ -29,10 +29,12 @@ Public Class MPXMLImportClass
         myform.ProjectName(inputFile.getProjectName)
         ' PreForm and PostForm bracket the modal dialog on the host side.
         myutils.PreForm()
-        myform.ShowDialog()
+        Dim answer As DialogResult = myform.ShowDialog()
         myutils.PostForm()
         options = myform.options
         myform.Dispose()
+        ' Cancel or the close box ends the import before any strategy is set on the host.
+        If answer <> DialogResult.OK Then Return False
         InputObject.SetImportStrategy(options.importtype)
 
         ' The two calls differ only in the eighth to tenth flags, which are True only when

@@ -34,6 +34,10 @@ Public Class ProjectJobsTests
                         Assert.Equal(3300.0, CDbl(ws.Cells(3, Inputcolumns.ColEAC + 1).Value))
                         Assert.Equal("CA2", ws.Cells(3, 34).Value) ' column 34: CA
                         Assert.Null(ws.Cells(4, Inputcolumns.ColDescription + 1).Value)
+                        ' Closing the import type form ends a second import with the rows kept.
+                        Answer("SelectImportType", AddressOf PressCancel)
+                        Assert.False(file.openDataFile(WriteCsv(#3/15/2024#, "Test|2024-05-01|2024-06-30|0|500|500|500|3|CA3")))
+                        Assert.Equal("Design", ws.Cells(2, Inputcolumns.ColDescription + 1).Value)
                         Dim calc = Harness.Calculate(file)
                         Assert.Equal(#3/15/2024#, calc.ActualStatusDate)
                         ' A CA's terms cell holding only a space counts as blank.
