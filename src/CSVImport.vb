@@ -338,7 +338,7 @@ Public Class CSVImport
                 If Not IsNumeric(Utils.stripUnits(inData(25))) Then
                     Throw New EVEImporterInvalidDataException("BAC quantity must be a number in input row " & LineNumber)
                 Else
-                    BLQTY = inData(25)
+                    BLQTY = CDec(Utils.stripUnits(inData(25)))
                 End If
 
                 If Trim(inData(26)) = "" Then inData(26) = "0"
