@@ -71,11 +71,11 @@ Public Class CSVEstimateImport
                 ' ReadFields is used directly, so the array length varies by line. The length
                 ' checks below guard the fixed indexes.
                 inData = inputfile.ReadFields()
-                ' If column 3 (BAC) of a line with at least 3 fields is not numeric, the line is
+                ' If column 3 (BAC) of a line with at least 4 fields is not numeric, the line is
                 ' treated as an extra heading and the next line is used instead. Only one line is
                 ' skipped per pass, and LineNumber does not count it. The last line is never
                 ' skipped, so a last line without a budget fails the BAC check below.
-                If inData.GetLength(0) >= 3 AndAlso _
+                If inData.GetLength(0) >= 4 AndAlso _
                 Trim(LCase(inData(0))) <> "~!~statusdate~!~" AndAlso _
                 Not IsNumeric(inData(3)) AndAlso Not inputfile.EndOfData Then ' peek at the BAC column in case we have an extra first row, if it is not numeric then this is not a real data line
                     inData = inputfile.ReadFields() ' read a new line
