@@ -955,8 +955,11 @@ parentyesnextline:
             If Not IsNumeric(temp) Then
                 LoadData.AddError(New EVEError("Level is not a numeric value", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, currentrow, 3))
                 If LoadData.HasErrors And Not options.continueOnError Then Return LoadData
+                ' As in the first read, a level allowed to continue counts as deeper than any level.
+                OutLevel = Integer.MaxValue
+            Else
+                OutLevel = temp
             End If
-            OutLevel = temp
         End If
 
         'Now we need to check if we have another task at the same level below this level
@@ -1037,8 +1040,10 @@ parentyesnextline2:
             If Not IsNumeric(temp) Then
                 LoadData.AddError(New EVEError("Outline Level is not a valid number", EVEError.ErrorLevel.FatalError, calc.datafile.datasheet, currentrow, 3))
                 If LoadData.HasErrors And Not options.continueOnError Then Return LoadData
+                OutLevel = Integer.MaxValue
+            Else
+                OutLevel = temp
             End If
-            OutLevel = temp
         End While
 
         If Not options.Filter.CanPreserveHeirachy() Then
