@@ -20,7 +20,8 @@ Public Class ExcelImport
 
 
     ''' <summary>
-    ''' Resets the row counter, so each open starts from the top of the sheet. Always returns True.
+    ''' Resets the row counter, so each open starts from the top of the sheet. Returns False when
+    ''' the options dialog is cancelled.
     ''' </summary>
     Public Function OpenFile(path As String, DataInputObject As IEveDataInput, Utilities As IEveUtilities) As Boolean Implements IEveFileBasedImporter.OpenFile
         Dim exceloptionsform As New SelectExcelImportOptions
@@ -39,9 +40,14 @@ Public Class ExcelImport
         ' The file name without extension becomes the project id for rows with an empty column A.
         filename = System.IO.Path.GetFileNameWithoutExtension(path)
 
-        ' The dialog is modal; the sheet and import strategy are read only after it closes.
-        exceloptionsform.ShowDialog()
+        ' The dialog is modal; the sheet and import strategy are read only after it closes. Cancel
+        ' or the close box ends the import, and CloseFile closes the workbook through the sheet.
+        Dim answer As DialogResult = exceloptionsform.ShowDialog()
         inputfile = mywb.Worksheets.Item(exceloptionsform.getsheet())
+        If answer <> DialogResult.OK Then
+            exceloptionsform.Dispose()
+            Return False
+        End If
         DataInput.SetImportStrategy(exceloptionsform.importType)
         exceloptionsform.Dispose()
         Return True

@@ -46,9 +46,11 @@ Public Class MPPImportClass
         If version >= 14 Then myform.EnableMSP2010()
         myform.projName.Text = IO.Path.GetFileNameWithoutExtension(path)
         myutils.PreForm()
-        myform.ShowDialog()
+        Dim answer As DialogResult = myform.ShowDialog()
         myutils.PostForm()
         options = myform
+        ' Cancel or the close box ends the import before any strategy is set on the host.
+        If answer <> DialogResult.OK Then Return False
         InputObject.SetImportStrategy(options.importType)
 
         If options.ImportResources And Not options.FlattenOutline Then

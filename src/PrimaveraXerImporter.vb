@@ -162,10 +162,14 @@ Public Class PrimaveraXerImporter
         ' PreForm and PostForm bracket the modal options dialog.
         utils.PreForm()
 
-        ' The dialog result is not checked. OpenFile returns True whenever the file has parsed.
-        options.ShowDialog()
+        ' OpenFile returns False when Cancel or the close box ends the dialog.
+        Dim answer As DialogResult = options.ShowDialog()
 
         utils.PostForm()
+        If answer <> DialogResult.OK Then
+            options.Dispose()
+            Return False
+        End If
 
         'now get all of the info out of the options form.
         BaselineProjectList = options.BaselineProjects

@@ -48,6 +48,12 @@ Public Class MppImportTests
                         CloseAll()
                         Dim path = MppFile()
                         WriteMpp(path, 14)
+                        ' Closing the options form ends the import with no row written.
+                        Dim cancelled As New evefile
+                        cancelled.createBook()
+                        Answer("MPPImportOptions", AddressOf PressCancel)
+                        Assert.False(cancelled.openDataFile(path))
+                        Assert.Null(cancelled.datasheet.Cells(2, 2).Value)
                         Dim file = Import(path, True)
                         Dim ws = file.datasheet
                         AssertRow(ws, 2, path, 1, 1, "No", "Design", #1/1/2024#, #1/10/2024#, 1000, 1200, "CA1", "")
