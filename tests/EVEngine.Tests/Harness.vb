@@ -43,6 +43,9 @@ Friend Module Harness
                                  failure = ex
                              End Try
                              If failure Is Nothing Then failure = handlerFailure
+                             ' The host's message loop would now take what the closed dialogs left
+                             ' queued; else the next test's first dialog gets it and closes at once.
+                             Application.DoEvents()
                              ' Finalizers free native drawing resources; let them run while this
                              ' thread waits, not while the next test draws.
                              GC.Collect()
