@@ -736,24 +736,20 @@ Class ReportCrosstab
                         ' firstperiod up to Calc.LastActualsPeriod. Periods before firstperiod are
                         ' only added to TotalVal.
                         For i = 0 To Calc.LastActualsPeriod
+                            Dim periodValue As Double = 0
                             If reportitems.dataType = valueType.typeCost Then
-                                TotalVal += atot.ActualCost(i)
+                                periodValue = atot.ActualCost(i)
                             ElseIf reportitems.dataType = valueType.typeWork Then
-                                TotalVal += atot.ActualWork(i)
+                                periodValue = atot.ActualWork(i)
                             ElseIf reportitems.dataType = valueType.typeQty Then
-                                TotalVal += atot.ActualQty(i)
+                                periodValue = atot.ActualQty(i)
                             End If
+                            TotalVal += periodValue
                             If i < firstperiod Then Continue For
                             ' Period reports write each period's own value for the data type;
                             ' cumulative reports write the running TotalVal.
                             If Not CumulativeReport Then
-                                If reportitems.dataType = valueType.typeCost Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = atot.ActualCost(i)
-                                ElseIf reportitems.dataType = valueType.typeWork Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = atot.ActualWork(i)
-                                ElseIf reportitems.dataType = valueType.typeQty Then
-                                    DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = atot.ActualQty(i)
-                                End If
+                                DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = periodValue
                             Else
                                 DestSheet.Cells(CurrentRow, EVECalculatedColDataStart + i - firstperiod).value = TotalVal
                             End If
